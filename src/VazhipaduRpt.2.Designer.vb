@@ -1,0 +1,55 @@
+Partial Class VazhipaduRpt
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents vashipadu_grid As System.Windows.Forms.DataGridView
+    Friend WithEvents txt_name As System.Windows.Forms.TextBox
+    Friend WithEvents txtstar As System.Windows.Forms.TextBox
+    Friend WithEvents txt_devatha As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txt_star_id As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txt_vazhipadu As System.Windows.Forms.TextBox
+    Friend WithEvents txt_dev_code As System.Windows.Forms.TextBox
+    Friend WithEvents cmb_offer_type As System.Windows.Forms.ComboBox
+    Friend WithEvents txt_offering As System.Windows.Forms.TextBox
+    Friend WithEvents txt_date As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txt_qty As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txt_tot As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents chk_future As System.Windows.Forms.CheckBox
+    Friend WithEvents txt_phone As System.Windows.Forms.TextBox
+    Friend WithEvents txt_template As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_ph As System.Windows.Forms.Label
+    Friend WithEvents lbl_temp As System.Windows.Forms.Label
+    Friend WithEvents chk_retrive As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_clear As System.Windows.Forms.Button
+    Friend WithEvents txt_rpt As System.Windows.Forms.TextBox
+    Friend WithEvents btn_select As System.Windows.Forms.Button
+    Friend WithEvents chk_rpt As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_pack As System.Windows.Forms.CheckBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txt_gross As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txt_pack_rate As System.Windows.Forms.TextBox
+    Friend WithEvents txt_pack_id As System.Windows.Forms.TextBox
+    Friend WithEvents txt_tid As System.Windows.Forms.TextBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents lblrpt As System.Windows.Forms.Label
+    Friend WithEvents txt_type As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_rpt As System.Windows.Forms.Label
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents dtOff As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblbank As Label
+    Friend WithEvents cbbank As ComboBox
+    Friend WithEvents rbonline As RadioButton
+    Friend WithEvents rbbank As RadioButton
+    Friend WithEvents rbcard As RadioButton
+End Class

@@ -34,6 +34,7 @@ Public Module TSql
 
     Private ReadOnly Kinds As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly TableCols As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
+    <ThreadStatic> Private Aliases As Dictionary(Of String, String)   ' alias or name -> table, for the statement at hand
 
     Private ReadOnly SepWords As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "select", "from", "where", "and", "or", "not", "on", "as", "then", "else", "when", "case", "end", "between",
@@ -67,6 +68,38 @@ Public Module TSql
             If Not TableCols.TryGetValue(table, l) Then l = New List(Of String) : TableCols(table) = l
             If Not l.Contains(column, StringComparer.OrdinalIgnoreCase) Then l.Add(column)
         End SyncLock
+    End Sub
+
+    ' the type of a column reference: alias.col through the statement's tables, a bare name by its one kind
+    Private Function ColKind(qual As String, col As String) As String
+        Dim k = KindOf(col)
+        Dim tb As String = Nothing
+        If qual IsNot Nothing Then
+            If Aliases IsNot Nothing AndAlso Aliases.TryGetValue(qual, tb) Then qual = tb
+            Dim q = KindOf(qual & "." & col)
+            Return If(q = "?", k, q)
+        End If
+        If k <> "?" OrElse Aliases Is Nothing Then Return k
+        Dim found = Aliases.Values.Distinct(StringComparer.OrdinalIgnoreCase).Select(Function(x) KindOf(x & "." & col)).Where(Function(x) x <> "?").Distinct().ToList()
+        Return If(found.Count = 1, found(0), "?")
+    End Function
+
+    Private Sub Tables(l As List(Of Tok))
+        For i = 0 To l.Count - 1
+            If l(i).Kind = "g"c Then Tables(l(i).Items)
+            If Not (l(i).W("from") OrElse l(i).W("join") OrElse l(i).W("update") OrElse l(i).W("into")) Then Continue For
+            Dim n = Sig(l, i + 1)
+            Dim name As String = Nothing
+            While n < l.Count AndAlso (l(n).Kind = "w"c OrElse l(n).Kind = "q"c) AndAlso Not SepWords.Contains(l(n).Text)
+                name = l(n).Text
+                n = Sig(l, n + 1)
+                If n < l.Count AndAlso l(n).O(".") Then n = Sig(l, n + 1) Else Exit While
+            End While
+            If name Is Nothing Then Continue For
+            Aliases(name) = name
+            If n < l.Count AndAlso l(n).W("as") Then n = Sig(l, n + 1)
+            If n < l.Count AndAlso (l(n).Kind = "q"c OrElse (l(n).Kind = "w"c AndAlso Not SepWords.Contains(l(n).Text) AndAlso Not l(n).W("on"))) Then Aliases(l(n).Text) = name
+        Next
     End Sub
 
     Private Function KindOf(ByVal name As String) As String
@@ -296,6 +329,8 @@ Public Module TSql
         Dim kind = If(st(f).Kind = "w"c, st(f).Text.ToLowerInvariant(), "")
         If kind = "create" Then LearnTable(st)
         Fix(st, kind = "create" OrElse kind = "alter" OrElse kind = "declare")
+        Aliases = New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        Tables(st)
         Level(st, True, kind)
         Return Render(st)
     End Function
@@ -726,14 +761,14 @@ Public Module TSql
                         el.Toks.AddRange(src.GetRange(i, n - i + 1)) : i = n + 1
                         el.Ty = FnType(t, src(n))
                     Else
-                        Dim last = t
+                        Dim last = t, qual As String = Nothing
                         While n + 1 < b AndAlso src(n).O(".")
                             Dim m = Sig(src, n + 1)
                             If m >= b OrElse Not (src(m).Kind = "w"c OrElse src(m).Kind = "q"c OrElse src(m).O("*")) Then Exit While
-                            el.Toks.AddRange(src.GetRange(i, m - i + 1)) : i = m + 1 : last = src(m)
+                            el.Toks.AddRange(src.GetRange(i, m - i + 1)) : i = m + 1 : qual = last.Text : last = src(m)
                             n = Sig(src, i)
                         End While
-                        el.Ty = If(last.Kind = "o"c OrElse t.W("null"), "?", If(last.Ty, KindOf(last.Text)))
+                        el.Ty = If(last.Kind = "o"c OrElse t.W("null"), "?", If(last.Ty, ColKind(qual, last.Text)))
                     End If
                 ElseIf t.Kind = "s"c Then
                     el.Toks.Add(t) : i += 1 : el.Ty = "t"

@@ -3,8 +3,8 @@
 ' sql_mode NO_BACKSLASH_ESCAPES,IGNORE_SPACE (no STRICT) and a utf8mb4 case-insensitive collation.
 ' The batch is tokenized (strings, [names], comments, parentheses); text inside literals is only
 ' re-quoted, except for date literals met in a date context, which are written as ISO dates.
-' "+" and "/" need the types of their operands: the column types come from every CREATE TABLE
-' that passes through Translate and from AddColumn (the server feeds it information_schema).
+' "+" and "/" need the types of their operands: the column types come from MariaDB's information_schema
+' (read once, at the first statement) and from every CREATE TABLE that passes through Translate.
 Public Module TSql
 
     Private Class Tok
@@ -109,8 +109,28 @@ Public Module TSql
         End SyncLock
     End Function
 
+    Private loaded As Boolean
+
+    Private Sub LoadColumns()
+        SyncLock Kinds
+            If loaded Then Return
+            loaded = True
+        End SyncLock
+        Try
+            Using con = Program.OpenMariaDb(""), cmd As New MySqlConnector.MySqlCommand("SELECT table_name, column_name, data_type FROM information_schema.columns " &
+                    "WHERE table_schema NOT IN ('mysql','information_schema','performance_schema','sys')", con), rd = cmd.ExecuteReader()
+                While rd.Read()
+                    AddColumn(rd.GetString(0), rd.GetString(1), rd.GetString(2))
+                End While
+            End Using
+        Catch ex As Exception
+            Console.WriteLine("column types not read: " & ex.Message)
+        End Try
+    End Sub
+
     Public Function Translate(ByVal sql As String) As String
         If sql Is Nothing Then Return sql
+        If Not loaded Then LoadColumns()
         Dim toks = Lex(sql)
         Dim i = 0
         Dim tree = Nest(toks, i, True)

@@ -848,7 +848,8 @@ Public Module TSql
             Next
             tys.Add(run)
         Next
-        If addOps.Count > 0 AndAlso tys.Contains("t") AndAlso addOps.All(Function(x) x.Op = "+") Then
+        ' text + text concatenates; once a number takes part SQL Server adds, as MariaDB's "+" does
+        If addOps.Count > 0 AndAlso tys.Contains("t") AndAlso tys.All(Function(x) x = "t" OrElse x = "?") AndAlso addOps.All(Function(x) x.Op = "+") Then
             Dim g As New Tok("g"c, "") With {.Items = New List(Of Tok)}
             For k = 0 To terms.Count - 1
                 If k > 0 Then g.Items.Add(New Tok("o"c, ", "))

@@ -187,13 +187,16 @@ Public Class TdsSession
             w.I32(0) : w.U16(1)
             Select Case c.ProviderType
                 Case MySqlDbType.Byte, MySqlDbType.UByte, MySqlDbType.Int16, MySqlDbType.UInt16, MySqlDbType.Int24,
-                     MySqlDbType.UInt24, MySqlDbType.Int32, MySqlDbType.Bool, MySqlDbType.Year, MySqlDbType.Null
+                     MySqlDbType.UInt24, MySqlDbType.Int32, MySqlDbType.Bool, MySqlDbType.Bit, MySqlDbType.Year, MySqlDbType.Null
                     kinds(i) = Kind.Int4 : w.U8(&H26) : w.U8(4)
-                Case MySqlDbType.UInt32, MySqlDbType.Int64, MySqlDbType.UInt64, MySqlDbType.Bit
+                Case MySqlDbType.UInt32, MySqlDbType.Int64, MySqlDbType.UInt64
                     kinds(i) = Kind.Int8 : w.U8(&H26) : w.U8(8)
                 Case MySqlDbType.Decimal, MySqlDbType.NewDecimal
-                    Dim prec As Integer = Math.Max(1, Math.Min(38, If(c.NumericPrecision, 38)))
-                    scales(i) = Math.Min(prec, If(c.NumericScale, 0))
+                    ' SQL Server's rule past precision 38: the scale gives way, but not below 6; System.Decimal takes scale 28 at most
+                    Dim prec As Integer = Math.Max(1, If(c.NumericPrecision, 38))
+                    Dim scale As Integer = Math.Min(28, If(c.NumericScale, 0))
+                    If prec > 38 Then scale = Math.Max(Math.Min(scale, 6), scale - (prec - 38)) : prec = 38
+                    scales(i) = Math.Min(prec, scale)
                     kinds(i) = Kind.Dec : w.U8(&H6A) : w.U8(17) : w.U8(prec) : w.U8(scales(i))
                 Case MySqlDbType.Float, MySqlDbType.Double
                     kinds(i) = Kind.Flt : w.U8(&H6D) : w.U8(8)

@@ -140,6 +140,7 @@ Public Class TdsSession
         Dim mark As Long = w.Position
         Try
             translated = TSql.Translate(sql)
+            If translated.Trim() = "" Then Return
             Using cmd As New MySqlCommand(translated, con)
                 If params IsNot Nothing Then
                     For Each p As KeyValuePair(Of String, Object) In params

@@ -710,9 +710,11 @@ insert into sub_menu (mnu_id, mnu_name, main_id) values
 (45, N'Error correction', 7)
 GO
 -- Lookup tables no screen fills. Ids start at 1 where the screens put a placeholder under key 0.
+-- Entity types: those of global1.Ent_type, 9 contractors (works_creation), 10 members (member),
+-- 4 global1.entities.Entity_Customer (coupon_reg), 11 entity_type.dm_holder (Hundika_allot).
 insert into entity_types (entity_types_id, type_name) values
-(1, N'Employees'), (2, N'Bank'), (3, N'PAYEE'), (5, N'Committee'), (6, N'Devotees'), (7, N'Supplier'),
-(8, N'Receipt book holders'), (9, N'Contractor'), (10, N'Members')
+(1, N'Employees'), (2, N'Bank'), (3, N'PAYEE'), (4, N'Customers'), (5, N'Committee'), (6, N'Devotees'),
+(7, N'Supplier'), (8, N'Receipt book holders'), (9, N'Contractor'), (10, N'Members'), (11, N'Hundi holders')
 GO
 -- No row 0: offering_edit lists the stars after its own key 0.
 insert into star_master (id, s_name) values

@@ -250,8 +250,8 @@ Public Class Asset_purchase
         trans.old_tid = old_tid
         ' The date is sent as a yyyy-MM-dd string.
         trans.t_date = Format(dt_asset.Value, "yyyy-MM-dd")
-        trans.t_status = global1.trans_status.Saved
-        trans.t_type = global1.trans_type.asset_purchase
+        trans.t_status = global1.status.Originate
+        trans.t_type = global1.ttype.Asset_Purchase
         trans.description = "Asset purchase"
         Dim bal_trans_code As String = ""
         Dim bal_sub_code As String = ""
@@ -485,7 +485,7 @@ Public Class Asset_purchase
         If (MsgBox("Are you sure to delete this...", MsgBoxStyle.YesNo)) = MsgBoxResult.No Then Exit Sub
         Dim trans As New class_trans
         ' txt_tid holds the t_id of the voucher loaded from the View tab.
-        If Not trans.UpadateTmasterStatus(txt_tid.Text, global1.trans_status.SoftDeleted) Then
+        If Not trans.UpadateTmasterStatus(txt_tid.Text, global1.status.Delete) Then
             MsgBox("Error")
             Exit Sub
         End If

@@ -106,7 +106,7 @@ Public Class Hundika_allot
             oc.ent_name = cmb_name.Text
             oc.mob = txt_phone.Text
             oc.address = txt_address.Text
-            oc.dm_type = entity.general
+            oc.dm_type = d_type.Entity_Add
             oc.entity_type_id = entity_type.dm_holder
             oc.address = txt_address.Text
             oc.district_id = cmb_dist.SelectedValue

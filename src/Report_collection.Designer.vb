@@ -446,9 +446,6 @@ Partial Class Report_collection
     Friend WithEvents Button4 As Button
     Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
 
-    Private pageCount As Object
-    Private linecount As Object
-    Private lastRow As Object
     Private dis As Double
     Private tot As Double
     Private half As Integer
@@ -457,9 +454,4 @@ Partial Class Report_collection
     Private banktot As Double
     Private chequetot As Double
     Private cashier As Integer
-    Private cashier_cash As Object
-    Private cashier_bank As Object
-    Private cashier_cheque As Object
-    Private ttid As Object
-    Private cnt As Integer
 End Class

@@ -8,7 +8,7 @@ Partial Public Class VazhipaduRpt
     ''' offering date, at most six of them. When it has a pack_id, only one row is printed, followed
     ''' by the list of all offering dates.
     ''' </summary>
-    Private Sub multiPrint_Paramannil(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub multiPrint_Belneto(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
         Using MR As Graphics = e.Graphics
 

@@ -10,7 +10,7 @@ Partial Public Class VazhipaduRpt
     ''' <summary>
     ''' Prints one page of a single-date receipt. out and out2 must each hold at least one row.
     ''' </summary>
-    Private Sub singlePrint_Shivangal(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub singlePrint_Telvenex(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim idx As Object
         Using g As Graphics = e.Graphics
 

@@ -8,7 +8,7 @@ Partial Public Class VazhipaduRpt
     ''' Prints one page of a receipt, at most six rows per page, and prints the offering dates and
     ''' total only on the page that finishes the rows.
     ''' </summary>
-    Private Sub singlePrint_ralravo_tordatro(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub singlePrint_ralravo_subrhamanya(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Using g As System.Drawing.Graphics = e.Graphics
             Dim objPrint As New printClass
             n1 = 0

@@ -58,7 +58,7 @@ Public Class class_dm
     Public Function DmSave() As Boolean
         oDb.transbegin()
         If old_dm_id > 0 Then
-            If UpdateDmStatus(old_dm_id, CType(State.DmStatus.Editted, Integer)) = False Then
+            If UpdateDmStatus(old_dm_id, CType(status.Edit, Integer)) = False Then
                 oDb.transrollback()
                 MsgBox("Save failed")
                 Return False
@@ -66,7 +66,7 @@ Public Class class_dm
         End If
         dm_id = GetNextDmId()
         Dim sql As String
-        sql = "insert into dm (dm_id,cmt_id,ent_id,dm_type,dm_status,dm_date) values(" & dm_id & ",'" & cmt_id & "'," & uid & "," & dm_type & "," & State.DmStatus.Submitted & ",'" & Format(dm_date, "yyyy-MM-dd") & "')"
+        sql = "insert into dm (dm_id,cmt_id,ent_id,dm_type,dm_status,dm_date) values(" & dm_id & ",'" & cmt_id & "'," & uid & "," & dm_type & "," & status.Originate & ",'" & Format(dm_date, "yyyy-MM-dd") & "')"
         If oDb.execqry(sql) < 0 Then
             oDb.transrollback()
             MsgBox("Save failed")
@@ -143,15 +143,15 @@ Public Class class_dm
         Return dm_id
     End Function
     Public Function GetExternalHundiAllotDetails(Optional condition As String = "") As DataTable
-        Dim sql As String = "select e.ent_id as entity_id,* from external_hundika h inner join dm on dm.dm_id=h.dm_id inner join entities e on e.ent_id=h.ent_id  where e.status=1 and dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & " and cmt_id='" & cmt_id & "' " & condition & " order by year_id,hundi_num"
+        Dim sql As String = "select e.ent_id as entity_id,* from external_hundika h inner join dm on dm.dm_id=h.dm_id inner join entities e on e.ent_id=h.ent_id  where e.status=1 and dm.dm_status=" & CType(status.Originate, Integer) & " and cmt_id='" & cmt_id & "' " & condition & " order by year_id,hundi_num"
         Return oDb.selectdata(sql)
     End Function
     Public Function GetHundikaAlloted(Optional condition As String = "") As DataTable
-        Dim sql As String = "select * from external_hundika eh inner join dm on dm.dm_id=eh.dm_id where cmt_id='" & cmt_id & "' and dm_status =" & CType(State.DmStatus.Submitted, Integer) & " " & condition
+        Dim sql As String = "select * from external_hundika eh inner join dm on dm.dm_id=eh.dm_id where cmt_id='" & cmt_id & "' and dm_status =" & CType(status.Originate, Integer) & " " & condition
         Return oDb.selectdata(sql)
     End Function
     Public Function GetHundicount(Optional condition As String = "") As Integer
-        Dim sql As String = "select count(rpt_t_id) as nos  from external_hundika e inner join dm on dm.dm_id=e.dm_id inner join entities et on et.ent_id =e.ent_id where cmt_id='" & cmt_id & "' and  dm_status=" & CType(State.DmStatus.Submitted, Integer) & " " & condition
+        Dim sql As String = "select count(rpt_t_id) as nos  from external_hundika e inner join dm on dm.dm_id=e.dm_id inner join entities et on et.ent_id =e.ent_id where cmt_id='" & cmt_id & "' and  dm_status=" & CType(status.Originate, Integer) & " " & condition
         Dim nos As Integer
         Dim dt As DataTable = oDb.selectdata(sql)
         If dt.Rows.Count = 0 Then
@@ -162,26 +162,26 @@ Public Class class_dm
         Return nos
     End Function
     Public Function GetExternalHundiYearIds() As DataTable
-        Dim sql As String = "select distinct year_id  from external_hundika eh inner join dm on dm.dm_id=eh.dm_id  where rpt_t_id =0 and cmt_id='" & cmt_id & "' and dm_status=" & CType(State.DmStatus.Submitted, Integer) & " order by year_id"
+        Dim sql As String = "select distinct year_id  from external_hundika eh inner join dm on dm.dm_id=eh.dm_id  where rpt_t_id =0 and cmt_id='" & cmt_id & "' and dm_status=" & CType(status.Originate, Integer) & " order by year_id"
         Return oDb.selectdata(sql)
     End Function
     Public Function GetNextReceiptBatch() As Integer
         Dim batchno As Integer
-        Dim sql As String = "select coalesce(max(batch_id)+1,1 ) as batch_no from receipt_book_reg rg inner join dm on rg.dm_id=dm.dm_id where cmt_id='" & cmt_id & "' and dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & " "
+        Dim sql As String = "select coalesce(max(batch_id)+1,1 ) as batch_no from receipt_book_reg rg inner join dm on rg.dm_id=dm.dm_id where cmt_id='" & cmt_id & "' and dm.dm_status=" & CType(status.Originate, Integer) & " "
         Dim dt = oDb.selectdata(sql)
         batchno = dt(0)("batch_no")
         Return batchno
     End Function
     Public Function GetNextCouponBatch() As Integer
         Dim batchno As Integer
-        Dim sql As String = "select coalesce(max(batch_id)+1,1 ) as batch_no from coupon_reg rg inner join dm on rg.dm_id=dm.dm_id where cmt_id='" & cmt_id & "' and dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & " "
+        Dim sql As String = "select coalesce(max(batch_id)+1,1 ) as batch_no from coupon_reg rg inner join dm on rg.dm_id=dm.dm_id where cmt_id='" & cmt_id & "' and dm.dm_status=" & CType(status.Originate, Integer) & " "
         Dim dt = oDb.selectdata(sql)
         batchno = dt(0)("batch_no")
         Return batchno
     End Function
     Public Function GetNextBookNo(batch_id As Integer) As Integer
         Dim bookno As Integer
-        Dim sql As String = "select coalesce(max(book_no_end)+1,1) as book_no from receipt_book_reg rg inner join dm on dm.dm_id=rg.dm_id where cmt_id='" & cmt_id & "' and dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & "  and batch_id=" & batch_id
+        Dim sql As String = "select coalesce(max(book_no_end)+1,1) as book_no from receipt_book_reg rg inner join dm on dm.dm_id=rg.dm_id where cmt_id='" & cmt_id & "' and dm.dm_status=" & CType(status.Originate, Integer) & "  and batch_id=" & batch_id
         Dim dt As DataTable
         dt = oDb.selectdata(sql)
         bookno = CInt(dt(0)("book_no"))
@@ -189,7 +189,7 @@ Public Class class_dm
     End Function
     Public Function GetNextReceiptNo(batch_id As Integer, book_no As Integer) As Integer
         Dim rptno As Integer
-        Dim sql As String = "select coalesce(max(rpt_end)+1,1) as rpt_no from receipt_book_reg rg inner join dm on dm.dm_id=rg.dm_id where cmt_id='" & cmt_id & "' and dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & " and batch_id=" & batch_id & " and book_no_end=" & book_no - 1
+        Dim sql As String = "select coalesce(max(rpt_end)+1,1) as rpt_no from receipt_book_reg rg inner join dm on dm.dm_id=rg.dm_id where cmt_id='" & cmt_id & "' and dm.dm_status=" & CType(status.Originate, Integer) & " and batch_id=" & batch_id & " and book_no_end=" & book_no - 1
         Dim dt As DataTable
         dt = oDb.selectdata(sql)
         rptno = dt(0)("rpt_no")
@@ -243,12 +243,12 @@ Public Class class_dm
     End Function
     Public Function DeleteReceiptBook(dmid As Long) As Boolean
         oDb.transbegin()
-        If UpdateDmStatus(dmid, State.DmStatus.Deleted) = False Then
+        If UpdateDmStatus(dmid, status.Delete) = False Then
             oDb.transrollback()
             Return False
         End If
         Dim sql As String
-        sql = "update receipt_book_reg set status=" & State.BookStatus.Deleted & " where dm_id=" & dmid
+        sql = "update receipt_book_reg set status=" & status.Delete & " where dm_id=" & dmid
         If oDb.execqry(sql) < 0 Then
             oDb.transrollback()
             Return False
@@ -258,12 +258,12 @@ Public Class class_dm
     End Function
     Public Function DeleteCouponBook(dmid As Long) As Boolean
         oDb.transbegin()
-        If UpdateDmStatus(dmid, State.DmStatus.Deleted) = False Then
+        If UpdateDmStatus(dmid, status.Delete) = False Then
             oDb.transrollback()
             Return False
         End If
         Dim sql As String
-        sql = "update coupon_reg set status=" & State.BookStatus.Deleted & " where dm_id=" & dmid
+        sql = "update coupon_reg set status=" & status.Delete & " where dm_id=" & dmid
         If oDb.execqry(sql) < 0 Then
             oDb.transrollback()
             Return False
@@ -283,7 +283,7 @@ Public Class class_dm
             oDb.transrollback()
             Return False
         End If
-        sql = "update receipt_book_reg set status=" & State.BookStatus.Issued & " where dm_id=" & bookid
+        sql = "update receipt_book_reg set status=" & Rpt_book_status.Issued & " where dm_id=" & bookid
         If oDb.execqry(sql) < 0 Then
             oDb.transrollback()
             Return False
@@ -312,7 +312,7 @@ Public Class class_dm
             oDb.transrollback()
             Return False
         End If
-        sql = "update coupon_reg set status=" & State.BookStatus.Issued & " where dm_id=" & bookid
+        sql = "update coupon_reg set status=" & Rpt_book_status.Issued & " where dm_id=" & bookid
         If oDb.execqry(sql) < 0 Then
             oDb.transrollback()
             Return False
@@ -330,26 +330,26 @@ Public Class class_dm
         Return True
     End Function
     Public Function GetReceiptBooksIssued(Optional condition As String = "") As DataTable
-        Dim sql As String = "select * from receipt_book_issue_reg ri inner join dm on dm.dm_id=ri.dm_id inner join receipt_book_reg br on br.dm_id=ri.book_id  where cmt_id ='" & cmt_id & "' and dm_status =" & CType(State.DmStatus.Submitted, Integer) & " " & condition
+        Dim sql As String = "select * from receipt_book_issue_reg ri inner join dm on dm.dm_id=ri.dm_id inner join receipt_book_reg br on br.dm_id=ri.book_id  where cmt_id ='" & cmt_id & "' and dm_status =" & CType(status.Originate, Integer) & " " & condition
         Return oDb.selectdata(sql)
     End Function
     Public Function GetCouponBooksIssued(Optional condition As String = "") As DataTable
-        Dim sql As String = "select * from coupon_book_issue_reg ri inner join dm on dm.dm_id=ri.dm_id inner join coupon_reg br on br.dm_id=ri.book_id  where cmt_id ='" & cmt_id & "' and dm_status =" & CType(State.DmStatus.Submitted, Integer) & " " & condition
+        Dim sql As String = "select * from coupon_book_issue_reg ri inner join dm on dm.dm_id=ri.dm_id inner join coupon_reg br on br.dm_id=ri.book_id  where cmt_id ='" & cmt_id & "' and dm_status =" & CType(status.Originate, Integer) & " " & condition
         Return oDb.selectdata(sql)
     End Function
     Public Function DeleteIssuedRptBook(dmid As Long, bookid As Long) As Boolean
         oDb.transbegin()
-        If UpdateDmStatus(dmid, State.DmStatus.Deleted) = False Then
+        If UpdateDmStatus(dmid, status.Delete) = False Then
             oDb.transrollback()
             Return False
         End If
         Dim sql As String
-        sql = "update receipt_book_reg set status=" & State.BookStatus.Registered & " where dm_id=" & bookid
+        sql = "update receipt_book_reg set status=" & Rpt_book_status.New_issue & " where dm_id=" & bookid
         If oDb.execqry(sql) < 0 Then
             oDb.transrollback()
             Return False
         End If
-        sql = "update receipt_book_issue_reg set status=" & State.BookIssueStatus.Deleted & " where dm_id=" & dmid
+        sql = "update receipt_book_issue_reg set status=" & status.Delete & " where dm_id=" & dmid
         If oDb.execqry(sql) < 0 Then
             oDb.transrollback()
             Return False
@@ -359,17 +359,17 @@ Public Class class_dm
     End Function
     Public Function DeleteIssuedCouponBook(dmid As Long, bookid As Long) As Boolean
         oDb.transbegin()
-        If UpdateDmStatus(dmid, State.DmStatus.Deleted) = False Then
+        If UpdateDmStatus(dmid, status.Delete) = False Then
             oDb.transrollback()
             Return False
         End If
         Dim sql As String
-        sql = "update coupon_reg set status=" & State.BookStatus.Registered & " where dm_id=" & bookid
+        sql = "update coupon_reg set status=" & Rpt_book_status.New_issue & " where dm_id=" & bookid
         If oDb.execqry(sql) < 0 Then
             oDb.transrollback()
             Return False
         End If
-        sql = "update coupon_book_issue_reg set status=" & State.BookIssueStatus.Deleted & " where dm_id=" & dmid
+        sql = "update coupon_book_issue_reg set status=" & status.Delete & " where dm_id=" & dmid
         If oDb.execqry(sql) < 0 Then
             oDb.transrollback()
             Return False
@@ -379,11 +379,11 @@ Public Class class_dm
     End Function
 
     Public Function GetCouponValues(Optional condition As String = "") As DataTable
-        Dim sql As String = "select distinct coupon_value from coupon_reg cr inner join dm on dm.dm_id=cr.dm_id where dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & " and cmt_id='" & cmt_id & "' " & condition
+        Dim sql As String = "select distinct coupon_value from coupon_reg cr inner join dm on dm.dm_id=cr.dm_id where dm.dm_status=" & CType(status.Originate, Integer) & " and cmt_id='" & cmt_id & "' " & condition
         Return oDb.selectdata(sql)
     End Function
     Public Function GetCoupons(Optional condition As String = "") As DataTable
-        Dim sql As String = "select * from coupon_reg cr inner join dm on dm.dm_id=cr.dm_id where dm.dm_status =" & CType(State.DmStatus.Submitted, Integer) & " and cmt_id='" & cmt_id & "'" & condition
+        Dim sql As String = "select * from coupon_reg cr inner join dm on dm.dm_id=cr.dm_id where dm.dm_status =" & CType(status.Originate, Integer) & " and cmt_id='" & cmt_id & "'" & condition
         Return oDb.selectdata(sql)
     End Function
 
@@ -400,7 +400,7 @@ Public Class class_dm
     End Function
     Public Function GetHundiHolders(Optional condition As String = "") As DataTable
         Dim sql As String
-        sql = "select eh.*,et.* ,t_date as return_date from external_hundika eh inner join dm on dm.dm_id=eh.dm_id inner join (select e.ent_id,e.ent_name,address,  mob from entities e inner join dm on dm.dm_id=e.dm_id where dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & ")et on et.ent_id =eh.ent_id left join  t_master tm on tm.t_id=eh.rpt_t_id where dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & " and dm.cmt_id='" & cmt_id & "'  " & condition & " order by ent_name"
+        sql = "select eh.*,et.* ,t_date as return_date from external_hundika eh inner join dm on dm.dm_id=eh.dm_id inner join (select e.ent_id,e.ent_name,address,  mob from entities e inner join dm on dm.dm_id=e.dm_id where dm.dm_status=" & CType(status.Originate, Integer) & ")et on et.ent_id =eh.ent_id left join  t_master tm on tm.t_id=eh.rpt_t_id where dm.dm_status=" & CType(status.Originate, Integer) & " and dm.cmt_id='" & cmt_id & "'  " & condition & " order by ent_name"
         Return oDb.selectdata(sql)
     End Function
     Public Function GetExternalHundiCountDetails(tid As Long) As DataTable
@@ -410,16 +410,16 @@ Public Class class_dm
     End Function
     Public Function GetCountedHundies(Optional condition As String = "") As DataTable
         Dim sql As String
-        sql = "select eh.*,et.* ,t_date as counted_date,amount from external_hundika eh inner join dm on dm.dm_id=eh.dm_id inner join (select e.ent_id,e.ent_name,address,  mob from entities e inner join dm on dm.dm_id=e.dm_id where dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & ")et on et.ent_id =eh.ent_id inner join  t_master tm on tm.t_id=eh.booked_t_id inner join t_details td on td.t_id=tm.t_id where dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & " and debit=0 and dm.cmt_id='" & cmt_id & "'  " & condition & " order by ent_name"
+        sql = "select eh.*,et.* ,t_date as counted_date,amount from external_hundika eh inner join dm on dm.dm_id=eh.dm_id inner join (select e.ent_id,e.ent_name,address,  mob from entities e inner join dm on dm.dm_id=e.dm_id where dm.dm_status=" & CType(status.Originate, Integer) & ")et on et.ent_id =eh.ent_id inner join  t_master tm on tm.t_id=eh.booked_t_id inner join t_details td on td.t_id=tm.t_id where dm.dm_status=" & CType(status.Originate, Integer) & " and debit=0 and dm.cmt_id='" & cmt_id & "'  " & condition & " order by ent_name"
         Return oDb.selectdata(sql)
     End Function
     Public Function GetWorks(Optional condition As String = "") As DataTable
-        Dim sql As String = "select * from work_reg wr inner join dm on dm.dm_id=wr.dm_id inner join work_type wt on wt.type_id =wr.work_type  left join (select entities.ent_id ,ent_name from entities inner join dm on dm.dm_id=entities.dm_id where dm.dm_status=" & CType(State.DmStatus.Submitted, Integer) & ") e  on e.ent_id =wr.contractor where dm.dm_status =" & CType(State.DmStatus.Submitted, Integer) & " and cmt_id= '" & cmt_id & "' " & condition
+        Dim sql As String = "select * from work_reg wr inner join dm on dm.dm_id=wr.dm_id inner join work_type wt on wt.type_id =wr.work_type  left join (select entities.ent_id ,ent_name from entities inner join dm on dm.dm_id=entities.dm_id where dm.dm_status=" & CType(status.Originate, Integer) & ") e  on e.ent_id =wr.contractor where dm.dm_status =" & CType(status.Originate, Integer) & " and cmt_id= '" & cmt_id & "' " & condition
         Return oDb.selectdata(sql)
     End Function
     Public Function DeleteWorks(dmid As Long) As Boolean
         oDb.transbegin()
-        If UpdateDmStatus(dmid, State.DmStatus.Deleted) = False Then
+        If UpdateDmStatus(dmid, status.Delete) = False Then
             oDb.transrollback()
             Return False
         End If
@@ -444,12 +444,12 @@ Public Class class_dm
         Return True
     End Function
     Public Function GetSubscriptionMaster(Optional condition As String = "") As DataTable
-        Dim sql As String = "select * from subscription_master sm inner join  dm on dm.dm_id=sm.dm_id  inner join coa on coa.acc_code=sm.subscription_code where dm_status=" & CType(State.DmStatus.Submitted, Integer) & "  and cmt_id='" & cmt_id & "'" & condition
+        Dim sql As String = "select * from subscription_master sm inner join  dm on dm.dm_id=sm.dm_id  inner join coa on coa.acc_code=sm.subscription_code where dm_status=" & CType(status.Originate, Integer) & "  and cmt_id='" & cmt_id & "'" & condition
         Return oDb.selectdata(sql)
     End Function
     Public Function GetMemmberSubscription(dt_from As Date, dt_to As Date) As DataTable
         Dim sql As String
-        sql = "select * from t_master t inner join t_details on t_details .t_id=t.t_id inner join subscription s on  s.t_id=t.t_id inner join (select distinct en.ent_id,ent_name from entities en inner join dm on  dm.dm_id=en.dm_id where dm_status=" & CType(State.DmStatus.Submitted, Integer) & ")e on e.ent_id=t_details.sub_code where t_status=" & CType(State.DmStatus.Submitted, Integer) & " and debit=0 and t_date between   '" & Format(dt_from, "yyyy-MM-dd") & "' and '" & Format(dt_to, "yyyy-MM-dd") & "' "
+        sql = "select * from t_master t inner join t_details on t_details .t_id=t.t_id inner join subscription s on  s.t_id=t.t_id inner join (select distinct en.ent_id,ent_name from entities en inner join dm on  dm.dm_id=en.dm_id where dm_status=" & CType(status.Originate, Integer) & ")e on e.ent_id=t_details.sub_code where t_status=" & CType(status.Originate, Integer) & " and debit=0 and t_date between   '" & Format(dt_from, "yyyy-MM-dd") & "' and '" & Format(dt_to, "yyyy-MM-dd") & "' "
         Return oDb.selectdata(sql)
     End Function
 End Class

@@ -949,7 +949,7 @@ Public Class class_trans
             " inner join receipt_no rn on rn.t_id=tm.t_id " & _
             " inner join other_income_details od on od.t_id=tm.t_id " & _
             " inner join  coa on coa.acc_code=a_code left join vw_entities et on et.ent_id=sub_code" & _
-            " where t_type = " & Trans_Fields.RecOtherIncome & "  and t_status=11 and tm.cmt_id='" & cmt_id & "'" & cond & " order by rpt_no "
+            " where t_type = " & ttype.OtherIncome & "  and t_status=11 and tm.cmt_id='" & cmt_id & "'" & cond & " order by rpt_no "
 
         Return oDb.selectdata(qrt)
 
@@ -977,7 +977,7 @@ Public Class class_trans
 
             For i = 0 To grid.Rows.Count - 1
 
-                If vzlib.MatTransSave(t_id, grid.Rows(i).Cells("item_id").Value, Trans_Fields.Purchase, grid.Rows(i).Cells("qty").Value, "620001", grid.Rows(i).Cells("amt").Value) = False Then
+                If vzlib.MatTransSave(t_id, grid.Rows(i).Cells("item_id").Value, ttype.Stock_Purchase, grid.Rows(i).Cells("qty").Value, "620001", grid.Rows(i).Cells("amt").Value) = False Then
                     oDb.transrollback()
                     Return 0
                 End If
@@ -2222,7 +2222,7 @@ Public Class class_trans
         End If
 
 
-        Dim qr As String = "insert into loan (t_id,ent_id,trans_type)values(" & t_id & "," & ent_id & "," & Trans_Fields.LoanToOthers & " )"
+        Dim qr As String = "insert into loan (t_id,ent_id,trans_type)values(" & t_id & "," & ent_id & "," & ttype.Loan & " )"
 
         If oDb.execqry(qr) < 0 Then
             oDb.transrollback()
@@ -2404,7 +2404,7 @@ Public Class class_trans
 
             For i = 0 To grid.Rows.Count - 1
 
-                If vzlib.MatTransSave(t_id, grid.Rows(i).Cells("mat_id").Value, Trans_Fields.ObstockMaterials, grid.Rows(i).Cells("qty").Value _
+                If vzlib.MatTransSave(t_id, grid.Rows(i).Cells("mat_id").Value, ttype.OpenigBalance, grid.Rows(i).Cells("qty").Value _
                                       , "110001", 0) = False Then
 
                     oDb.transrollback()
@@ -2456,7 +2456,7 @@ Public Class class_trans
 
                 If grid.Rows(i).Cells("issue").Value > 0 Then
 
-                    If vzlib.MatTransSave(t_id, CInt(grid.Rows(i).Cells("mat_id").Value), Trans_Fields.stockIssueToHundi, grid.Rows(i).Cells("issue").Value _
+                    If vzlib.MatTransSave(t_id, CInt(grid.Rows(i).Cells("mat_id").Value), ttype.StockIssue, grid.Rows(i).Cells("issue").Value _
                                           , "620000", 0) = False Then
                         oDb.transrollback()
                         Return False

@@ -629,7 +629,7 @@ Partial Public Class donation
         cmb_bank.DataSource = Nothing
         Dim myDic As New Dictionary(Of String, String)()
         Dim oat As New class_entity
-        Dim dr As DataTable = oat.GetLiveEntities(enm_ent.Bank)
+        Dim dr As DataTable = oat.GetLiveEntities(Ent_type.Bank)
         If dr.Rows.Count <> 0 Then
             ' The "Select Bank" entry with key "0" is added only when there is more than one bank.
             ' With a single bank that bank is preselected, so the "0" check in validation passes

@@ -56,10 +56,10 @@ Partial Public Class donation
         End Using
     End Sub
     ''' <summary>
-    ''' Receipt layout for CyviRo. It prints separate fields rather than one sentence, and it shows
+    ''' Receipt layout for GarnolixGalvetec (temple 16). It prints separate fields rather than one sentence, and it shows
     ''' no amount in words.
     ''' </summary>
-    Private Sub DonationPrint_CyviRo(e)
+    Private Sub DonationPrint_GarnolixGalvetec(e)
         Using g As Graphics = e.Graphics
             Dim prnCls = New printClass
             Dim PageHeight As Integer = 80

@@ -30,6 +30,51 @@ Module global1
         Returnd_book = 4
         Cancelled = 5
         Closed = 9
+        ' Book and leaf states written by class_trans: a book re-opened for issue, a book or issue with
+        ' no leaf left, and a cancelled leaf.
+        Available = 2
+        NotAvailable = 9
+        Spoiled = 5
+    End Enum
+    ' t_details.debit: 1 debit, 0 credit.
+    Public Enum drcr
+        cr = 0
+        dr = 1
+    End Enum
+    ' dm_type of coupon books; nothing else pins their values, so they take two unused d_type numbers.
+    Public Enum dm_types
+        Dm_general = 10001
+        Dm_coupon_regn = 10017
+        Dm_coupon_issue = 10018
+    End Enum
+    ' Entity types the code names apart from Ent_type; the ids are free ones of entity_types.
+    Public Enum entities
+        Entity_Customer = 4
+    End Enum
+    Public Enum entity_type
+        dm_holder = 11
+    End Enum
+    ' temple ids (as Enum temple) whose donation receipt fits the paper size donation.PrintReceipt
+    ' gives each name: 6 x 4 in. for 8, 9, 10, 13, 16; 7 x 4 for 4, 12, 14; 8 x 4 for 1, 15, 18, 19, 20;
+    ' 10 x 4 for the general layout of 2, 3, 17; 10 x 3 for 7. 6 and 11 have no name left.
+    Public Enum enm_templeid
+        pridefen = 8
+        ralnotec = 9
+        dradanix = 10
+        drasafen = 13
+        talnonex = 16
+        eltatro = 4
+        elvavik = 12
+        torvatra = 14
+        eltetia = 1
+        lanlatix = 15
+        renvenix = 18
+        quanorel = 19
+        telsator = 20
+        galnelin = 2
+        valmetix = 3
+        talnonix = 17
+        selmelia = 7
     End Enum
     Public Enum Ent_type
         Employees = 1
@@ -558,7 +603,7 @@ Module global1
         str = "select dist_id,dist_name from states where state_name='" & Replace(st, "'", "''") & "'"
         Dim t As DataTable = oDb.selectdata(str)
         combo.DataSource = Nothing
-        Dim dictconf As New Dictionary(Of [Integer], [String])
+        Dim dictconf As New Dictionary(Of Integer, [String])
 
         dictconf.Add(0, "Select")
 
@@ -578,7 +623,7 @@ Module global1
     Public Sub ComboUnits(cmb As ComboBox)
         Dim sql As String = "select * from measuring_unit where is_live=1"
         Dim tun As DataTable = oDb.selectdata(sql)
-        Dim dictconf As New Dictionary(Of [Integer], [String])
+        Dim dictconf As New Dictionary(Of Integer, [String])
         cmb.DataSource = Nothing
         cmb.Items.Clear()
 

@@ -84,7 +84,7 @@ Public Class receipt_register
             MsgBox(msg)
             Return
         End If
-        Dim oBook = New class_dm With {.dm_date = dt_reg.Value, .dm_type = CInt(class_dm.dm_types.receipt_book_register)}
+        Dim oBook = New class_dm With {.dm_date = dt_reg.Value, .dm_type = CInt(d_type.ReceiptBookRegister_setup)}
         ' Val takes the leading number and gives 0 for text without one, so "12a" saves as 12. The
         ' empty-text checks above are the only guard. CInt throws if a value is beyond Int32
         ' range.
@@ -243,8 +243,8 @@ Public Class receipt_register
             ocls.ent_name = txt_name.Text
             ocls.mob = txt_mob.Text
             ocls.address = txt_address.Text
-            ocls.dm_type = class_dm.dm_types.ent_user
-            ocls.entity_type_id = class_user.EntityType.depositer
+            ocls.dm_type = d_type.Entity_Add
+            ocls.entity_type_id = Ent_type.Receipt_book_holders
             ocls.address = txt_address.Text
             ocls.district_id = 0
             ocls.pin = 0
@@ -265,7 +265,7 @@ Public Class receipt_register
         End If
         Dim oIssue = New class_dm
         oIssue.dm_date = dt_issue.Value
-        oIssue.dm_type = class_dm.dm_types.receipt_book_issue
+        oIssue.dm_type = d_type.ReceiptBookIssue
         ' Only ticked rows are issued. A failure stops the loop, but rows saved before it stay
         ' saved, and the grids are not reloaded.
         For i = 0 To grid_books.Rows.Count - 1

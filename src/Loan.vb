@@ -1,0 +1,2 @@
+Public Class Loan
+End Class

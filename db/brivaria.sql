@@ -605,10 +605,12 @@ select e.ent_id, e.ent_name, e.mob, e.address, e.dist_id, e.post, e.pin, e.e_mai
 from entities e inner join dm d on d.dm_id = e.dm_id
 where d.dm_status = 11 and e.status = 1
 GO
--- Every entity ever saved, under the name of its latest version, so ledgers still name past parties.
+-- Every entity ever saved, under the name of its last version (live, status 1, or deleted, 91;
+-- an edit leaves the older versions at 21), so ledgers still name past parties.
 create view vw_ent_names as
 select e.ent_id, e.ent_name
-from entities e inner join (select ent_id, max(dm_id) as dm_id from entities group by ent_id) l on l.dm_id = e.dm_id
+from entities e
+where e.status <> 21
 GO
 -- Live committee allocations with the user's live row and name.
 create view vw_user as
@@ -884,7 +886,12 @@ GO
 -- newcal_new: day of week of each date, exact (2024-01-01 was a Monday; 1 = Sunday).
 insert into newcal_new (e_date, day_id)
 select dateadd(D, n.i, '2024-01-01'), (n.i + 1) % 7 + 1
-from (select a.d + 10 * b.d + 100 * c.d + 1000 * e.d as i from (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) a cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) b cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) c cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) e) n where n.i < 2192
+from (select a.d + 10 * b.d + 100 * c.d + 1000 * e.d as i from
+  (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) a
+  cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) b
+  cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) c
+  cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) e) n
+where n.i < 2192
 GO
 -- new_cal: the moment each star begins. APPROXIMATION, no ephemeris: the moon is taken to move
 -- at its mean sidereal rate, one star every 27.321661 / 27 days = 87429 s, starting from the
@@ -892,10 +899,20 @@ GO
 -- 57801 s before it. The true moment can differ by up to about half a day.
 insert into new_cal (s_id, e_date)
 select (n.i + 9) % 27 + 1, dateadd(SS, n.i * 87429 - 57801, '2024-01-01')
-from (select a.d + 10 * b.d + 100 * c.d + 1000 * e.d as i from (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) a cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) b cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) c cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) e) n where n.i < 2168
+from (select a.d + 10 * b.d + 100 * c.d + 1000 * e.d as i from
+  (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) a
+  cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) b
+  cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) c
+  cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) e) n
+where n.i < 2168
 GO
 -- sun_rise: APPROXIMATION, 06:20 every day (Kerala's sunrise stays within about 25 minutes of it).
 insert into sun_rise (rise)
 select dateadd(SS, n.i * 86400 + 22800, '2024-01-01')
-from (select a.d + 10 * b.d + 100 * c.d + 1000 * e.d as i from (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) a cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) b cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) c cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) e) n where n.i < 2192
+from (select a.d + 10 * b.d + 100 * c.d + 1000 * e.d as i from
+  (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) a
+  cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) b
+  cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) c
+  cross join (select 0 as d union all select 1 union all select 2 union all select 3 union all select 4 union all select 5 union all select 6 union all select 7 union all select 8 union all select 9) e) n
+where n.i < 2192
 GO

@@ -1,0 +1,33 @@
+#!/usr/bin/env bash
+# Builds the program, the SQL Server stand-in and the tests; starts MariaDB, the stand-in, the PDF
+# printer and a display where they are not running; runs the tests under Mono and ends with the
+# line "N passed, N failed".
+set -e
+root=$(cd "$(dirname "$0")/.." && pwd)
+cd "$root"
+dotnet build stubs/SqlServer/SqlServer.vbproj -o stubs/SqlServer/bin -v q -nologo
+dotnet build tests/Brivaria.Tests.vbproj -o build/tests -v q -nologo
+bash scripts/sqlserver.sh
+bash scripts/printer.sh
+if ! locale -a | grep -qi '^en_IN\.utf8$'; then
+  sed -i 's/^# *\(en_IN UTF-8\)/\1/' /etc/locale.gen
+  grep -q '^en_IN UTF-8' /etc/locale.gen || echo 'en_IN UTF-8' >>/etc/locale.gen
+  locale-gen >/dev/null
+fi
+export LANG=en_IN.UTF-8
+if [ -z "$DISPLAY" ]; then
+  export DISPLAY=:${XVFB_DISPLAY:-99}
+  xdpyinfo >/dev/null 2>&1 || { Xvfb "$DISPLAY" -screen 0 1920x1080x24 >/dev/null 2>&1 & sleep 2; }
+fi
+runner=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe
+cd build/tests
+set +e
+mono "$runner" Brivaria.Tests.dll -parallel none -noappdomain -xml results.xml "$@"
+rc=$?
+set -e
+python3 - <<'PY'
+import xml.etree.ElementTree as ET
+a = ET.parse('results.xml').getroot().find('assembly')
+print(f"{a.get('passed')} passed, {int(a.get('failed')) + int(a.get('errors', 0))} failed, {a.get('skipped')} skipped")
+PY
+exit $rc

@@ -14,7 +14,7 @@ Public Class elnemexConnect
     ''' Returns Nothing when Open fails; the error goes only to the console.
     ''' </summary>
     Public Function elnemex_dbconnect() As SqlConnection
-        arathicon = New SqlClient.SqlConnection("server=192.168.100.1\SQLEXPRESS,53923;uid=sa;pwd=YOUR_PASSWORD;Database=temple;")
+        arathicon = New SqlClient.SqlConnection("server=" & My.Settings.arathi_server & ";uid=sa;pwd=YOUR_PASSWORD;Database=temple;")
 
         Try
             arathicon.Open()

@@ -1,0 +1,29 @@
+#!/usr/bin/env bash
+# Starts Brivaria: the databases and the SQL Server stand-in, the PDF printer stand-in, a display,
+# then the program under Mono. Log in as admin / admin.
+set -e
+root=$(cd "$(dirname "$0")/.." && pwd)
+app=$root/build/app
+port=${TDS_PORT:-14330}
+cd "$root"
+if [ ! -f "$app/Brivaria.exe" ] || [ -n "$(find src -newer "$app/Brivaria.exe" -type f -print -quit)" ]; then
+  dotnet build src/Brivaria.vbproj -c Release -o "$app"
+fi
+(exec 3<>"/dev/tcp/127.0.0.1/$port") 2>/dev/null || bash scripts/sqlserver.sh
+bash scripts/printer.sh
+# dbconnect reads the server name from this path; under Mono it is a file of that literal name in
+# the working directory. The Arathi database (elnemexConnect) is the setting arathi_server.
+printf '127.0.0.1,%s' "$port" >"$app/C:\\\\Shivas Infotech\\config.txt"
+sed -i "/name=\"arathi_server\"/,/<\/value>/ s|<value>.*</value>|<value>127.0.0.1,$port</value>|" "$app/Brivaria.exe.config"
+if ! locale -a | grep -qi '^en_IN\.utf8$'; then
+  sed -i 's/^# *\(en_IN UTF-8\)/\1/' /etc/locale.gen
+  grep -q '^en_IN UTF-8' /etc/locale.gen || echo 'en_IN UTF-8' >>/etc/locale.gen
+  locale-gen >/dev/null
+fi
+export LANG=en_IN.UTF-8
+if [ -z "$DISPLAY" ]; then
+  export DISPLAY=:${XVFB_DISPLAY:-99}
+  xdpyinfo >/dev/null 2>&1 || { Xvfb "$DISPLAY" -screen 0 1920x1080x24 >/dev/null 2>&1 & sleep 2; }
+fi
+cd "$app"
+exec mono Brivaria.exe "$@"

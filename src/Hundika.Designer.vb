@@ -89,6 +89,7 @@ Partial Class Hundika
         '
         Me.dthundi.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dthundi.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dthundi.CustomFormat = "dd-MM-yyyy"
         Me.dthundi.Location = New System.Drawing.Point(387, 14)
         Me.dthundi.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.dthundi.Name = "dthundi"
@@ -309,6 +310,7 @@ Partial Class Hundika
         Me.dthundifrom.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dthundifrom.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dthundifrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dthundifrom.CustomFormat = "dd-MM-yyyy"
         Me.dthundifrom.Location = New System.Drawing.Point(14, 10)
         Me.dthundifrom.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.dthundifrom.Name = "dthundifrom"
@@ -320,6 +322,7 @@ Partial Class Hundika
         Me.dthundito.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dthundito.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dthundito.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dthundito.CustomFormat = "dd-MM-yyyy"
         Me.dthundito.Location = New System.Drawing.Point(229, 10)
         Me.dthundito.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.dthundito.Name = "dthundito"

@@ -58,7 +58,8 @@ Public Class Hundika
                             gvdenominations.Rows(i).Cells("cnt").Value = ""
                             gvdenominations.Rows(i).Cells("amount").Value = ""
                         Else
-                            gvdenominations.Rows(i).Cells("amount").Value = Val(gvdenominations.Rows(i).Cells("cnt").Value) * Val(gvdenominations.Rows(i).Cells("value").Value) / 100
+                            ' Set only when it changes: Mono raises CellValueChanged for an equal value too.
+                            If Val(gvdenominations.Rows(i).Cells("amount").Value) <> Val(gvdenominations.Rows(i).Cells("cnt").Value) * Val(gvdenominations.Rows(i).Cells("value").Value) / 100 Then gvdenominations.Rows(i).Cells("amount").Value = Val(gvdenominations.Rows(i).Cells("cnt").Value) * Val(gvdenominations.Rows(i).Cells("value").Value) / 100
                             totamt = totamt + (Val(gvdenominations.Rows(i).Cells("cnt").Value) * Val(gvdenominations.Rows(i).Cells("value").Value) / 100)
 
                         End If
@@ -234,6 +235,7 @@ Public Class Hundika
         Dim dthundi As DataTable = objvazhipadu.GetHundikas()
         objgen.fillcombobx(cmbhundi, dthundi, "hundi_name", "id", 0)
         tbtid.Text = ""
+        tboldrpt.Text = ""
         tbtot.Text = ""
     End Sub
 

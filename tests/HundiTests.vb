@@ -1,0 +1,95 @@
+''' <summary>
+''' The temple hundi count (Hundika) and the home hundi boxes: issue (Hundika_allot), receipt
+''' (External_hundi_receipt) and count (External_hundi_count).
+''' </summary>
+<Collection("Brivaria")>
+Public Class HundiTests
+    Public Sub New()
+        TestSession.Begin()
+        Assert.True(New Login().LogIn("admin", "admin"))
+    End Sub
+
+    Private Shared Sub Count(grid As DataGridView, id As Integer, cnt As Object)
+        For Each r As DataGridViewRow In grid.Rows
+            If r.Cells("id").Value IsNot Nothing AndAlso r.Cells("id").Value = id Then r.Cells("cnt").Value = cnt
+        Next
+    End Sub
+
+    ''' <summary>A user's click on a grid row, raised as the grid raises it.</summary>
+    Friend Shared Sub ClickRow(grid As DataGridView, row As Integer, Optional col As Integer = 0)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        grid.GetType.GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
+        grid.GetType.GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
+    End Sub
+
+    Private Shared Function Rpt(tid As Long) As Integer
+        Return oDb.selectdata("select rpt_no from receipt_no where t_id=" & tid)(0)(0)
+    End Function
+
+    Private Shared Function LastHundiTid() As Long
+        Return oDb.selectdata("select max(t_id) from hundika_collection")(0)(0)
+    End Function
+
+    <Fact>
+    Public Sub CountsEditsAndDeletesATempleHundiCollection()
+        Dim f = Brivaria.My.MyProject.Forms.Hundika
+        f.Show()
+        f.btnclear.PerformClick()
+        f.cmbhundi.SelectedValue = 2L
+        Count(f.gvdenominations, 9, "3")
+        Count(f.gvdenominations, 7, "5")
+        Assert.Equal("2000", f.tbtot.Text)
+        f.btnSave.PerformClick()
+        Dim tid As Long = LastHundiTid()
+        Dim t = oDb.selectdata("select t_date,t_type,t_status from t_master where t_id=" & tid)
+        Assert.Equal(Today, CDate(t(0)("t_date")))
+        Assert.Equal(3, CInt(t(0)("t_type")))
+        Assert.Equal("2000.00|101001|1,2000.00|513001|0", String.Join(",", oDb.selectdata("select amount,a_code,debit from t_details where t_id=" & tid & " order by debit desc").AsEnumerable.Select(Function(r) r(0) & "|" & r(1) & "|" & r(2))))
+        Assert.Equal(2, oDb.selectdata("select * from hundika_collection where hundi_id=2 and t_id=" & tid).Rows.Count)
+
+        ' SHOW lists it; a click loads it, SAVE then refuses and EDIT writes a new version under the same receipt
+        f.btnshow.PerformClick()
+        Dim row = f.gvhundi.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("tid").Value = tid).Index
+        ClickRow(f.gvhundi, row)
+        Assert.Equal(tid.ToString, f.tbtid.Text)
+        Assert.Equal("2000", f.tbtot.Text)
+        f.btnSave.PerformClick()
+        Assert.Equal("Press CLEAR and try again", TestSession.Shown.Last)
+        Count(f.gvdenominations, 4, "10")
+        f.btnedit.PerformClick()
+        Dim newtid As Long = LastHundiTid()
+        Assert.Equal(21, CInt(oDb.selectdata("select t_status from t_master where t_id=" & tid)(0)(0)))
+        Assert.Equal(2100D, CDec(oDb.selectdata("select amount from t_details where debit=1 and t_id=" & newtid)(0)(0)))
+        Assert.Equal(Rpt(tid), Rpt(newtid))
+
+        ' A collection loaded and cleared lends its receipt number to no new one
+        f.btnshow.PerformClick()
+        ClickRow(f.gvhundi, f.gvhundi.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("tid").Value = newtid).Index)
+        f.btnclear.PerformClick()
+        f.cmbhundi.SelectedValue = 1L
+        Count(f.gvdenominations, 1, "7")
+        f.btnSave.PerformClick()
+        Assert.NotEqual(Rpt(newtid), Rpt(LastHundiTid()))
+
+        ' DELETE moves the loaded collection to status 91 and out of the list
+        f.btnshow.PerformClick()
+        ClickRow(f.gvhundi, f.gvhundi.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("tid").Value = newtid).Index)
+        f.btndelete.PerformClick()
+        Assert.Equal(91, CInt(oDb.selectdata("select t_status from t_master where t_id=" & newtid)(0)(0)))
+        Assert.False(f.gvhundi.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells("tid").Value = newtid))
+    End Sub
+
+    <Fact>
+    Public Sub TempleHundiRefusesAMissingBoxOrAnEmptyEdit()
+        Dim f = Brivaria.My.MyProject.Forms.Hundika
+        f.Show()
+        f.btnclear.PerformClick()
+        Dim before As Long = LastHundiTid()
+        Count(f.gvdenominations, 9, "1")
+        f.btnSave.PerformClick()
+        Assert.Contains("Select Hundika", TestSession.Shown.Last)
+        f.btnedit.PerformClick()
+        Assert.Equal("Nothing to Edit...", TestSession.Shown.Last)
+        Assert.Equal(before, LastHundiTid())
+    End Sub
+End Class

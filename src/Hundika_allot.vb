@@ -68,6 +68,7 @@ Public Class Hundika_allot
 
         Dim ocl As New class_dm
         ocl.dm_id = -1
+        ocl.dm_type = d_type.Hundi_allot
 
         ocl.dm_date = dt_allot.Value
         Dim slid As Long = ocl.SaveExternalHundiAllot(holder_id, dt_allot.Value)
@@ -380,6 +381,7 @@ Public Class Hundika_allot
         With ocl
             .dm_id = Val(txt_dmid.Text)
             .old_dm_id = Val(txt_dmid.Text)
+            .dm_type = d_type.Hundi_allot
             .dm_date = dt_allot.Value
 
             slid = .EditExternalHundiAllot(holder_id)

@@ -92,4 +92,63 @@ Public Class HundiTests
         Assert.Equal("Nothing to Edit...", TestSession.Shown.Last)
         Assert.Equal(before, LastHundiTid())
     End Sub
+
+    Friend Shared Function Phone() As String
+        Return "9" & (Now.Ticks Mod 1000000000).ToString("000000000")
+    End Function
+
+    ''' <summary>Issues the next home hundi box of this year through Hundika_allot's SAVE; returns its external_hundika row.</summary>
+    Friend Shared Function IssueBox(name As String, mob As String) As DataRow
+        Dim f = Brivaria.My.MyProject.Forms.Hundika_allot
+        f.Show()
+        f.Button2.PerformClick()
+        f.txt_phone.Text = mob
+        f.cmb_name.Text = name
+        f.txt_address.Text = "Temple road"
+        f.btn_save.PerformClick()
+        Return oDb.selectdata("select h.*,dm.dm_type from external_hundika h inner join dm on dm.dm_id=h.dm_id inner join entities e on e.ent_id=h.ent_id where dm_status=11 and ent_name='" & name & "'")(0)
+    End Function
+
+    <Fact>
+    Public Sub IssuesAHomeHundiBoxAndReassignsIt()
+        Dim name As String = "Holder" & Now.Ticks
+        Dim f = Brivaria.My.MyProject.Forms.Hundika_allot
+        f.Show()
+        f.Button2.PerformClick()
+        Dim code As String = f.txt_code.Text
+        Dim box = IssueBox(name, Phone())
+        Assert.Equal(code, box("hundi_code"))
+        Assert.Equal(Today.Year & "-" & box("hundi_num"), box("hundi_code"))
+        Assert.Equal(10011, CInt(box("dm_type")))
+        Assert.Equal(11, CInt(oDb.selectdata("select ent_type from entity_ent_type where ent_id=" & box("ent_id"))(0)(0)))
+        Assert.NotEqual(code, f.txt_code.Text)
+
+        ' EDIT re-assigns the loaded box: same number, new holder, old issue moved to 21
+        ClickRow(f.grid_hundi_allot, f.grid_hundi_allot.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("dm_id").Value = box("dm_id")).Index)
+        f.btn_save.PerformClick()
+        Assert.Equal("Please press clear button and re- enter", TestSession.Shown.Last)
+        f.Button1.PerformClick()
+        Assert.Equal("No change in holder...", TestSession.Shown.Last)
+        Dim other As String = name & "b"
+        f.cmb_name.Text = other
+        f.txt_phone.Text = Phone()
+        f.Button1.PerformClick()
+        Assert.Equal(21, CInt(oDb.selectdata("select dm_status from dm where dm_id=" & box("dm_id"))(0)(0)))
+        Dim moved = oDb.selectdata("select h.* from external_hundika h inner join dm on dm.dm_id=h.dm_id inner join entities e on e.ent_id=h.ent_id where dm_status=11 and ent_name='" & other & "'")(0)
+        Assert.Equal(box("hundi_code"), moved("hundi_code"))
+    End Sub
+
+    <Fact>
+    Public Sub HundiIssueRefusesAMissingNameOrABadPhone()
+        Dim f = Brivaria.My.MyProject.Forms.Hundika_allot
+        f.Show()
+        f.Button2.PerformClick()
+        Dim code As String = f.txt_code.Text
+        f.txt_phone.Text = "12345"
+        f.btn_save.PerformClick()
+        Assert.Equal("Please enter Name" & vbCrLf & "Please enter a valid phone number", TestSession.Shown.Last)
+        f.Button1.PerformClick()
+        Assert.Equal("Select a issued hundika number to edit", TestSession.Shown.Last)
+        Assert.Equal(code, f.txt_code.Text)
+    End Sub
 End Class

@@ -424,6 +424,7 @@ Public Class Asset_purchase
             grid_details.Rows(j).Cells("sub_acc").Value = p_table(i)("asset_code")
             grid_details.Rows(j).Cells("asset_type").Value = p_table(i)("acc_name")
             grid_details.Rows(j).Cells("asset_name").Value = p_table(i)("item")
+            grid_details.Rows(j).Cells("item").Value = p_table(i)("item")
             grid_details.Rows(j).Cells("unit").Value = p_table(i)("unit")
             grid_details.Rows(j).Cells("qty").Value = p_table(i)("qty")
             grid_details.Rows(j).Cells("amount").Value = p_table(i)("value")

@@ -309,13 +309,13 @@ Public Class Stock_items
         Dim n As Integer = 0
         Dim m As Integer = 0
         Dim Row As New DataGridViewRow
-        For Each Row In grid_mat_from.Rows
+        For Each Row In grid_mat_from.Rows.Cast(Of DataGridViewRow).ToList
             If Row.Selected Then
                 m = grid_mat_to.Rows.Add()
-                grid_mat_to.Rows(m).Cells("m_name").Value = grid_mat_from.Rows(n).Cells("mat_name").Value
-                grid_mat_to.Rows(m).Cells("unit").Value = grid_mat_from.Rows(n).Cells("mat_unit").Value
-                grid_mat_to.Rows(m).Cells("m_id").Value = grid_mat_from.Rows(n).Cells("mat_id").Value
-                grid_mat_from.Rows.RemoveAt(n)
+                grid_mat_to.Rows(m).Cells("m_name").Value = Row.Cells("mat_name").Value
+                grid_mat_to.Rows(m).Cells("unit").Value = Row.Cells("mat_unit").Value
+                grid_mat_to.Rows(m).Cells("m_id").Value = Row.Cells("mat_id").Value
+                grid_mat_from.Rows.Remove(Row)
             End If
             n += 1
         Next
@@ -329,13 +329,13 @@ Public Class Stock_items
         Dim n As Integer = 0
         Dim m As Integer = 0
         Dim Row As New DataGridViewRow
-        For Each Row In grid_mat_to.Rows
+        For Each Row In grid_mat_to.Rows.Cast(Of DataGridViewRow).ToList
             If Row.Selected Then
                 m = grid_mat_from.Rows.Add()
-                grid_mat_from.Rows(m).Cells("mat_name").Value = grid_mat_to.Rows(n).Cells("m_name").Value
-                grid_mat_from.Rows(m).Cells("mat_unit").Value = grid_mat_to.Rows(n).Cells("unit").Value
-                grid_mat_from.Rows(m).Cells("mat_id").Value = grid_mat_to.Rows(n).Cells("m_id").Value
-                grid_mat_to.Rows.RemoveAt(n)
+                grid_mat_from.Rows(m).Cells("mat_name").Value = Row.Cells("m_name").Value
+                grid_mat_from.Rows(m).Cells("mat_unit").Value = Row.Cells("unit").Value
+                grid_mat_from.Rows(m).Cells("mat_id").Value = Row.Cells("m_id").Value
+                grid_mat_to.Rows.Remove(Row)
             End If
             n += 1
         Next

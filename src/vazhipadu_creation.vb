@@ -157,7 +157,7 @@ Public Class vazhipadu_creation
                     If mtrDetails.Rows(j)("prasadam_counter") = 0 Then
                         grid_devatha.Rows(rowIndex).Cells("prasadam").Value = ""
                     Else
-                        grid_devatha.Rows(rowIndex).Cells("prasadam").Value = mtrDetails.Rows(j)("prasadam_counter")
+                        grid_devatha.Rows(rowIndex).Cells("prasadam").Value = mtrDetails.Rows(j)("prasadam_counter").ToString
                     End If
                 End If
             Next

@@ -360,7 +360,8 @@ Partial Public Class VazhipaduRpt
                 ' recomputed from quantity and rate, so a quantity edit after pricing shows up
                 ' here.
                 If vashipadu_grid.Rows(i).Cells("amount").Value > 0 Then
-                    vashipadu_grid.Rows(i).Cells("amount").Value = vashipadu_grid.Rows(i).Cells("qty").Value * vashipadu_grid.Rows(i).Cells("rate").Value
+                    ' Set only when it changes: Mono raises CellValueChanged for an equal value too.
+                    If vashipadu_grid.Rows(i).Cells("amount").Value <> vashipadu_grid.Rows(i).Cells("qty").Value * vashipadu_grid.Rows(i).Cells("rate").Value Then vashipadu_grid.Rows(i).Cells("amount").Value = vashipadu_grid.Rows(i).Cells("qty").Value * vashipadu_grid.Rows(i).Cells("rate").Value
 
                     total = total + (vashipadu_grid.Rows(i).Cells("qty").Value * vashipadu_grid.Rows(i).Cells("rate").Value)
 

@@ -272,6 +272,7 @@ Public Class Ob_setup_Subaccounts
         ' returns True.
         If obj_trans.SaveOB(t_id, a_code, sub_code, amt, confType) = True Then
             Dim rowIndex As Integer = grid_sub_acc.Rows.Add
+            grid_sub_acc.Rows(rowIndex).Cells("tid").Value = obj_trans.t_id
             If Val(txt_amt.Text) > 0 Then
                 grid_sub_acc.Rows(rowIndex).Cells("sub_debit").Value = txt_amt.Text
             ElseIf Val(txt_amt.Text) < 0 Then

@@ -171,17 +171,16 @@ Public Class MasterTests
         Assert.Contains("Deleted", TestSession.Shown)
         Assert.Equal(0, oDb.selectdata("select * from coa where acc_code='" & next_code & "'").Rows.Count)
 
-        ' An account with transactions (cash, after an opening balance) stays.
-        Dim cls As New class_trans With {.t_type = 1000, .t_date = Now}
-        Assert.True(cls.SaveOB(-1, 101001, 0, 10, 1))
-        f.rad_asset.Checked = True
-        Pick(f.grid_mainHeads, "main_code", 101)
+        ' An account with transactions stays.
+        Dim cls As New class_trans With {.t_type = 1000, .t_date = Scalar("select acc_start_month from system_dat")}
+        Assert.True(cls.SaveOB(-1, 521002, 0, 10, 0))
+        Pick(f.grid_mainHeads, "main_code", 521)
         Raise(f, "grid_mainHeads_CellContentClick")
-        Pick(f.grid_acc, "acc_code", 101001)
+        Pick(f.grid_acc, "acc_code", 521002)
         Raise(f, "grid_acc_CellContentClick")
         f.btn_del.PerformClick()
         Assert.Contains("Account code already used. Cannot delete", TestSession.Shown)
-        Assert.Equal(1, oDb.selectdata("select * from coa where acc_code='101001'").Rows.Count)
+        Assert.Equal(1, oDb.selectdata("select * from coa where acc_code='521002'").Rows.Count)
     End Sub
 
     <Fact>
@@ -204,11 +203,21 @@ Public Class MasterTests
         s.txt_int.Text = "7.5"
         s.txt_amt.Text = "25000"
         s.Button2.PerformClick()
-        Assert.Equal(1, s.grid_sub_acc.Rows.Count - s.grid_sub_acc.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("sub_name").Value) <> "Bank " & tag))
+        Assert.Contains(s.grid_sub_acc.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("sub_name").Value) = "Bank " & tag AndAlso CStr(r.Cells("sub_debit").Value) = "25000")
         Dim t_id = Scalar("select t_id from bank_fd where ac_no='FD" & tag & "'")
         Assert.Equal(25000D, CDec(Scalar("select amount from t_details where debit=1 and a_code=102002 and sub_code=" & bank_id & " and t_id=" & t_id)))
         Assert.Equal(25000D, CDec(Scalar("select amount from t_details where debit=0 and a_code=499001 and t_id=" & t_id)))
         Assert.Equal(1000, CInt(Scalar("select t_type from t_master where t_id=" & t_id)))
+
+        ' X on a line just added takes its balance out again.
+        s.txt_bankac.Text = "FDX" & tag
+        s.txt_amt.Text = "-500"
+        s.Button2.PerformClick()
+        Dim x_tid = Scalar("select t_id from bank_fd where ac_no='FDX" & tag & "'")
+        s.grid_sub_acc.CurrentCell = s.grid_sub_acc.Rows(s.grid_sub_acc.Rows.Count - 1).Cells("btn_rm")
+        Raise(s, "DataGridView1_CellContentClick")
+        Assert.Equal(0, oDb.selectdata("select * from t_details where t_id=" & x_tid).Rows.Count)
+        Assert.Equal(0, oDb.selectdata("select * from bank_fd where ac_no='FDX" & tag & "'").Rows.Count)
 
         s.Button1.PerformClick()
         Dim back = Brivaria.My.MyProject.Forms.Ob_setup

@@ -1,0 +1,179 @@
+Imports System.Drawing.Printing
+
+''' <summary>
+''' Donations: money (series -B) and goods (series -D) on the donation screen, and fixed assets
+''' on DonationAssets.
+''' </summary>
+<Collection("Brivaria")>
+Public Class DonationTests
+    Public Sub New()
+        TestSession.Begin()
+        Assert.True(New Login().LogIn("admin", "admin"))
+    End Sub
+
+    Private Shared Function Rpt(tid As Long) As Integer
+        Return oDb.selectdata("select rpt_no from receipt_no where t_id=" & tid)(0)(0)
+    End Function
+
+    Private Shared Function LastDonationTid() As Long
+        Return oDb.selectdata("select max(t_id) from donations")(0)(0)
+    End Function
+
+    Private Shared Function Status(tid As Long) As Integer
+        Return oDb.selectdata("select t_status from t_master where t_id=" & tid)(0)(0)
+    End Function
+
+    Private Shared Function MoneyForm(name As String, amount As String) As donation
+        Dim f = Brivaria.My.MyProject.Forms.donation
+        f.Show()
+        f.b.PerformClick()
+        f.rbcash.Checked = True
+        Call New class_general().FillDonationTypes(f.cbdonation)
+        f.cbdonation.SelectedValue = "512002"
+        f.tbname.Text = name
+        f.tbamt.Text = amount
+        f.tbdescription.Text = "Annadanam on Thiruvonam"
+        Return f
+    End Function
+
+    ''' <summary>The page the donation screen prints for a saved receipt, drawn in memory.</summary>
+    Private Shared Function PrintedPage(f As donation, tid As Long) As Bitmap
+        Dim pc As New PreviewPrintController
+        f.PrintDocument1.PrintController = pc
+        Try
+            f.tbtid.Text = tid
+            f.btnduplicate.PerformClick()
+        Finally
+            f.PrintDocument1.PrintController = New StandardPrintController
+        End Try
+        Return pc.GetPreviewPageInfo()(0).Image
+    End Function
+
+    Private Shared Function Ink(page As Bitmap, r As Rectangle) As Integer
+        Dim n As Integer = 0
+        For x = r.Left To Math.Min(r.Right, page.Width) - 1
+            For y = r.Top To Math.Min(r.Bottom, page.Height) - 1
+                If page.GetPixel(x, y).GetBrightness < 0.5 Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
+    <Fact>
+    Public Sub SavesAMoneyDonationAndPrintsItsReceipt()
+        Dim name As String = "Donor " & Now.Ticks
+        Dim f = MoneyForm("", "2500")
+        f.btnsub.PerformClick()
+        Assert.Contains("Enter Name", TestSession.Shown.Last)
+        f.tbname.Text = name
+        Dim last = New class_vazhipadu().GetLastUserReceipt(" and r_type='C1-B'")
+        f.btnsub.PerformClick()
+        Dim tid = LastDonationTid()
+        Assert.Equal(name, oDb.selectdata("select ent_name from donations where t_id=" & tid)(0)(0))
+        Assert.Equal("2500.00|101001|1,2500.00|512002|0", String.Join(",", oDb.selectdata("select amount,a_code,debit from t_details where t_id=" & tid & " order by debit desc").AsEnumerable.Select(Function(r) r(0) & "|" & r(1) & "|" & r(2))))
+        Dim r0 = oDb.selectdata("select r_type,rpt_no,pay_mode,t_type from receipt_no r join t_master t on t.t_id=r.t_id where r.t_id=" & tid)(0)
+        Assert.Equal("C1-B|" & (last + 1) & "|1|2", r0(0) & "|" & r0(1) & "|" & r0(2) & "|" & r0(3))
+        Assert.Equal("", f.tbname.Text)
+
+        ' The seeded temple prints the general layout on PrintDocument1, a page filled below its frame
+        Dim page = PrintedPage(f, tid)
+        Assert.Equal(New Size(1000, 400), page.Size)
+        Assert.True(Ink(page, New Rectangle(40, 195, 700, 150)) > 1000)
+    End Sub
+
+    <Fact>
+    Public Sub SelectsEditsAndDeletesAReceipt()
+        Dim f = MoneyForm("Select " & Now.Ticks, "700")
+        f.btnsub.PerformClick()
+        Dim tid = LastDonationTid()
+
+        f.tbrpt.Text = Rpt(tid)
+        f.cmbdontype.Text = "C1-B"
+        f.Button1.PerformClick()
+        Assert.Equal(tid.ToString, f.tbtid.Text)
+        Assert.Equal("700.00", f.tbamt.Text)
+        Assert.Equal("512002", f.cbdonation.SelectedValue)
+
+        ' Save refuses a loaded receipt; Edit writes a new version under the same number
+        f.btnsub.PerformClick()
+        Assert.Contains("Please Press Clear Button And Proceed", TestSession.Shown.Last)
+        f.tbamt.Text = "750"
+        f.btnedit.PerformClick()
+        Dim newtid = LastDonationTid()
+        Assert.Equal(21, Status(tid))
+        Assert.Equal(Rpt(tid), Rpt(newtid))
+        Assert.Equal(750D, CDec(oDb.selectdata("select amount from t_details where debit=0 and t_id=" & newtid)(0)(0)))
+        Assert.Equal(1, oDb.selectdata("select * from trans_edit_ref where old_tid=" & tid & " and new_tid=" & newtid).Rows.Count)
+
+        ' Delete goes through the delete form, which wants a reason
+        f.tbrpt.Text = Rpt(newtid)
+        f.Button1.PerformClick()
+        f.lbdelete.PerformClick()
+        Dim d = Brivaria.My.MyProject.Forms.delete
+        Assert.Equal(newtid.ToString, d.txt_tid.Text)
+        d.txt_reason.Text = ""
+        d.Button1.PerformClick()
+        Assert.Equal(11, Status(newtid))
+        d.txt_reason.Text = "Entered twice"
+        d.Button1.PerformClick()
+        Assert.Equal(91, Status(newtid))
+        Assert.Equal("Entered twice", oDb.selectdata("select reason from altered_rpts where t_id=" & newtid)(0)(0))
+        f.tbrpt.Text = Rpt(newtid)
+        f.Button1.PerformClick()
+        Assert.Equal("Not a valid Receipt", TestSession.Shown.Last)
+    End Sub
+
+    <Fact>
+    Public Sub GoodsDonationPutsTheMaterialsInStock()
+        Dim ids As New List(Of Integer)
+        For Each item In {"Rice", "Ghee"}
+            Dim id As Integer = oDb.selectdata("select coalesce(max(item_id),0)+1 from offering_materials")(0)(0)
+            oDb.execqry("insert into offering_materials (dm_id,item_id,item_name,min_qty,max_qty,reo_qty,unit) values (0," & id & ",N'" & item & " " & Now.Ticks & "',1,10,2,'" & If(item = "Rice", "Kg", "Ltr") & "')")
+            ids.Add(id)
+        Next
+        Dim f = MoneyForm("Goods " & Now.Ticks, "")
+        f.rbgoods.Checked = True
+        Dim grid = f.grid_don
+        For Each id In ids
+            Dim row = grid.Rows(grid.Rows.Add())
+            grid.CurrentCell = row.Cells("item_name")
+            row.Cells("item_name").Value = id.ToString
+        Next
+        Assert.Equal("Kg", grid.Rows(0).Cells("unit").Value)
+        f.btnsub.PerformClick()
+        Assert.Contains("Quantiry not entered", TestSession.Shown.Last)
+        grid.Rows(0).Cells("qty").Value = "25"
+        grid.Rows(1).Cells("qty").Value = "3.5"
+        f.btnsub.PerformClick()
+        Dim tid = LastDonationTid()
+        Assert.Equal(ids(0) & "|2|25.000|512002," & ids(1) & "|2|3.500|512002", String.Join(",", oDb.selectdata("select item_id,t_type,qty,acc_code from stock_trans where t_id=" & tid & " order by item_id").AsEnumerable.Select(Function(r) r(0) & "|" & r(1) & "|" & r(2) & "|" & r(3))))
+        Assert.Equal("C1-D|11", String.Join("|", oDb.selectdata("select r_type,pay_mode from receipt_no where t_id=" & tid)(0).ItemArray))
+        Assert.Equal(0, oDb.selectdata("select * from t_details where t_id=" & tid).Rows.Count)
+    End Sub
+
+    ''' <summary>enm_templeid gives each temple its paper; each temple's own layout fills it.</summary>
+    <Fact>
+    Public Sub EachTemplePrintsItsOwnDonationLayout()
+        Dim f = MoneyForm("Layout " & Now.Ticks, "1501")
+        f.btnsub.PerformClick()
+        Dim tid = LastDonationTid()
+        Dim keep = temple_id
+        Try
+            For Each t As Integer In [Enum].GetValues(GetType(enm_templeid))
+                temple_id = t
+                If t = enm_templeid.ralnotec Then
+                    ' the one temple that previews first
+                    Dim n = TestSession.Shown.Count
+                    f.tbtid.Text = tid
+                    f.btnduplicate.PerformClick()
+                    Assert.Equal(n + 1, TestSession.Shown.Count)
+                    Continue For
+                End If
+                Dim page = PrintedPage(f, tid)
+                Assert.True(Ink(page, New Rectangle(0, 0, page.Width, page.Height)) > 1500, "temple " & t)
+            Next
+        Finally
+            temple_id = keep
+        End Try
+    End Sub
+End Class

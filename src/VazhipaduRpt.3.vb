@@ -411,6 +411,8 @@ Partial Public Class VazhipaduRpt
             total += vashipadu_grid.Rows(i).Cells("amount").Value
         Next
 
+        global1.msg = ValidateEntries()
+
         If chk_pack.Checked = True Then
 
             If txt_bkd_phone.Text = "" Then
@@ -434,8 +436,6 @@ Partial Public Class VazhipaduRpt
 
 
         End If
-
-        global1.msg = ValidateEntries()
 
         If global1.msg <> "" Then
 

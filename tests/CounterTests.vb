@@ -16,7 +16,9 @@ Public Class CounterTests
     End Sub
 
     Private Shared Function F() As VazhipaduRpt
-        Return Brivaria.My.MyProject.Forms.VazhipaduRpt
+        Dim v = Brivaria.My.MyProject.Forms.VazhipaduRpt
+        v.Show()
+        Return v
     End Function
 
     ''' <summary>Runs a private handler or sub of the form, as its control's event would.</summary>
@@ -81,6 +83,7 @@ Public Class CounterTests
         Dim v = F()
         v.Show()
         Run(v, "Clear")
+        v.cmb_offer_type.SelectedValue = 1L
         AddLine("Ravi", 1, 1, c1, 2)
         AddLine("Sita", 5, 2, c2, 1)
         Assert.Equal("190", v.txt_tot.Text)
@@ -91,5 +94,114 @@ Public Class CounterTests
         Assert.Equal(0, v.vashipadu_grid.Rows.Count)
         Dim pages = PrintedPages(rs(0)("t_id"))
         Assert.True(Inked(pages(0)))
+    End Sub
+
+    ''' <summary>Books one line for name on the counter as it is; returns the receipt's t_id.</summary>
+    Private Shared Function Book(name As String, code As Integer) As Long
+        Dim v = F()
+        v.Show()
+        Run(v, "Clear")
+        v.cmb_offer_type.SelectedValue = 1L
+        AddLine(name, 3, 1, code, 1)
+        v.Button1.PerformClick()
+        Return New class_vazhipadu().GetBookedOfferings(" and devotee=N'" & name & "'")(0)("t_id")
+    End Function
+
+    <Fact> Public Sub DateFormListsDaysWeeksAndTheStarsDates()
+        Dim c = NewOffering(30)
+        Dim v = F()
+        v.Show()
+        Run(v, "Clear")
+        v.cmb_offer_type.SelectedValue = 1L
+        v.txt_date.Text = "01-01-2026"
+        For Each t In {4, 2, 3}
+            Run(v, "Clear")
+        v.cmb_offer_type.SelectedValue = 1L
+            v.txt_date.Text = "01-01-2026"
+            v.cmb_offer_type.SelectedValue = CLng(t)
+            AddLine("Devi", 4, 1, c, 1)
+            Dim d = Brivaria.My.MyProject.Forms.Date_form
+            For i = 1 To 3
+                d.grid_dt.Rows(i).Cells("dt_mark").Value = True
+            Next
+            Dim dates = (From i In Enumerable.Range(1, 3) Select CStr(d.grid_dt.Rows(i).Cells("dt").Value)).ToList
+            d.Button3.PerformClick()
+            Assert.Equal(dates, (From r As DataGridViewRow In v.vashipadu_grid.Rows Select CStr(r.Cells("dt").Value)).ToList)
+            If t = 4 Then Assert.Equal({"01-01-2026", "02-01-2026", "03-01-2026"}, dates)
+            If t = 2 Then Assert.Equal({"01-01-2026", "08-01-2026", "15-01-2026"}, dates)
+            If t = 3 Then Assert.Equal(4, oDb.selectdata("select s_id from new_cal where convert(varchar(10),e_date,105)='" & dates(1) & "'")(0)(0))
+            Assert.Equal("90", v.txt_tot.Text)
+        Next
+        Run(v, "Clear")
+        v.cmb_offer_type.SelectedValue = 1L
+    End Sub
+
+    <Fact> Public Sub BooksAJointOffering()
+        Dim c = NewOffering(100)
+        Dim v = F()
+        v.Show()
+        Run(v, "Clear")
+        v.cmb_offer_type.SelectedValue = 1L
+        v.chkjoint.Checked = True
+        For Each n In {"Anu", "Binu", "Cini"}
+            v.txt_name.Text = n
+            v.txtstar.Text = "2"
+            Run(v, "txtstar_Leave", v, EventArgs.Empty)
+        Next
+        v.txt_devatha.Text = "1"
+        Run(v, "txt_devatha_Leave", v, EventArgs.Empty)
+        v.txt_vazhipadu.Text = c
+        Run(v, "txt_vazhipadu_Leave", v, EventArgs.Empty)
+        Run(v, "txt_date_KeyPress", v.txt_date, New KeyPressEventArgs(ChrW(13)))
+        Assert.Equal("100", v.txt_tot.Text)
+        v.Button1.PerformClick()
+        Dim rs = New class_vazhipadu().GetBookedOfferings(" and devotee in ('Anu','Binu','Cini') and offering_code=" & c & " order by sl")
+        Assert.Equal({"Anu", "Binu", "Cini"}, (From r In rs.AsEnumerable Select CStr(r("devotee"))).ToArray)
+        Assert.Equal({1D, 0D, 0D}, (From r In rs.AsEnumerable Select CDec(r("qty"))).ToArray)
+        Assert.Equal(100D, CDec(rs(0)("amount")))
+    End Sub
+
+    <Fact> Public Sub BooksAPackage()
+        Dim c1 = NewOffering(200), c2 = NewOffering(300)
+        Dim pc = Brivaria.My.MyProject.Forms.package_creation
+        pc.Show()
+        Dim pack = "Pack" & Now.Ticks
+        pc.txt_pack.Text = pack
+        pc.txt_rate.Text = "400"
+        For Each r As DataGridViewRow In pc.grid_offerings.Rows
+            If r.Cells("devatha_id").Value = 1 AndAlso (r.Cells("off_code").Value = c1 OrElse r.Cells("off_code").Value = c2) Then r.Cells("select_box").Value = True
+        Next
+        pc.btn_add.PerformClick()
+        pc.Close()
+        Dim v = F()
+        v.Show()
+        Run(v, "Clear")
+        v.cmb_offer_type.SelectedValue = 1L
+        v.chk_pack.Checked = True
+        v.txt_name.Text = "Gopan"
+        v.txtstar.Text = "6"
+        Run(v, "txtstar_Leave", v, EventArgs.Empty)
+        Run(v, "txt_vazhipadu_KeyPress", v.txt_vazhipadu, New KeyPressEventArgs("a"c))
+        Dim ps = Brivaria.My.MyProject.Forms.pack_select
+        Dim row = (From r As DataGridViewRow In ps.grid_pack.Rows Where CStr(r.Cells("pack_name").Value) = pack).First
+        ps.grid_pack.CurrentCell = row.Cells("pack_name")
+        Run(ps, "grid_pack_CellClick", ps.grid_pack, New DataGridViewCellEventArgs(0, row.Index))
+        Assert.Equal(2, v.vashipadu_grid.Rows.Count)
+        Run(v, "txt_date_KeyPress", v.txt_date, New KeyPressEventArgs(ChrW(13)))
+        Assert.Equal("400", v.txt_tot.Text)
+        v.chk_pack.Checked = True
+        TestSession.Shown.Clear()
+        v.Button1.PerformClick()
+        Assert.Contains(TestSession.Shown, Function(m) m.Contains("Enter Mobile Number") AndAlso m.Contains("Select Birth Month"))
+        v.txt_bkd_phone.Text = "9400012345"
+        v.txt_bkd_name.Text = "Gopan"
+        v.txt_bkd_address.Text = "Temple street"
+        v.cmb_mal_month.SelectedValue = "3"
+        v.Button1.PerformClick()
+        Dim rs = oDb.selectdata("select ob.t_id,month_id from off_booking ob inner join pack_booking pb on pb.t_id=ob.t_id inner join package_master pm on pm.pack_id=pb.pack_id where pack_name='" & pack & "'")
+        Assert.Equal(2, rs.Rows.Count)
+        Assert.Equal(3, CInt(rs(0)("month_id")))
+        Dim td = oDb.selectdata("select a_code,amount from t_details where t_id=" & rs(0)("t_id") & " order by a_code")
+        Assert.Equal({"101001:400.00", "511001:500.00", "611001:100.00"}, (From r In td.AsEnumerable Select r("a_code") & ":" & CDec(r("amount")).ToString("0.00")).ToArray)
     End Sub
 End Class

@@ -195,7 +195,7 @@ Public Class class_vazhipadu
             For i As Integer = 0 To VazhipaduRpt.vashipadu_grid.Rows.Count - 1
                 Dim dt = Format(CDate(VazhipaduRpt.vashipadu_grid.Rows(i).Cells("dt").Value), "yyyy-MM-dd")
                 Dim star_id = VazhipaduRpt.vashipadu_grid.Rows(i).Cells("star_id").Value
-                If star_id = "" Then star_id = 0
+                If CStr(star_id) = "" Then star_id = 0
                 If VazhipaduRpt.vashipadu_grid.Rows(i).Cells("off_id").Value > 0 Then
                     Dim star_value = SqlNumber(star_id)
                     Dim dev_value = SqlNumber(VazhipaduRpt.vashipadu_grid.Rows(i).Cells("dev_code").Value)

@@ -204,4 +204,94 @@ Public Class CounterTests
         Dim td = oDb.selectdata("select a_code,amount from t_details where t_id=" & rs(0)("t_id") & " order by a_code")
         Assert.Equal({"101001:400.00", "511001:500.00", "611001:100.00"}, (From r In td.AsEnumerable Select r("a_code") & ":" & CDec(r("amount")).ToString("0.00")).ToArray)
     End Sub
+
+    <Fact> Public Sub SavesASetForLaterAndReusesItByPhone()
+        Dim c = NewOffering(40)
+        Dim v = F()
+        Run(v, "Clear")
+        v.cmb_offer_type.SelectedValue = 1L
+        v.chk_future.Checked = True
+        AddLine("Hari", 7, 1, c, 2)
+        TestSession.Shown.Clear()
+        v.Button1.PerformClick()
+        Assert.Contains(TestSession.Shown, Function(m) m.Contains("Phone number is empty") AndAlso m.Contains("Template Name empty"))
+        Dim phone = CStr(9000000000L + Now.Ticks Mod 999999999L)
+        v.txt_phone.Text = phone
+        v.txt_template.Text = "Hari monthly"
+        v.Button1.PerformClick()
+        Run(v, "Clear")
+        v.chk_retrive.Checked = True
+        v.txt_phone.Text = phone
+        Run(v, "txt_phone_KeyUp", v.txt_phone, New KeyEventArgs(Keys.D0))
+        Dim t = Brivaria.My.MyProject.Forms.template
+        Assert.Equal("Hari monthly", t.grid_template.Rows(0).Cells("temp_name").Value)
+        t.grid_template.CurrentCell = t.grid_template.Rows(0).Cells("temp_name")
+        Run(t, "grid_template_CellContentClick", t.grid_template, New DataGridViewCellEventArgs(0, 0))
+        t.Close()
+        Assert.Equal("Hari", v.vashipadu_grid.Rows(0).Cells("ent_name").Value)
+        v.txt_qty.Text = "2"
+        Run(v, "txt_date_KeyPress", v.txt_date, New KeyPressEventArgs(ChrW(13)))
+        Assert.Equal("80", v.txt_tot.Text)
+        v.Button1.PerformClick()
+        Assert.Equal(2, New class_vazhipadu().GetBookedOfferings(" and devotee='Hari' and offering_code=" & c).Rows.Count)
+    End Sub
+
+    <Fact> Public Sub ReprintsAReceipt()
+        Dim tid = Book("Reprint" & Now.Ticks, NewOffering(25))
+        Dim v = F()
+        Dim rpt = New class_trans().GetReceipt(tid)
+        v.chk_rpt.Checked = True
+        v.txt_rpt.Text = rpt
+        v.btn_select.PerformClick()
+        Assert.Equal(CStr(tid), v.txt_tid.Text)
+        Assert.Equal("25", v.txt_tot.Text)
+        v.Button2.PerformClick()
+        Assert.Equal(2, oDb.selectdata("select prnt_no from receipt_no where t_id=" & tid)(0)(0))
+        Assert.Equal("", v.txt_tid.Text)
+        TestSession.Shown.Clear()
+        v.txt_rpt.Text = "999999"
+        v.chk_rpt.Checked = True
+        v.btn_select.PerformClick()
+        Assert.Contains("Not a valid receipt", TestSession.Shown)
+    End Sub
+
+    <Fact> Public Sub ChangesThePaymentModeOfAReceipt()
+        Dim tid = Book("Paymode" & Now.Ticks, NewOffering(60))
+        Dim rpt = New class_trans().GetReceipt(tid)
+        Dim v = F()
+        v.chk_rpt.Checked = True
+        v.txt_rpt.Text = rpt
+        v.btn_select.PerformClick()
+        v.rbcheque.Checked = True
+        TestSession.Shown.Clear()
+        v.Button3.PerformClick()
+        Assert.Contains(TestSession.Shown, Function(m) m.Contains("Enter payment refference no."))
+        v.tbcard.Text = "CHQ77"
+        v.Button3.PerformClick()
+        Assert.Equal(21, oDb.selectdata("select t_status from t_master where t_id=" & tid)(0)(0))
+        Dim n = oDb.selectdata("select r.* from trans_edit_ref e inner join receipt_no r on r.t_id=e.new_tid where old_tid=" & tid)
+        Assert.Equal(rpt, CLng(n(0)("rpt_no")))
+        Assert.Equal(4, n(0)("pay_mode"))
+        Assert.Equal("CHQ77", n(0)("pay_ref"))
+        Assert.Equal(1, oDb.selectdata("select count(*) from off_booking where t_id=" & n(0)("t_id"))(0)(0))
+    End Sub
+
+    <Fact> Public Sub CancelsAReceiptWithAReason()
+        Dim tid = Book("Cancel" & Now.Ticks, NewOffering(35))
+        Dim v = F()
+        v.chk_rpt.Checked = True
+        v.txt_rpt.Text = New class_trans().GetReceipt(tid)
+        v.btn_select.PerformClick()
+        v.btnDelete.PerformClick()
+        Dim d = Brivaria.My.MyProject.Forms.delete
+        d.txt_reason.Text = ""
+        TestSession.Shown.Clear()
+        d.Button1.PerformClick()
+        Assert.Equal(11, oDb.selectdata("select t_status from t_master where t_id=" & tid)(0)(0))
+        d.txt_reason.Text = "Wrong offering"
+        d.Button1.PerformClick()
+        Assert.Equal(91, oDb.selectdata("select t_status from t_master where t_id=" & tid)(0)(0))
+        Assert.Equal("Wrong offering", oDb.selectdata("select * from altered_rpts where t_id=" & tid)(0)(1))
+        Assert.Equal("", v.txt_tid.Text)
+    End Sub
 End Class

@@ -84,12 +84,14 @@ Public Class CounterTests
         v.Show()
         Run(v, "Clear")
         v.cmb_offer_type.SelectedValue = 1L
-        AddLine("Ravi", 1, 1, c1, 2)
+        Dim n = "Ravi" & Now.Ticks
+        AddLine(n, 1, 1, c1, 2)
         AddLine("Sita", 5, 2, c2, 1)
         Assert.Equal("190", v.txt_tot.Text)
-        Dim last = CInt(v.lblrpt.Text)
         v.Button1.PerformClick()
-        Dim rs = New class_vazhipadu().GetBookedOfferings(" and r_type='C1-A' and rpt_no=" & (last + 1))
+        Dim tid = New class_vazhipadu().GetBookedOfferings(" and devotee=N'" & n & "'")(0)("t_id")
+        Dim rs = New class_vazhipadu().GetBookedOfferings(" and ob.t_id=" & tid)
+        Assert.Equal(CStr(New class_trans().GetReceipt(tid)), v.lblrpt.Text)
         Assert.Equal(2, rs.Rows.Count)
         Assert.Equal(0, v.vashipadu_grid.Rows.Count)
         Dim pages = PrintedPages(rs(0)("t_id"))
@@ -293,5 +295,59 @@ Public Class CounterTests
         Assert.Equal(91, oDb.selectdata("select t_status from t_master where t_id=" & tid)(0)(0))
         Assert.Equal("Wrong offering", oDb.selectdata("select * from altered_rpts where t_id=" & tid)(0)(1))
         Assert.Equal("", v.txt_tid.Text)
+    End Sub
+
+    <Fact> Public Sub CorrectsTheDevoteeStarAndDateOfABookedOffering()
+        Dim name = "Edit" & Now.Ticks
+        Dim c = NewOffering(45)
+        Dim v = F()
+        Run(v, "Clear")
+        v.cmb_offer_type.SelectedValue = 1L
+        v.txt_date.Text = Format(Today.AddDays(10), "dd-MM-yyyy")
+        AddLine(name, 3, 1, c, 1)
+        v.Button1.PerformClick()
+        Dim r = Brivaria.My.MyProject.Forms.Report_offerings
+        r.Show()
+        r.dtrptofferfrom.Value = Today.AddDays(9)
+        r.dtrptoffto.Value = Today.AddDays(11)
+        r.Button1.PerformClick()
+        Dim row = (From g As DataGridViewRow In r.gridAllOff.Rows Where CStr(g.Cells("devotee").Value) = name).First
+        r.gridAllOff.CurrentCell = row.Cells("edit")
+        Run(r, "gridAllOff_CellClick", r.gridAllOff, New DataGridViewCellEventArgs(row.Cells("edit").ColumnIndex, row.Index))
+        Dim oe = Brivaria.My.MyProject.Forms.offering_edit
+        oe.btn_search.PerformClick()
+        Dim eg = oe.gridoffdetails
+        Assert.Equal(name, eg.Rows(0).Cells("devotee_name").Value)
+        eg.Rows(0).Cells("devotee_name").Value = name & "X"
+        eg.Rows(0).Cells("star").Value = 9
+        eg.Rows(0).Cells("off_date").Value = Format(Today.AddDays(12), "dd-MM-yyyy")
+        eg.CurrentCell = eg.Rows(0).Cells("edit")
+        Run(oe, "gridoffdetails_CellClick", eg, New DataGridViewCellEventArgs(eg.CurrentCell.ColumnIndex, 0))
+        Dim ob = oDb.selectdata("select devotee,star_id,off_date from off_booking where id=" & eg.Rows(0).Cells("off_id").Value)
+        Assert.Equal(name & "X", ob(0)("devotee"))
+        Assert.Equal(9, ob(0)("star_id"))
+        Assert.Equal(Today.AddDays(12), ob(0)("off_date"))
+        Assert.Equal(name, oDb.selectdata("select devotee from off_booking_edit where id=" & eg.Rows(0).Cells("off_id").Value)(0)(0))
+        eg.Rows(0).Cells("off_date").Value = Format(Today.AddDays(-1), "dd-MM-yyyy")
+        TestSession.Shown.Clear()
+        Run(oe, "gridoffdetails_CellClick", eg, New DataGridViewCellEventArgs(eg.CurrentCell.ColumnIndex, 0))
+        Assert.Contains("Cannot change to a past date ", TestSession.Shown)
+        oe.Close()
+        r.Close()
+    End Sub
+
+    <Fact> Public Sub VoidsAHalfSavedOfferingTransaction()
+        Dim t As New class_trans With {.t_type = 1, .t_date = Today, .created_at = Now}
+        t.arrayTrans.Rows.Add("101001", "0", 15, 1)
+        t.arrayTrans.Rows.Add("511001", "0", 15, 0)
+        Assert.True(t.TransSave())
+        Dim f = Brivaria.My.MyProject.Forms.frm_error_correct
+        f.Show()
+        Dim row = (From g As DataGridViewRow In f.error_grid.Rows Where CLng(g.Cells("tid").Value) = t.t_id).First
+        f.error_grid.CurrentCell = row.Cells("btn")
+        Run(f, "error_grid_CellContentClick", f.error_grid, New DataGridViewCellEventArgs(row.Cells("btn").ColumnIndex, row.Index))
+        Assert.Equal(91, oDb.selectdata("select t_status from t_master where t_id=" & t.t_id)(0)(0))
+        Assert.True(Not f.error_grid.Visible OrElse Not (From g As DataGridViewRow In f.error_grid.Rows Select CLng(g.Cells("tid").Value)).Contains(t.t_id))
+        f.Close()
     End Sub
 End Class

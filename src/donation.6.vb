@@ -187,6 +187,11 @@ Partial Public Class donation
             col.DataSource = New BindingSource(st, Nothing)
             col.DisplayMember = "Value"
             col.ValueMember = "Key"
+            ' Mono hands the column's list only to rows added after this: the empty new-entry row
+            ' already stands, so it gets the list here.
+            With CType(grid_don.Rows(grid_don.NewRowIndex).Cells("item_name"), DataGridViewComboBoxCell)
+                .DataSource = col.DataSource : .DisplayMember = "Value" : .ValueMember = "Key"
+            End With
 
         End If
         dt3.Dispose()

@@ -65,7 +65,8 @@ Public Class printClass
         Dim m_Envelopepreview As New System.Drawing.Printing.PaperSize
         Dim i As Integer
         For i = 0 To PrintDocument1.PrinterSettings.PaperSizes.Count - 1
-            If PrintDocument1.PrinterSettings.PaperSizes(i).Kind = m_Envelopeprevkind Then
+            ' Mono lists CUPS sizes such as A4 with Kind Custom: their name is matched too.
+            If PrintDocument1.PrinterSettings.PaperSizes(i).Kind = m_Envelopeprevkind OrElse PrintDocument1.PrinterSettings.PaperSizes(i).PaperName = m_Envelopeprevkind.ToString Then
                 m_Envelopepreview = PrintDocument1.PrinterSettings.PaperSizes(i)
                 Exit For
             End If

@@ -350,4 +350,31 @@ Public Class CounterTests
         Assert.True(Not f.error_grid.Visible OrElse Not (From g As DataGridViewRow In f.error_grid.Rows Select CLng(g.Cells("tid").Value)).Contains(t.t_id))
         f.Close()
     End Sub
+
+    ''' <summary>Each temple's receipt layout draws its pages: 2 (slip and A4 laser), 1 (8 inch) and 3 (a page per date).</summary>
+    <Fact> Public Sub PrintsTheReceiptLayoutOfEachTemple()
+        Dim name = "Layout" & Now.Ticks
+        Dim c = NewOffering(50)
+        Dim v = F()
+        Run(v, "Clear")
+        v.cmb_offer_type.SelectedValue = 1L
+        AddLine(name, 2, 1, c, 1)
+        v.txt_date.Text = Format(Today.AddDays(1), "dd-MM-yyyy")
+        AddLine(name, 2, 1, c, 1)
+        v.Button1.PerformClick()
+        Dim tid As Long = New class_vazhipadu().GetBookedOfferings(" and devotee=N'" & name & "'")(0)("t_id")
+        Try
+            For Each lay In {Tuple.Create(2, True, 826, 1), Tuple.Create(2, False, 675, 1), Tuple.Create(1, False, 800, 1), Tuple.Create(3, False, 675, 2)}
+                temple_id = lay.Item1
+                v.chk_laser.Checked = lay.Item2
+                Dim pages = PrintedPages(tid)
+                Assert.Equal(lay.Item4, pages.Length)
+                Assert.Equal(lay.Item3, pages(0).PhysicalSize.Width)
+                Assert.All(pages, Sub(p) Assert.True(Inked(p)))
+            Next
+        Finally
+            temple_id = 2
+            v.chk_laser.Checked = False
+        End Try
+    End Sub
 End Class

@@ -272,7 +272,7 @@ Public Class Bill_payment
         ElseIf rbonline.Checked Then
             debit_acc = "102001"
             debit_sub_code = cbexpbank.SelectedValue
-            pay_mode = 2
+            pay_mode = 5
             debit_sub_member = cmb_payee.Text
             pay_ref = check_ref_no.Text
             oTrans.bank_id = cbexpbank.SelectedValue

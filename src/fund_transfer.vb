@@ -282,7 +282,7 @@ Public Class fund_transfer
         Dim _classV As New class_vazhipadu
         Dim _classT As New class_trans
 
-        If tid = "" AndAlso tb_tid.Text = "" Then
+        If CStr(tid) = "" AndAlso tb_tid.Text = "" Then
             MsgBox("Nothing to print")
             Exit Sub
         End If
@@ -303,6 +303,46 @@ Public Class fund_transfer
         PrintDocument1.DefaultPageSettings.PaperSize = psz
         pdoc.DefaultPageSettings.Margins.Top = 0
         PrintPreviewDialog1.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' The voucher drawn from out: the paying row (debit 0) gives amount, mode and reference,
+    ''' the committee row (debit 1) the account.
+    ''' </summary>
+    Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        printClass.DrawPage(e, AddressOf Voucher)
+    End Sub
+
+    Private Sub Voucher(ByVal e As PrintPageEventArgs)
+        Dim graph As Graphics = e.Graphics
+        Dim fonttype As String = "AnjaliOldlipi"
+        Dim vs As Integer = 10, hr As Integer = 30
+        Dim cr As DataRow = out.Select("debit=0")(0), dr As DataRow = out.Select("debit=1")(0)
+        Dim pmod As String = " By cash"
+        If cr("pay_mode") <> payment_mode.cash Then pmod = "Through bank, ref No. " & cr("pay_ref")
+        prnt.Heading(graph, 0, vs, 750, 40, 13, "Blue", "")
+        vs += 75
+        prnt.WriteString(graph, 0, vs, 700, 30, fonttype, 12, "r", "center", "Payment Voucher", "Blue")
+        vs += 30
+        prnt.WriteString(graph, 250, vs, 300, 30, fonttype, 10, "r", "right", "Voucher No : " & cr("voucher_yr") & " / " & cr("voucher_no"), "black")
+        vs += 20
+        prnt.WriteString(graph, 250, vs, 300, 30, fonttype, 10, "r", "right", "Date : " & Format(cr("t_date"), "dd-MM-yyyy"), "black")
+        vs += 30
+        prnt.WriteString(graph, hr, vs, 150, 30, fonttype, 10, "r", "left", "Paid to :", "Blue")
+        prnt.WriteString(graph, hr + 120, vs, 500, 30, fonttype, 10, "r", "left", cr("payee_name") & " (" & cmb_committee.Text & ")", "black")
+        vs += 20
+        prnt.WriteString(graph, hr, vs, 150, 30, fonttype, 10, "r", "left", "Account head :", "Blue")
+        prnt.WriteString(graph, hr + 120, vs, 500, 30, fonttype, 10, "r", "left", dr("acc_name") & " - " & cr("description"), "black")
+        vs += 20
+        prnt.WriteString(graph, hr, vs, 150, 30, fonttype, 10, "r", "left", "Amount :", "Blue")
+        prnt.WriteString(graph, hr + 120, vs, 550, 30, fonttype, 10, "r", "left", "Rs ." & cr("amount") & " (Rupees " & AmountInWords(cr("amount"), Nothing, Nothing) & " only)", "black")
+        vs += 20
+        prnt.WriteString(graph, hr, vs, 150, 30, fonttype, 10, "r", "left", "Mode of payment :", "Blue")
+        prnt.WriteString(graph, hr + 120, vs, 500, 30, fonttype, 10, "r", "left", pmod, "black")
+        vs += 60
+        prnt.WriteString(graph, hr, vs, 150, 30, fonttype, 10, "r", "left", "Secretary", "Blue")
+        prnt.WriteString(graph, hr + 250, vs, 150, 30, fonttype, 10, "r", "left", "Treasurer", "Blue")
+        prnt.WriteString(graph, hr + 500, vs, 150, 30, fonttype, 10, "r", "left", "Receiver", "Blue")
     End Sub
 
 

@@ -157,6 +157,28 @@ Public Class BankTests
         Dim interest = Rows("select a_code, debit, amount from t_details where t_id=" & fd("interest_id") & " order by a_code")
         Assert.Equal({"101001/1/720", "523002/0/800", "623001/1/80"}, interest.Rows.Cast(Of DataRow).Select(Function(x) x(0) & "/" & x(1) & "/" & CDec(x(2)).ToString("0")).ToArray)
         Assert.Equal(0L, CLng(fd("renewal_id")))
+        Dim w = Brivaria.My.MyProject.Forms.bank_withdraw
+        Dim d = w.gvwithdrw.Rows.Cast(Of DataGridViewRow).First(Function(x) CLng(x.Cells("tid").Value) = CLng(fd("encashed_id"))).Index
+        ClickRow(w, "gvwithdrw_CellClick", w.gvwithdrw, d)
+        Assert.Equal(0L, CLng(Rows("select encashed_id from bank_fd where t_id=" & tid)(0)(0)))
+        Assert.Equal(91, CInt(Rows("select t_status from t_master where t_id=" & fd("interest_id"))(0)(0)))
+        Assert.Contains(w.grid_fd.Rows.Cast(Of DataGridViewRow), Function(x) CLng(x.Cells("t_id").Value) = tid)
+        w.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RenewsAFixedDepositWithoutInterestPayingTheInterestOut()
+        Dim bank = NewEntity("Kerala Gramin ", 2)
+        Dim tid = Deposit(bank, "10000", "FDP" & tag)
+        Dim r = OpenFd(bank, tid, "btn_renew")
+        Assert.Equal("10000", r.txt_amt.Text)
+        r.rd_cash.Checked = True
+        r.txt_fd_no.Text = "FDM" & tag
+        r.txt_int_rate.Text = "7"
+        r.btn_save.PerformClick()
+        Dim fd = Rows("select interest_id, renewal_id from bank_fd where t_id=" & tid)(0)
+        Assert.Equal(1, Rows("select * from t_details where t_id=" & fd("interest_id") & " and a_code='101001' and debit=1 and amount=720").Rows.Count)
+        Assert.Equal(10000D, CDec(Rows("select amt from bank_fd where ac_no='FDM" & tag & "' and t_id=" & fd("renewal_id"))(0)(0)))
         Brivaria.My.MyProject.Forms.bank_withdraw.Close()
     End Sub
 

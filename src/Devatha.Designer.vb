@@ -54,7 +54,7 @@ Partial Class Devatha
         ' 
         ' devatha_names
         ' 
-        DataGridViewCellStyle1.Font = New Font("AnjaliOldLipi", 12F, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.Font = New Font("ML-TTKarthika", 12F, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         devatha_names.DefaultCellStyle = DataGridViewCellStyle1
         devatha_names.HeaderText = "Devatha"
         devatha_names.Name = "devatha_names"

@@ -377,4 +377,33 @@ Public Class CounterTests
             v.chk_laser.Checked = False
         End Try
     End Sub
+
+    <Fact> Public Sub PickersFillStarDeityAndOfferings()
+        Dim c1 = NewOffering(20), c2 = NewOffering(150)
+        Dim v = F()
+        Run(v, "Clear")
+        v.txt_name.Text = "Mohan"
+        Run(v, "txtstar_KeyPress", v.txtstar, New KeyPressEventArgs("x"c))
+        Dim st = Brivaria.My.MyProject.Forms.stars
+        st.grid_stars.CurrentCell = st.grid_stars.Rows(4).Cells("star_names")
+        Run(st, "grid_stars_KeyPress", st.grid_stars, New KeyPressEventArgs(ChrW(13)))
+        Assert.Equal({"Rohini", "4"}, {v.txtstar.Text, v.txt_star_id.Text})
+        Run(v, "txt_devatha_KeyPress", v.txt_devatha, New KeyPressEventArgs("a"c))
+        Dim dv = Brivaria.My.MyProject.Forms.Devatha
+        Assert.Equal("Ganapathi", dv.grid_devatha.Rows(1).Cells("devatha_names").Value)
+        dv.grid_devatha.CurrentCell = dv.grid_devatha.Rows(2).Cells("devatha_names")
+        Run(dv, "grid_devatha_KeyPress", dv.grid_devatha, New KeyPressEventArgs(ChrW(13)))
+        Assert.Equal({"Ganapathi", "2"}, {v.txt_devatha.Text, v.txt_dev_code.Text})
+        Brivaria.My.MyProject.Forms.Offerings.Close()
+        Run(v, "txt_vazhipadu_KeyPress", v.txt_vazhipadu, New KeyPressEventArgs("a"c))
+        Dim o = Brivaria.My.MyProject.Forms.Offerings
+        For Each r As DataGridViewRow In o.grid_offer.Rows
+            If r.Cells("off_code").Value = c1 OrElse r.Cells("off_code").Value = c2 Then r.Cells("off_mark").Value = True
+        Next
+        o.Button2.PerformClick()
+        Assert.Equal({c1, c2}, From r As DataGridViewRow In v.vashipadu_grid.Rows Select CInt(r.Cells("off_code").Value))
+        Run(v, "txt_date_KeyPress", v.txt_date, New KeyPressEventArgs(ChrW(13)))
+        Assert.Equal("170", v.txt_tot.Text)
+        Run(v, "Clear")
+    End Sub
 End Class

@@ -6,10 +6,11 @@ root=$(cd "$(dirname "$0")/.." && pwd)
 app=$root/build/app
 port=${TDS_PORT:-14330}
 cd "$root"
-if [ ! -f "$app/Brivaria.exe" ] || [ -n "$(find src -newer "$app/Brivaria.exe" -type f -print -quit)" ]; then
+if [ ! -f "$app/Brivaria.exe" ] || [ -n "$(find src \( -name obj -o -name bin \) -prune -o -newer "$app/Brivaria.exe" -type f -print -quit)" ]; then
   dotnet build src/Brivaria.vbproj -c Release -o "$app"
 fi
-(exec 3<>"/dev/tcp/127.0.0.1/$port") 2>/dev/null || bash scripts/sqlserver.sh
+[ -f stubs/SqlServer/bin/SqlServer.dll ] || dotnet build stubs/SqlServer/SqlServer.vbproj -o stubs/SqlServer/bin
+bash scripts/sqlserver.sh
 bash scripts/printer.sh
 # dbconnect reads the server name from this path; under Mono it is a file of that literal name in
 # the working directory. The Arathi database (elnemexConnect) is the setting arathi_server.

@@ -137,7 +137,7 @@ Partial Class VazhipaduRpt
         Me.vashipadu_grid.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.vashipadu_grid.Name = "vashipadu_grid"
         Me.vashipadu_grid.RowHeadersWidth = 51
-        Me.vashipadu_grid.RowTemplate.Height = 24
+        Me.vashipadu_grid.RowTemplate.Height = 30
         Me.vashipadu_grid.Size = New System.Drawing.Size(1443, 535)
         Me.vashipadu_grid.TabIndex = 0
         '

@@ -94,6 +94,7 @@ Public Class BankTests
 
     <Fact>
     Public Sub RemitAndWithdrawRefuseMissingFields()
+        NewEntity("Any bank ", 2)
         TestSession.Shown.Clear()
         Dim f = Fresh(Function() Brivaria.My.MyProject.Forms.Bank_remit, Sub() Brivaria.My.MyProject.Forms.Bank_remit = Nothing)
         f.Show()

@@ -353,6 +353,7 @@ Partial Class DonationAssets
         '
         Me.dt_don.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dt_don.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dt_don.CustomFormat = "dd-MM-yyyy"
         Me.dt_don.Location = New System.Drawing.Point(941, 179)
         Me.dt_don.Name = "dt_don"
         Me.dt_don.Size = New System.Drawing.Size(152, 30)
@@ -582,6 +583,7 @@ Partial Class DonationAssets
         '
         Me.dt_to.Font = New System.Drawing.Font("Microsoft Sans Serif", 13.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dt_to.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dt_to.CustomFormat = "dd-MM-yyyy"
         Me.dt_to.Location = New System.Drawing.Point(774, 28)
         Me.dt_to.Name = "dt_to"
         Me.dt_to.Size = New System.Drawing.Size(195, 34)
@@ -591,6 +593,7 @@ Partial Class DonationAssets
         '
         Me.dt_from.Font = New System.Drawing.Font("Microsoft Sans Serif", 13.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dt_from.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dt_from.CustomFormat = "dd-MM-yyyy"
         Me.dt_from.Location = New System.Drawing.Point(435, 28)
         Me.dt_from.Name = "dt_from"
         Me.dt_from.Size = New System.Drawing.Size(211, 34)

@@ -554,6 +554,9 @@ Public Class DonationAssets
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        printClass.DrawPage(e, AddressOf DonationPage)
+    End Sub
+    Private Sub DonationPage(e As PrintPageEventArgs)
         ' The same temple_id test picks the layout. Print_donation_Taltador also draws a closing
         ' footer line.
         If temple_id = 20 Then

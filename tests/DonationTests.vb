@@ -176,4 +176,85 @@ Public Class DonationTests
             temple_id = keep
         End Try
     End Sub
+
+    Private Shared Function AssetForm() As DonationAssets
+        Dim f = Brivaria.My.MyProject.Forms.DonationAssets
+        f.Show()
+        f.Button4.PerformClick()
+        Return f
+    End Function
+
+    ''' <summary>One ADD: a silver lamp of the seeded type 113002 (Ornaments), named in the assets master.</summary>
+    Private Shared Sub AddLamp(f As DonationAssets, qty As String)
+        Dim lamp As String = "Lamp " & Now.Ticks
+        Assert.True(New class_accounts().SaveAssetCodes(113002, lamp, "Nos"))
+        f.cmb_don_ac_name.SelectedValue = 113
+        f.cmb_assetType.SelectedValue = 113002
+        Assert.Equal("Nos", f.txt_unit.Text)
+        f.cmb_don_items.Text = lamp
+        f.txt_item.Text = "Nilavilakku"
+        f.txt_qty.Text = qty
+        f.Button1.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub DonatesAFixedAssetWithItsReceipt()
+        Dim f = AssetForm()
+        f.btn_save.PerformClick()
+        Assert.Equal("Nothing to save", TestSession.Shown.Last)
+        AddLamp(f, "two")
+        Assert.Contains("Enter valid quantity", TestSession.Shown.Last)
+        Assert.Equal(0, f.grid_don_asset.Rows.Count)
+        AddLamp(f, "2")
+        AddLamp(f, "1")
+        Assert.Equal(2, f.grid_don_asset.Rows.Count)
+
+        ' A new donor needs an address and a mobile number, and is then kept as a devotee
+        Dim donor As String = "Asset donor " & Now.Ticks
+        f.cmb_don_name.Text = donor
+        f.btn_save.PerformClick()
+        Assert.Contains("Please enter address", TestSession.Shown.Last)
+        f.txt_don_address.Text = "Temple road"
+        f.txt_don_mob.Text = "9447000002"
+        Dim last = New class_vazhipadu().GetLastUserReceipt(" and r_type='C1-D'")
+        f.btn_save.PerformClick()
+        Dim tid = LastDonationTid()
+        Dim d = oDb.selectdata("select dn.ent_id,mode,t_type,r_type,rpt_no from donations dn join t_master t on t.t_id=dn.t_id join receipt_no r on r.t_id=t.t_id where dn.t_id=" & tid)(0)
+        Assert.Equal("A|7|C1-D|" & (last + 1), d(1) & "|" & d(2) & "|" & d(3) & "|" & d(4))
+        Assert.Equal(donor, oDb.selectdata("select ent_name from entities where ent_id=" & d(0))(0)(0))
+        Assert.Equal(6, CInt(oDb.selectdata("select ent_type from entity_ent_type where ent_id=" & d(0))(0)(0)))
+        Assert.Equal("113002|Nilavilakku|2.000,113002|Nilavilakku|1.000", String.Join(",", oDb.selectdata("select acc_code,item,qty from asset_register where t_id=" & tid & " order by qty desc").AsEnumerable.Select(Function(r) r(0) & "|" & r(1) & "|" & r(2))))
+        Assert.Equal(0, f.grid_don_asset.Rows.Count)
+
+        ' SHOW lists it; a click loads it, SAVE refuses it, Print prints it and DELETE cancels it
+        f.dt_from.Value = Today : f.dt_to.Value = Today
+        f.tabdonview.SelectedTab = f.tab_view
+        f.Button2.PerformClick()
+        Dim row = f.gridassetdon.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("tid").Value = tid)
+        f.gridassetdon.CurrentCell = row.Cells("devotee")
+        f.gridassetdon.GetType.GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.gridassetdon, {New DataGridViewCellEventArgs(3, row.Index)})
+        Assert.Equal(tid.ToString, f.txt_tid.Text)
+        Assert.Equal(2, f.grid_don_asset.Rows.Count)
+        f.btn_save.PerformClick()
+        Assert.Equal("Please click CLEAR button and proceed", TestSession.Shown.Last)
+        Dim keep = temple_id
+        Dim pc As New PreviewPrintController
+        f.PrintDocument1.PrintController = pc
+        Try
+            temple_id = 20
+            f.Button5.PerformClick()
+        Finally
+            temple_id = keep
+            f.PrintDocument1.PrintController = New StandardPrintController
+        End Try
+        Dim page As Bitmap = pc.GetPreviewPageInfo()(0).Image
+        Assert.True(Ink(page, New Rectangle(0, 0, page.Width, page.Height)) > 1500)
+        Assert.Equal("", f.txt_tid.Text)
+        f.tabdonview.SelectedTab = f.tab_view
+        f.Button2.PerformClick()
+        f.gridassetdon.CurrentCell = f.gridassetdon.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("tid").Value = tid).Cells("devotee")
+        f.gridassetdon.GetType.GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.gridassetdon, {New DataGridViewCellEventArgs(3, f.gridassetdon.CurrentCell.RowIndex)})
+        f.Button3.PerformClick()
+        Assert.Equal(91, Status(tid))
+    End Sub
 End Class

@@ -8,6 +8,7 @@ Public Class TdsSession
         Dec
         Flt
         DateTm
+        Dt
         NVar
         NVarMax
         Bin
@@ -201,7 +202,9 @@ Public Class TdsSession
                     kinds(i) = Kind.Dec : w.U8(&H6A) : w.U8(17) : w.U8(prec) : w.U8(scales(i))
                 Case MySqlDbType.Float, MySqlDbType.Double
                     kinds(i) = Kind.Flt : w.U8(&H6D) : w.U8(8)
-                Case MySqlDbType.Date, MySqlDbType.DateTime, MySqlDbType.Timestamp, MySqlDbType.Newdate
+                Case MySqlDbType.Date, MySqlDbType.Newdate ' DATEN, as SQL Server sends a date column: it holds 0001-01-01 too
+                    kinds(i) = Kind.Dt : w.U8(&H28)
+                Case MySqlDbType.DateTime, MySqlDbType.Timestamp
                     kinds(i) = Kind.DateTm : w.U8(&H6F) : w.U8(8)
                 Case MySqlDbType.Binary, MySqlDbType.VarBinary, MySqlDbType.TinyBlob, MySqlDbType.Blob,
                      MySqlDbType.MediumBlob, MySqlDbType.LongBlob
@@ -231,6 +234,8 @@ Public Class TdsSession
                         If isNull Then w.U8(0) Else w.U8(8) : w.Bytes(BitConverter.GetBytes(Convert.ToDouble(v)))
                     Case Kind.DateTm
                         If isNull Then w.U8(0) Else w.DateTimeValue(Convert.ToDateTime(v))
+                    Case Kind.Dt
+                        If isNull Then w.U8(0) Else w.U8(3) : w.Bytes(BitConverter.GetBytes(CInt((Convert.ToDateTime(v).Date - DateTime.MinValue).TotalDays)).Take(3).ToArray())
                     Case Kind.Bin, Kind.BinMax
                         Dim b As Byte() = If(isNull, Nothing, CType(v, Byte()))
                         If kinds(i) = Kind.BinMax Then

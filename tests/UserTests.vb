@@ -112,5 +112,13 @@ Public Class UserTests
         Assert.InRange(CInt(np), 100000, 1099998)
         Assert.True(New Login().LogIn(name, np))
         Assert.False(New Login().LogIn(name, "pw"))
+
+        ' Going on from the reset to the committee allocation allots this employee's login.
+        Assert.True(New Login().LogIn("admin", "admin"))
+        f.rad_com.Checked = True
+        f.cmb_employee.SelectedValue = CLng(ent_id)
+        f.cmb_cmt.SelectedValue = "C1"
+        f.Button1.PerformClick()
+        Assert.Equal(UserId(ent_id), CLng(oDb.selectdata("select uid from committee_user where cmt_id='C1' and uid=" & UserId(ent_id))(0)(0)))
     End Sub
 End Class

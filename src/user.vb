@@ -258,7 +258,7 @@ Public Class user
             cmb_cmt.Visible = True
             menu_grid.Visible = False
             grid_cmt.Visible = True
-            ' Committee allocation takes an entity; leaving reset or menu mode leaves users here.
+            ' Committee allocation takes an entity id; leaving reset mode leaves user ids here.
             Call New class_general().fillcombobx(cmb_employee, New class_entity().GetLiveEntities("1,5"), "ent_name", "ent_id", 0)
             fillcmtcombo()
             FillGridCmt()

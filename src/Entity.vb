@@ -199,7 +199,7 @@ Public Class Entity
 
     Private Sub btn_edit_Click(sender As Object, e As EventArgs) Handles btn_edit.Click
         Dim clsent As New class_entity
-        ' Edit sends only name, mobile and address, keyed by the loaded dm_id and ent_id.
+        ' Edit sends the loaded entity's fields, keyed by the loaded dm_id and ent_id.
         If txt_dm_id.Text = "" Then
             MsgBox("Please Select an Entity")
             Exit Sub
@@ -207,6 +207,10 @@ Public Class Entity
         clsent.ent_name = txt_ent_name.Text
         clsent.mob = txt_mob.Text
         clsent.address = txt_address.Text
+        clsent.district_id = cmb_dist.SelectedValue
+        clsent.email = txt_mail.Text
+        clsent.post = txt_po.Text
+        clsent.pin = txt_pin.Text
         clsent.old_dm_id = txt_dm_id.Text
         clsent.ent_id = txt_ent_id.Text
         If clsent.EditEntity() <> 0 Then

@@ -61,6 +61,7 @@ Public Class MasterTests
         f.txt_ent_name.Text = "Supplier " & tag
         f.txt_mob.Text = "9400" & tag.PadLeft(6, "0"c).Substring(0, 6)
         f.txt_address.Text = "Market road"
+        f.txt_pin.Text = "680001"
         f.btn_entity_add.PerformClick()
         Assert.Contains("Select Type.......", TestSession.Shown)
         f.entity_type_grid.Rows(6).Cells("sl").Value = True
@@ -72,7 +73,10 @@ Public Class MasterTests
         Raise(f, "entity_display_grid_CellClick")
         f.txt_mob.Text = "9499999999"
         f.btn_edit.PerformClick()
-        Assert.Equal("9499999999", Scalar("select mob from entities e inner join dm on dm.dm_id=e.dm_id where dm_status=11 and ent_name='Supplier " & tag & "'"))
+        Dim edited = oDb.selectdata("select * from entities e inner join dm on dm.dm_id=e.dm_id where dm_status=11 and ent_name='Supplier " & tag & "'")(0)
+        Assert.Equal("9499999999", edited("mob"))
+        Assert.Equal("680001", edited("pin"))
+        Assert.Equal(308, CInt(edited("dist_id")))
         Assert.Equal(21, CInt(Scalar("select status from entities where dm_id=" & dm_id)))
 
         f.entity_type_grid.CurrentCell = f.entity_type_grid.Rows(6).Cells("sl")

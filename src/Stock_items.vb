@@ -349,7 +349,8 @@ Public Class Stock_items
                 Exit Sub
             End If
         End If
-        If lbl_off_id.Text = "." Then
+        ' The form and SHOW blank the offering as "." and "" alike.
+        If Val(lbl_off_id.Text) = 0 Then
             MsgBox("Select Offeings..")
             Exit Sub
         End If

@@ -279,6 +279,14 @@ Public Class MasterTests
         f.rad_off_mat.Checked = True
         f.cmb_devatha.SelectedValue = 2
         f.Button2.PerformClick()
+        f.grid_mat_from.ClearSelection()
+        f.grid_mat_from.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("mat_id").Value) = CStr(item_id)).Selected = True
+        f.Button3.PerformClick()
+        f.grid_mat_to.Rows(0).Cells("qty").Value = "2"
+        f.Button5.PerformClick()
+        Assert.Contains("Select Offeings..", TestSession.Shown)
+        Assert.Equal(0, oDb.selectdata("select * from off_mat where off_id=0 and mat_id=" & item_id).Rows.Count)
+        f.Button2.PerformClick()
         Dim off_id = Scalar("select offering_id from offerings where devatha_id=2 and is_live=1 and offering_code=" & code)
         Pick(f.grid_off, "id", off_id)
         Raise(f, "grid_off_CellClick")
@@ -388,7 +396,7 @@ Public Class MasterTests
 
     <Fact>
     Public Sub CouponBooksAreRegisteredAndIssued()
-        Dim value = 100 + CInt(tag) Mod 9000
+        Dim value = 100 + (CLng(tag) \ 10) Mod 9000000
         Dim f = Brivaria.My.MyProject.Forms.coupon_reg
         f.Show()
         Dim batch = f.txt_batch.Text

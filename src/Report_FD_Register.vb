@@ -13,18 +13,22 @@ Public Class Report_FD_Register
     Dim noprint = False
     Dim doc = ""
     Private Sub Report_FD_Register_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim Print As New ToolStripButton
-        ' Controls(1) of the preview dialog is taken as its toolstrip. Its first item is replaced
-        ' so that printing from the preview goes through PrintPreview_PrintClick and its
-        ' page-range dialog.
-        Print.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
-        Print.ToolTipText = "Print"
-        Print.DisplayStyle = ToolStripItemDisplayStyle.Image
-        AddHandler Print.Click, AddressOf PrintPreview_PrintClick
-        'The 1st item is the existing print button, I just replaced its image with my own
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
-        'Add my new Print button into the PrintPreviewDialog's toolstrip 
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, Print)
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            Dim Print As New ToolStripButton
+            ' Controls(1) of the preview dialog is taken as its toolstrip. Its first item is replaced
+            ' so that printing from the preview goes through PrintPreview_PrintClick and its
+            ' page-range dialog.
+            Print.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
+            Print.ToolTipText = "Print"
+            Print.DisplayStyle = ToolStripItemDisplayStyle.Image
+            AddHandler Print.Click, AddressOf PrintPreview_PrintClick
+            'The 1st item is the existing print button, I just replaced its image with my own
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
+            'Add my new Print button into the PrintPreviewDialog's toolstrip 
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, Print)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
         PrintPreviewDialog1.Document = PrintDocument1
         PrintDocument1.OriginAtMargins = False
         dtfd.Format = DateTimePickerFormat.Custom

@@ -23,16 +23,20 @@ Public Class Report_Offerings_new
     End Sub
 
     Private Sub Report_Offerings_new_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim p As New ToolStripButton
-        ' Controls(1) is taken as the preview's toolbar. Its first item, the built-in print
-        ' button, is swapped for one that opens PrintDialog, so the user can pick a page range
-        ' before printing.
-        p.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
-        p.ToolTipText = "Print"
-        p.DisplayStyle = ToolStripItemDisplayStyle.Image
-        AddHandler p.Click, New EventHandler(AddressOf PrintPreview_PrintClick)
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, p)
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            Dim p As New ToolStripButton
+            ' Controls(1) is taken as the preview's toolbar. Its first item, the built-in print
+            ' button, is swapped for one that opens PrintDialog, so the user can pick a page range
+            ' before printing.
+            p.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
+            p.ToolTipText = "Print"
+            p.DisplayStyle = ToolStripItemDisplayStyle.Image
+            AddHandler p.Click, New EventHandler(AddressOf PrintPreview_PrintClick)
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, p)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
 
         dt_from.Format = DateTimePickerFormat.Custom
         dt_from.CustomFormat = "dd-MM-yyyy"

@@ -429,15 +429,19 @@ Public Class Report_cashbook
         prnt.Drline(oGraphics, x + 1080, y - 10, x + 1080, y + 30)
     End Sub
     Private Sub Report_cashbook_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim mybutton As New ToolStripButton
-        ' Replaces the preview's first toolbar button with one that reuses its image, so printing
-        ' from the preview goes through PrintPreview_PrintClick and its page-range dialog.
-        mybutton.Image = DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
-        mybutton.ToolTipText = "Print"
-        mybutton.DisplayStyle = ToolStripItemDisplayStyle.Image
-        AddHandler mybutton.Click, AddressOf PrintPreview_PrintClick
-        DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
-        DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, mybutton)
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            Dim mybutton As New ToolStripButton
+            ' Replaces the preview's first toolbar button with one that reuses its image, so printing
+            ' from the preview goes through PrintPreview_PrintClick and its page-range dialog.
+            mybutton.Image = DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
+            mybutton.ToolTipText = "Print"
+            mybutton.DisplayStyle = ToolStripItemDisplayStyle.Image
+            AddHandler mybutton.Click, AddressOf PrintPreview_PrintClick
+            DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
+            DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, mybutton)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
         PrintPreviewDialog1.Document = PrintDocument1
         ' With OriginAtMargins off, drawing coordinates are not shifted by the page margins.
         PrintDocument1.OriginAtMargins = False

@@ -6,37 +6,43 @@ Partial Public Class Report_collection
     Private Sub Report_collection_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
-        Dim printPreviewToolStripButton As New ToolStripButton()
-        Dim mainPrintPreviewToolStripButton As New ToolStripButton()
-        Dim hundiPrintPreviewToolStripButton As New ToolStripButton()
+        If TypeOf Me.PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            Dim printPreviewToolStripButton As New ToolStripButton()
+            Dim mainPrintPreviewToolStripButton As New ToolStripButton()
+            Dim hundiPrintPreviewToolStripButton As New ToolStripButton()
 
-        ' The icon comes from the preview toolbar's own ImageList, so the new button looks like
-        ' the print button it replaces.
-        printPreviewToolStripButton.Image = CType(Me.printCashwiseDialog.Controls(1), ToolStrip).ImageList.Images(0)
-        printPreviewToolStripButton.ToolTipText = "Print"
-        printPreviewToolStripButton.DisplayStyle = ToolStripItemDisplayStyle.Image
+            ' The icon comes from the preview toolbar's own ImageList, so the new button looks like
+            ' the print button it replaces.
+            printPreviewToolStripButton.Image = CType(Me.printCashwiseDialog.Controls(1), ToolStrip).ImageList.Images(0)
+            printPreviewToolStripButton.ToolTipText = "Print"
+            printPreviewToolStripButton.DisplayStyle = ToolStripItemDisplayStyle.Image
 
-        mainPrintPreviewToolStripButton.Image = CType(Me.PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
-        mainPrintPreviewToolStripButton.ToolTipText = "Print"
-        mainPrintPreviewToolStripButton.DisplayStyle = ToolStripItemDisplayStyle.Image
+            mainPrintPreviewToolStripButton.Image = CType(Me.PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
+            mainPrintPreviewToolStripButton.ToolTipText = "Print"
+            mainPrintPreviewToolStripButton.DisplayStyle = ToolStripItemDisplayStyle.Image
 
-        hundiPrintPreviewToolStripButton.Image = CType(Me.prntHundiDilog.Controls(1), ToolStrip).ImageList.Images(0)
-        hundiPrintPreviewToolStripButton.ToolTipText = "Print"
-        hundiPrintPreviewToolStripButton.DisplayStyle = ToolStripItemDisplayStyle.Image
+            hundiPrintPreviewToolStripButton.Image = CType(Me.prntHundiDilog.Controls(1), ToolStrip).ImageList.Images(0)
+            hundiPrintPreviewToolStripButton.ToolTipText = "Print"
+            hundiPrintPreviewToolStripButton.DisplayStyle = ToolStripItemDisplayStyle.Image
 
-        AddHandler printPreviewToolStripButton.Click, AddressOf PrintCashWise_PrintClick
-        AddHandler mainPrintPreviewToolStripButton.Click, AddressOf Print_PrintClick
-        AddHandler hundiPrintPreviewToolStripButton.Click, AddressOf PrintHundi_PrintClick
+            AddHandler printPreviewToolStripButton.Click, AddressOf PrintCashWise_PrintClick
+            AddHandler mainPrintPreviewToolStripButton.Click, AddressOf Print_PrintClick
+            AddHandler hundiPrintPreviewToolStripButton.Click, AddressOf PrintHundi_PrintClick
 
-        ' This swaps the preview toolbar's first button (the built-in print button) for the custom
-        ' one, so clicking print runs PrintCashWise_PrintClick instead.
-        CType(Me.printCashwiseDialog.Controls(1), ToolStrip).Items.RemoveAt(0)
-        CType(Me.printCashwiseDialog.Controls(1), ToolStrip).Items.Insert(0, printPreviewToolStripButton)
-        CType(Me.PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
-        CType(Me.PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, mainPrintPreviewToolStripButton)
+            ' This swaps the preview toolbar's first button (the built-in print button) for the custom
+            ' one, so clicking print runs PrintCashWise_PrintClick instead.
+            CType(Me.printCashwiseDialog.Controls(1), ToolStrip).Items.RemoveAt(0)
+            CType(Me.printCashwiseDialog.Controls(1), ToolStrip).Items.Insert(0, printPreviewToolStripButton)
+            CType(Me.PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
+            CType(Me.PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, mainPrintPreviewToolStripButton)
 
-        CType(Me.prntHundiDilog.Controls(1), ToolStrip).Items.RemoveAt(0)
-        CType(Me.prntHundiDilog.Controls(1), ToolStrip).Items.Insert(0, hundiPrintPreviewToolStripButton)
+            CType(Me.prntHundiDilog.Controls(1), ToolStrip).Items.RemoveAt(0)
+            CType(Me.prntHundiDilog.Controls(1), ToolStrip).Items.Insert(0, hundiPrintPreviewToolStripButton)
+        Else
+            printClass.ReplacePreviewPrintButton(Me.printCashwiseDialog, AddressOf PrintCashWise_PrintClick)
+            printClass.ReplacePreviewPrintButton(Me.PrintPreviewDialog1, AddressOf Print_PrintClick)
+            printClass.ReplacePreviewPrintButton(Me.prntHundiDilog, AddressOf PrintHundi_PrintClick)
+        End If
 
         Me.printCashwiseDialog.Document = Me.printCashwiseDocument
         Me.printCashwiseDocument.OriginAtMargins = False

@@ -22,18 +22,22 @@ Public Class Report_hundika
     Private Sub Report_hundika_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The first button of the preview toolbar is replaced by one that opens the print dialog,
         ' so a printer and page range can be chosen before printing. Its image comes from the
-        ' toolbar's own image list, so it looks like the button it replaces. Controls(1) must be
-        ' the preview's ToolStrip or the casts below throw.
-        Dim customButton As New ToolStripButton()
-        ' Set properties for the custom button.
-        customButton.Image = DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
-        customButton.ToolTipText = "Print"
-        customButton.DisplayStyle = ToolStripItemDisplayStyle.Image
-        ' Add an event handler for the custom button's Click event.
-        AddHandler customButton.Click, AddressOf PrintPreview_PrintClick
-        ' Find the toolbar in the PrintPreviewDialog.
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, customButton)
+        ' toolbar's own image list, so it looks like the button it replaces. Controls(1) is the
+        ' preview's ToolStrip under .NET; under Mono printClass swaps its ToolBar button.
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            Dim customButton As New ToolStripButton()
+            ' Set properties for the custom button.
+            customButton.Image = DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
+            customButton.ToolTipText = "Print"
+            customButton.DisplayStyle = ToolStripItemDisplayStyle.Image
+            ' Add an event handler for the custom button's Click event.
+            AddHandler customButton.Click, AddressOf PrintPreview_PrintClick
+            ' Find the toolbar in the PrintPreviewDialog.
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, customButton)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
 
         dt_hundi_from.Format = DateTimePickerFormat.Custom
         dt_hundi_to.Format = DateTimePickerFormat.Custom

@@ -35,13 +35,17 @@ Public Class Report_ledger
     ''' preview then goes through PrintPreview_PrintClick, where a page range can be chosen.
     ''' </summary>
     Private Sub Report_ledger_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim btn As New ToolStripButton
-        btn.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
-        btn.ToolTipText = "Print"
-        btn.DisplayStyle = ToolStripItemDisplayStyle.Image
-        AddHandler btn.Click, AddressOf PrintPreview_PrintClick
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, btn)
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            Dim btn As New ToolStripButton
+            btn.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
+            btn.ToolTipText = "Print"
+            btn.DisplayStyle = ToolStripItemDisplayStyle.Image
+            AddHandler btn.Click, AddressOf PrintPreview_PrintClick
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, btn)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
 
         PrintPreviewDialog1.Document = Me.PrintDocument1
         PrintDocument1.OriginAtMargins = False

@@ -255,13 +255,17 @@ Public Class Report_offerings
     End Sub
 
     Private Sub Report_offerings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim printbut As New ToolStripButton()
-        printbut.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
-        printbut.ToolTipText = "Print"
-        printbut.DisplayStyle = ToolStripItemDisplayStyle.Image
-        AddHandler printbut.Click, AddressOf PrintPreview_PrintClick
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, printbut)
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            Dim printbut As New ToolStripButton()
+            printbut.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
+            printbut.ToolTipText = "Print"
+            printbut.DisplayStyle = ToolStripItemDisplayStyle.Image
+            AddHandler printbut.Click, AddressOf PrintPreview_PrintClick
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, printbut)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
 
         PrintPreviewDialog1.Document = PrintDocument1
         PrintDocument1.OriginAtMargins = False

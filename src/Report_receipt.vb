@@ -13,17 +13,21 @@ Public Class Report_receipt
 
 
     Private Sub Report_receipt_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim butt As New ToolStripButton
-        ' The preview dialog's own print button is replaced by one that opens PrintDialog first,
-        ' so the user can choose a printer and page range. Controls(1) is cast to the dialog's
-        ' ToolStrip and its first image is reused so the button looks the same. The cast throws on
-        ' load if that child is not a ToolStrip.
-        butt.Image = CType(PrintPreviewDialog1.Controls(1), System.Windows.Forms.ToolStrip).ImageList.Images(0)
-        butt.ToolTipText = "Print"
-        butt.DisplayStyle = ToolStripItemDisplayStyle.Image
-        AddHandler butt.Click, AddressOf PrintPreview_PrintClick
-        CType(PrintPreviewDialog1.Controls(1), System.Windows.Forms.ToolStrip).Items.RemoveAt(0)
-        CType(PrintPreviewDialog1.Controls(1), System.Windows.Forms.ToolStrip).Items.Insert(0, butt)
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            Dim butt As New ToolStripButton
+            ' The preview dialog's own print button is replaced by one that opens PrintDialog first,
+            ' so the user can choose a printer and page range. Controls(1) is cast to the dialog's
+            ' ToolStrip and its first image is reused so the button looks the same. The cast throws on
+            ' load if that child is not a ToolStrip.
+            butt.Image = CType(PrintPreviewDialog1.Controls(1), System.Windows.Forms.ToolStrip).ImageList.Images(0)
+            butt.ToolTipText = "Print"
+            butt.DisplayStyle = ToolStripItemDisplayStyle.Image
+            AddHandler butt.Click, AddressOf PrintPreview_PrintClick
+            CType(PrintPreviewDialog1.Controls(1), System.Windows.Forms.ToolStrip).Items.RemoveAt(0)
+            CType(PrintPreviewDialog1.Controls(1), System.Windows.Forms.ToolStrip).Items.Insert(0, butt)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
 
         dt_from.Format = DateTimePickerFormat.Custom
         dt_to.Format = DateTimePickerFormat.Custom

@@ -123,12 +123,16 @@ Partial Public Class annual_acc
 
     Private Sub annual_acc_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' This swaps the preview toolbar's first button for one with the same image. The new
-        ' button opens PrintDialog before printing. Controls(1) is assumed to be the preview
-        ' ToolStrip.
-        Dim readPreviewIcon As New ToolStripButton With {.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0), .ToolTipText = "Print", .DisplayStyle = ToolStripItemDisplayStyle.Image}
-        AddHandler readPreviewIcon.Click, AddressOf PrintPreview_PrintClick
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
-        CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, readPreviewIcon)
+        ' button opens PrintDialog before printing. Controls(1) is the preview
+        ' ToolStrip under .NET; under Mono printClass swaps its ToolBar button.
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            Dim readPreviewIcon As New ToolStripButton With {.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0), .ToolTipText = "Print", .DisplayStyle = ToolStripItemDisplayStyle.Image}
+            AddHandler readPreviewIcon.Click, AddressOf PrintPreview_PrintClick
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
+            CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, readPreviewIcon)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
 
         PrintPreviewDialog1.Document = PrintDocument1
         PrintDocument1.OriginAtMargins = False

@@ -86,6 +86,8 @@ Partial Public Class annual_acc
 
                 ' A positive balance prints as a debit. A negative one prints under Credit with
                 ' its sign flipped: -150.5 shows as 150.50. A zero balance fills neither column.
+                ' The surplus row sums no rows when nothing precedes the period: its NULL counts as zero.
+                If IsDBNull(out1(rowIndex)("balance")) Then out1(rowIndex)("balance") = 0
                 If out1(rowIndex)("balance") > 0 Then
                     prnt.WriteString(g, x + 550, y, 100, 30, f_Name, 10, "r", "right", FormatNumber(out1(rowIndex)("balance"), 2), "black")
                     drtot = drtot + out1(rowIndex)("balance")

@@ -32,15 +32,19 @@ Public Class commission
     End Sub
 
     Private Sub commission_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim ToolStripButton1 As New ToolStripButton
-        ToolStripButton1.Image = DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
-        ToolStripButton1.ToolTipText = "Print"
-        ToolStripButton1.DisplayStyle = ToolStripItemDisplayStyle.Image
-        AddHandler ToolStripButton1.Click, AddressOf PrintPreview_PrintClick
-        ' Swaps the preview's first toolbar button for one that opens a printer dialog. This
-        ' assumes Controls(1) of the preview dialog is its ToolStrip.
-        DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
-        DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, ToolStripButton1)
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            Dim ToolStripButton1 As New ToolStripButton
+            ToolStripButton1.Image = DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
+            ToolStripButton1.ToolTipText = "Print"
+            ToolStripButton1.DisplayStyle = ToolStripItemDisplayStyle.Image
+            AddHandler ToolStripButton1.Click, AddressOf PrintPreview_PrintClick
+            ' Swaps the preview's first toolbar button for one that opens a printer dialog. This
+            ' assumes Controls(1) of the preview dialog is its ToolStrip.
+            DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
+            DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, ToolStripButton1)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
         dt_from.Format = DateTimePickerFormat.Custom
         dt_to.Format = DateTimePickerFormat.Custom
         dt_from.CustomFormat = "dd-MM-yyyy"

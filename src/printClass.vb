@@ -1,5 +1,18 @@
 Public Class printClass
 
+    ''' <summary>
+    ''' Under Mono the print preview has a ToolBar where .NET has a ToolStrip: its first (Print)
+    ''' button is replaced by one that calls onPrint, as the forms do with the ToolStrip.
+    ''' </summary>
+    Public Shared Sub ReplacePreviewPrintButton(dlg As PrintPreviewDialog, onPrint As EventHandler)
+        Dim bar As ToolBar = dlg.Controls.OfType(Of ToolBar)().First()
+        ' Mono's Buttons.Insert leaves a new button without its toolbar (no size, no image), so the
+        ' first button stays and only its action changes: the dialog ignores a Tag of -1.
+        Dim btn As ToolBarButton = bar.Buttons(0)
+        btn.Tag = -1
+        AddHandler bar.ButtonClick, Sub(s, e) If e.Button Is btn Then onPrint(s, e)
+    End Sub
+
     Public Sub Drline(oGraphics As Drawing.Graphics, x As Integer, y As Integer, x1 As Integer, y1 As Integer)
         oGraphics.DrawLine(Pens.Black, x, y, x1, y1)
 

@@ -94,6 +94,7 @@ Partial Class Other_income
         '
         Me.dtincome.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dtincome.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtincome.CustomFormat = "dd-MM-yyyy"
         Me.dtincome.Location = New System.Drawing.Point(120, 125)
         Me.dtincome.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.dtincome.Name = "dtincome"
@@ -521,6 +522,7 @@ Partial Class Other_income
         '
         Me.dtfrom.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dtfrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtfrom.CustomFormat = "dd-MM-yyyy"
         Me.dtfrom.Location = New System.Drawing.Point(756, 14)
         Me.dtfrom.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.dtfrom.Name = "dtfrom"
@@ -531,6 +533,7 @@ Partial Class Other_income
         '
         Me.dtto.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dtto.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtto.CustomFormat = "dd-MM-yyyy"
         Me.dtto.Location = New System.Drawing.Point(1034, 14)
         Me.dtto.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.dtto.Name = "dtto"

@@ -491,6 +491,9 @@ Public Class Other_income
     ''' the rows PrintReceipt left in out.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        printClass.DrawPage(e, AddressOf IncomePage)
+    End Sub
+    Private Sub IncomePage(e As Printing.PrintPageEventArgs)
         If temple_id = 16 Then
             Receipt_Ixveto(e)
             Exit Sub

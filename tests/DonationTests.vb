@@ -66,7 +66,7 @@ Public Class DonationTests
         f.btnsub.PerformClick()
         Assert.Contains("Enter Name", TestSession.Shown.Last)
         f.tbname.Text = name
-        Dim last = New class_vazhipadu().GetLastUserReceipt(" and r_type='C1-B'")
+        Dim last = CInt(oDb.selectdata("select coalesce(max(rpt_no),0) from receipt_no where r_type='C1-B'")(0)(0))
         f.btnsub.PerformClick()
         Dim tid = LastDonationTid()
         Assert.Equal(name, oDb.selectdata("select ent_name from donations where t_id=" & tid)(0)(0))
@@ -216,7 +216,7 @@ Public Class DonationTests
         Assert.Contains("Please enter address", TestSession.Shown.Last)
         f.txt_don_address.Text = "Temple road"
         f.txt_don_mob.Text = "9447000002"
-        Dim last = New class_vazhipadu().GetLastUserReceipt(" and r_type='C1-D'")
+        Dim last = CInt(oDb.selectdata("select coalesce(max(rpt_no),0) from receipt_no where r_type='C1-D'")(0)(0))
         f.btn_save.PerformClick()
         Dim tid = LastDonationTid()
         Dim d = oDb.selectdata("select dn.ent_id,mode,t_type,r_type,rpt_no from donations dn join t_master t on t.t_id=dn.t_id join receipt_no r on r.t_id=t.t_id where dn.t_id=" & tid)(0)

@@ -295,14 +295,14 @@ LAST_INSERT:
     Function DeleteEntity() As Boolean
         oDb.transbegin()
 
-        If UpdateDmStatus(old_dm_id, 91) = False Then
+        If DmSave() = False Then
 
             oDb.transrollback()
             Return False
 
         End If
 
-        If DmSave() = False Then
+        If UpdateDmStatus(old_dm_id, 91) = False Then
 
             oDb.transrollback()
             Return False

@@ -88,6 +88,7 @@ Public Class MasterTests
         Assert.Contains("Deleted...", TestSession.Shown)
         Assert.Equal(0, oDb.selectdata("select * from entities e inner join dm on dm.dm_id=e.dm_id where dm_status=11 and ent_name='Supplier " & tag & "'").Rows.Count)
         Assert.Equal(91, CInt(Scalar("select status from entities where dm_id=" & new_dm)))
+        Assert.Equal(91, CInt(Scalar("select dm_status from dm where dm_id=" & new_dm)))
     End Sub
 
     <Fact>

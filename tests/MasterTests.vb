@@ -372,7 +372,7 @@ Public Class MasterTests
         f.txt_rpt_start.Text = "1001"
         f.txt_leaf_count.Text = "25"
         f.Button1.PerformClick()
-        Dim books = oDb.selectdata("select rg.* from receipt_book_reg rg inner join dm on dm.dm_id=rg.dm_id where cmt_id='C1' and batch_id=" & batch & " order by book_no")
+        Dim books = oDb.selectdata("select rg.* from receipt_book_reg rg inner join dm on dm.dm_id=rg.dm_id where cmt_id='" & cmt_id & "' and batch_id=" & batch & " order by book_no")
         Assert.Equal(2, books.Rows.Count)
         Assert.Equal(1026, CInt(books(1)("rpt_start")))
 

@@ -22,6 +22,8 @@ Public Class TestSession
     Public Sub New()
         Dim port As String = If(Environment.GetEnvironmentVariable("TDS_PORT"), "14330")
         File.WriteAllText("C:\\Shivas Infotech\config.txt", "127.0.0.1," & port)
+        ' The Arathi database too is the stand-in's, never the address the settings name.
+        Brivaria.My.MySettings.Default("arathi_server") = "127.0.0.1," & port
         Dim culture As New CultureInfo("en-IN")
         CultureInfo.DefaultThreadCurrentCulture = culture
         Thread.CurrentThread.CurrentCulture = culture

@@ -48,6 +48,8 @@ Public Class External_hundi_receipt
     End Sub
 
     Private Sub External_hundi_receipt_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Controls(1) is the preview's ToolStrip under .NET; under Mono printClass swaps its ToolBar button.
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
         Dim newToolStripButton As ToolStripButton = New ToolStripButton()
         ' Replace the first preview toolbar button, reusing its icon, so printing from the preview
         ' goes through PrintDialog1. This relies on Controls(1) being the preview's ToolStrip.
@@ -57,6 +59,9 @@ Public Class External_hundi_receipt
         AddHandler newToolStripButton.Click, AddressOf PrintPreview_PrintClick
         CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
         CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, newToolStripButton)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
 
         PrintPreviewDialog1.Document = PrintDocument1
         ' With OriginAtMargins False, drawing coordinates start at the printable area and ignore
@@ -144,6 +149,8 @@ Public Class External_hundi_receipt
                 clear()
                 fillcomboholder()
                 updateHundiCount()
+                ' PRINT prints it later; RECEIVE refuses the same box again meanwhile.
+                txt_t_id.Text = x
                 Return
             End If
             ' Lists and counts are refreshed before printing so the received box drops out of the
@@ -260,6 +267,9 @@ Public Class External_hundi_receipt
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        printClass.DrawPage(e, AddressOf ReceiptPage)
+    End Sub
+    Private Sub ReceiptPage(e As PrintPageEventArgs)
         Using g As Graphics = e.Graphics
 
             Dim itemfontstd As String = "AnjaliOldlipi"

@@ -1085,6 +1085,7 @@ Public Class class_trans
 
     Public Function UpdateExernalHundiCollection(ByVal hundiid As Long, ByVal tid As Long) As Boolean
 
+        oDb.transbegin()
         Dim qry As String = "update external_hundika set booked_t_id=" & tid & " where  hundi_id=" & hundiid
         If oDb.execqry(qry) < 1 Then
             oDb.transrollback()

@@ -151,4 +151,40 @@ Public Class HundiTests
         Assert.Equal("Select a issued hundika number to edit", TestSession.Shown.Last)
         Assert.Equal(code, f.txt_code.Text)
     End Sub
+
+    ''' <summary>Receives the holder's open box through External_hundi_receipt's RECEIVE; returns the temporary receipt's t_id.</summary>
+    Friend Shared Function ReceiveBox(ent_id As Integer) As Long
+        Dim f = Brivaria.My.MyProject.Forms.External_hundi_receipt
+        f.Show()
+        f.cmb_hundi_receipt.SelectedValue = ent_id
+        TestSession.Answer = DialogResult.No   ' "Do you want to print receipt"
+        f.Button1.PerformClick()
+        TestSession.Answer = DialogResult.Yes
+        Return oDb.selectdata("select rpt_t_id from external_hundika h inner join dm on dm.dm_id=h.dm_id where dm_status=11 and h.ent_id=" & ent_id)(0)(0)
+    End Function
+
+    <Fact>
+    Public Sub ReceivesAHomeHundiBoxWithATemporaryReceipt()
+        Dim name As String = "Holder" & Now.Ticks
+        Dim box = IssueBox(name, Phone())
+        Dim tid As Long = ReceiveBox(box("ent_id"))
+        Assert.True(tid > 0)
+        Assert.Equal(6, CInt(oDb.selectdata("select t_type from t_master where t_status=11 and t_id=" & tid)(0)(0)))
+        Dim rpt As Integer = oDb.selectdata("select rpt_no from temp_receipt where t_id=" & tid)(0)(0)
+        Dim f = Brivaria.My.MyProject.Forms.External_hundi_receipt
+        Dim row = f.grid_rpt_hundi.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("t_id").Value = tid)
+        Assert.Equal("Temp-" & rpt, row.Cells("temprpt").Value)
+        Assert.Equal(box("hundi_code"), row.Cells("hundinum").Value)
+
+        ' The box just received isn't received again
+        f.Button1.PerformClick()
+        Assert.Equal("Already Received", TestSession.Shown.Last)
+        Assert.Equal(1, oDb.selectdata("select * from t_master where t_type=6 and t_status=11 and t_id>=" & tid & " and t_id in (select t_id from temp_receipt)").Rows.Count)
+
+        ' The grid's Delete cancels the receipt and opens the box again
+        ClickRow(f.grid_rpt_hundi, row.Index, f.grid_rpt_hundi.Columns("del").Index)
+        Assert.Equal("Deleted", TestSession.Shown.Last)
+        Assert.Equal(91, CInt(oDb.selectdata("select t_status from t_master where t_id=" & tid)(0)(0)))
+        Assert.Equal(0L, CLng(oDb.selectdata("select rpt_t_id from external_hundika where hundi_id=" & box("hundi_id"))(0)(0)))
+    End Sub
 End Class

@@ -13,6 +13,14 @@ Public Class fund_transfer
     Private Sub fund_transfer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Setting this raises the transfer-in handler, which hides panel_out.
         rad_transfer_in.Checked = True
+        ' Mono's preview (a ToolBar, not a ToolStrip) does not print from its own button, and it
+        ' leaves its preview controller on the document: the voucher is printed with a standard one.
+        If Not TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, Sub(s, ev)
+                                                                         PrintDocument1.PrintController = New StandardPrintController
+                                                                         PrintDocument1.Print()
+                                                                     End Sub)
+        End If
         dt.Format = DateTimePickerFormat.Custom
         dt.CustomFormat = "dd-MM-yyyy"
         dt.Value = Now

@@ -334,6 +334,7 @@ Public Class Purchase
         txtsupplier.Text = ""
         txtTid.Text = ""
         grid_mat.Rows.Clear()
+        RefreshTotal()
         ' CheckedChanged fires only if cash was not already checked, so the visibility refresh
         ' runs only on a real change.
         radcash.Checked = True

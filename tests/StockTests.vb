@@ -87,6 +87,10 @@ Partial Public Class StockTests
         Assert.Equal({800D, 800D}, {CDec(det(0)("amount")), CDec(det(1)("amount"))})
         Assert.Equal(10D, Qty(rice, 20))
         Assert.Equal("Sree Stores", oDb.selectdata("select payee_name from voucher_details where t_id=" & t_id)(0)(0))
+        f.txtsupplier.Text = "Sree Stores"
+        f.txtInvoice.Text = "X" & inv
+        f.Button1.PerformClick()
+        Assert.Contains("Nothing To save", TestSession.Shown.Last)
 
         f.Button3.PerformClick()
         Click(f, "grid_mat_trans_CellContentClick", f.grid_mat_trans, RowOf(f.grid_mat_trans, "t_id", t_id), "invoice")

@@ -283,6 +283,19 @@ Public Class CounterTests
         Assert.Equal(91, oDb.selectdata("select t_status from t_master where t_id=" & tid)(0)(0))
         Assert.Equal("Wrong offering", oDb.selectdata("select * from altered_rpts where t_id=" & tid)(0)(1))
         Assert.Equal("", v.txt_tid.Text)
+        Dim name = "Old" & Now.Ticks
+        Fresh()
+        AddLine(name, 3, 1, NewOffering(35), 1)
+        v.dtOff.Value = Today.AddDays(-1)
+        v.Button1.PerformClick()
+        Dim old As Long = New class_vazhipadu().GetBookedOfferings(" and devotee=N'" & name & "'")(0)("t_id")
+        v.chk_rpt.Checked = True
+        v.txt_rpt.Text = New class_trans().GetReceipt(old)
+        v.btn_select.PerformClick()
+        TestSession.Shown.Clear()
+        v.btnDelete.PerformClick()
+        Assert.Contains("Only Today's Receipt Can Be Deleted", TestSession.Shown)
+        Fresh()
     End Sub
 
     <Fact> Public Sub CorrectsTheDevoteeStarAndDateOfABookedOffering()

@@ -159,7 +159,8 @@ Partial Public Class VazhipaduRpt
     Private Sub btn_select_Click(sender As Object, e As EventArgs) Handles btn_select.Click
         Dim v As New class_vazhipadu
         Dim rs As DataTable
-        rs = v.GetBookedOfferings(" and r_type='" & cmt_id & "-A" & "' and rpt_no=" & Val(txt_rpt.Text))
+        ' A package receipt has a second debit line, the 611001 discount: only the payment line is joined.
+        rs = v.GetBookedOfferings(" and r_type='" & cmt_id & "-A" & "' and rpt_no=" & Val(txt_rpt.Text) & " and td.a_code<>'611001'")
         ' The early exit means every later rs(0) read has at least one row.
         If rs.Rows.Count = 0 Then
             MsgBox("Not a valid receipt")

@@ -195,6 +195,11 @@ Public Class CounterTests
         Assert.Equal(3, CInt(rs(0)("month_id")))
         Dim td = oDb.selectdata("select a_code,amount from t_details where t_id=" & rs(0)("t_id") & " order by a_code")
         Assert.Equal({"101001:400.00", "511001:500.00", "611001:100.00"}, (From r In td.AsEnumerable Select r("a_code") & ":" & CDec(r("amount")).ToString("0.00")).ToArray)
+        v.chk_rpt.Checked = True
+        v.txt_rpt.Text = New class_trans().GetReceipt(rs(0)("t_id"))
+        v.btn_select.PerformClick()
+        Assert.Equal({2, "400"}, {v.vashipadu_grid.Rows.Count, v.txt_tot.Text})
+        Fresh()
     End Sub
 
     <Fact> Public Sub SavesASetForLaterAndReusesItByPhone()

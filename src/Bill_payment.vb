@@ -216,7 +216,7 @@ Public Class Bill_payment
     ''' Paying 300 and 200, a total of 500 passes and a typed 450 returns the message.
     ''' </summary>
     Private Function validateAmount() As String
-        Dim sum As Integer = 0
+        Dim sum As Double = 0
         For i = 0 To grid_billpay.Rows.Count - 1
             sum += grid_billpay.Rows(i).Cells("balance").Value
         Next

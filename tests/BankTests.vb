@@ -242,7 +242,7 @@ Public Class BankTests
     End Sub
 
     <Fact>
-    Public Sub BillPaymentRefusesATotalThatIsNotTheSumOfThePaidBills()
+    Public Sub BillPaymentTakesOnlyATotalThatIsTheSumOfThePaidBills()
         Dim bill As Long
         Dim sup = CreditBill(bill)
         TestSession.Shown.Clear()
@@ -254,6 +254,11 @@ Public Class BankTests
         f.btn_save_billpay.PerformClick()
         Assert.Contains(" Bill total and Total column not matching", TestSession.Shown)
         Assert.Equal(0, Rows("select * from repayment_trans where bill_id=" & bill).Rows.Count)
+        f.grid_billpay.Rows(0).Cells("balance").Value = 300.5
+        f.Texttotal.Text = "300.5"
+        f.rbcash.Checked = True
+        f.btn_save_billpay.PerformClick()
+        Assert.Equal(300.5D, CDec(Rows("select amount from repayment_trans where bill_id=" & bill)(0)(0)))
         f.Close()
     End Sub
 

@@ -258,6 +258,7 @@ Public Class CounterTests
         v.txt_rpt.Text = rpt
         v.btn_select.PerformClick()
         v.rbcheque.Checked = True
+        v.tbcard.Text = ""
         TestSession.Shown.Clear()
         v.Button3.PerformClick()
         Assert.Contains(TestSession.Shown, Function(m) m.Contains("Enter payment refference no."))
@@ -407,5 +408,23 @@ Public Class CounterTests
         Run(v, "txt_date_KeyPress", v.txt_date, New KeyPressEventArgs(ChrW(13)))
         Assert.Equal("170", v.txt_tot.Text)
         Run(v, "Clear")
+    End Sub
+
+    <Fact> Public Sub TakesPaymentThroughABank()
+        Dim bank = "Bank" & Now.Ticks
+        Dim ent_id As Integer = New class_entity With {.ent_name = bank, .mob = "9400000001", .address = "Main road", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = 2, .dm_date = Now, .dm_type = 10001, .dm_status = 11}.SaveEntities()
+        Dim name = "Upi" & Now.Ticks
+        Dim v = Fresh()
+        AddLine(name, 3, 1, NewOffering(55), 1)
+        v.rbupi.Checked = True
+        TestSession.Shown.Clear()
+        v.Button1.PerformClick()
+        Assert.Contains(TestSession.Shown, Function(m) m.Contains("Select Bank") AndAlso m.Contains("Enter payment refference no."))
+        v.cbbank.SelectedValue = CStr(ent_id)
+        v.tbcard.Text = "UPI881"
+        v.Button1.PerformClick()
+        Dim rs = New class_vazhipadu().GetBookedOfferings(" and devotee=N'" & name & "'")
+        Assert.Equal({"6", "UPI881", "102001", CStr(ent_id), "55.00"}, {CStr(rs(0)("pay_mode")), rs(0)("pay_ref"), rs(0)("a_code"), CStr(rs(0)("sub_code")), CDec(rs(0)("amount")).ToString("0.00")})
+        Assert.True(v.rbcash.Checked)
     End Sub
 End Class

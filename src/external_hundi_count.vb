@@ -21,6 +21,8 @@ Public Class External_hundi_count
         fillgridcoldisplay()
         fillCombohundiyr()
 
+        ' Controls(1) is the preview's ToolStrip under .NET; under Mono printClass swaps its ToolBar button.
+        If TypeOf PrintPreviewDialog1.Controls.Item(1) Is ToolStrip Then
         Dim bn As ToolStripButton
         bn = New ToolStripButton()
         ' Replaces the preview's first toolbar button with one that goes through
@@ -33,6 +35,9 @@ Public Class External_hundi_count
         AddHandler bn.Click, AddressOf PrintPreview_PrintClick
         CType(PrintPreviewDialog1.Controls.Item(1), ToolStrip).Items.RemoveAt(0)
         CType(PrintPreviewDialog1.Controls.Item(1), ToolStrip).Items.Insert(0, bn)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
         PrintPreviewDialog1.Document = PrintDocument1
         PrintDocument1.OriginAtMargins = False
         ' Only later SHOW clicks use this accounting-year start.
@@ -816,7 +821,8 @@ Public Class External_hundi_count
                 grid_col.Rows(r).Cells("amount").Value = ""
                 Continue For
             End If
-            grid_col.Rows(r).Cells("amount").Value = Val(grid_col.Rows(r).Cells("cnt").Value) * Val(grid_col.Rows(r).Cells("value").Value) / 100
+            ' Set only when it changes: Mono raises CellValueChanged for an equal value too.
+            If Val(grid_col.Rows(r).Cells("amount").Value) <> Val(grid_col.Rows(r).Cells("cnt").Value) * Val(grid_col.Rows(r).Cells("value").Value) / 100 Then grid_col.Rows(r).Cells("amount").Value = Val(grid_col.Rows(r).Cells("cnt").Value) * Val(grid_col.Rows(r).Cells("value").Value) / 100
             total += Val(grid_col.Rows(r).Cells("cnt").Value) * Val(grid_col.Rows(r).Cells("value").Value) / 100
         Next
         tbtot.Text = total

@@ -32,6 +32,7 @@ Public Class HundiTests
 
     <Fact>
     Public Sub CountsEditsAndDeletesATempleHundiCollection()
+        Brivaria.My.MyProject.Forms.Hundika.Close()
         Dim f = Brivaria.My.MyProject.Forms.Hundika
         f.Show()
         f.btnclear.PerformClick()
@@ -81,6 +82,7 @@ Public Class HundiTests
 
     <Fact>
     Public Sub TempleHundiRefusesAMissingBoxOrAnEmptyEdit()
+        Brivaria.My.MyProject.Forms.Hundika.Close()
         Dim f = Brivaria.My.MyProject.Forms.Hundika
         f.Show()
         f.btnclear.PerformClick()
@@ -99,6 +101,7 @@ Public Class HundiTests
 
     ''' <summary>Issues the next home hundi box of this year through Hundika_allot's SAVE; returns its external_hundika row.</summary>
     Friend Shared Function IssueBox(name As String, mob As String) As DataRow
+        Brivaria.My.MyProject.Forms.Hundika_allot.Close()
         Dim f = Brivaria.My.MyProject.Forms.Hundika_allot
         f.Show()
         f.Button2.PerformClick()
@@ -112,16 +115,12 @@ Public Class HundiTests
     <Fact>
     Public Sub IssuesAHomeHundiBoxAndReassignsIt()
         Dim name As String = "Holder" & Now.Ticks
-        Dim f = Brivaria.My.MyProject.Forms.Hundika_allot
-        f.Show()
-        f.Button2.PerformClick()
-        Dim code As String = f.txt_code.Text
         Dim box = IssueBox(name, Phone())
-        Assert.Equal(code, box("hundi_code"))
+        Dim f = Brivaria.My.MyProject.Forms.Hundika_allot
         Assert.Equal(Today.Year & "-" & box("hundi_num"), box("hundi_code"))
         Assert.Equal(10011, CInt(box("dm_type")))
         Assert.Equal(11, CInt(oDb.selectdata("select ent_type from entity_ent_type where ent_id=" & box("ent_id"))(0)(0)))
-        Assert.NotEqual(code, f.txt_code.Text)
+        Assert.Equal(Today.Year & "-" & (box("hundi_num") + 1), f.txt_code.Text)
 
         ' EDIT re-assigns the loaded box: same number, new holder, old issue moved to 21
         ClickRow(f.grid_hundi_allot, f.grid_hundi_allot.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("dm_id").Value = box("dm_id")).Index)
@@ -140,6 +139,7 @@ Public Class HundiTests
 
     <Fact>
     Public Sub HundiIssueRefusesAMissingNameOrABadPhone()
+        Brivaria.My.MyProject.Forms.Hundika_allot.Close()
         Dim f = Brivaria.My.MyProject.Forms.Hundika_allot
         f.Show()
         f.Button2.PerformClick()
@@ -154,6 +154,7 @@ Public Class HundiTests
 
     ''' <summary>Receives the holder's open box through External_hundi_receipt's RECEIVE; returns the temporary receipt's t_id.</summary>
     Friend Shared Function ReceiveBox(ent_id As Integer) As Long
+        Brivaria.My.MyProject.Forms.External_hundi_receipt.Close()
         Dim f = Brivaria.My.MyProject.Forms.External_hundi_receipt
         f.Show()
         f.cmb_hundi_receipt.SelectedValue = ent_id
@@ -186,5 +187,67 @@ Public Class HundiTests
         Assert.Equal("Deleted", TestSession.Shown.Last)
         Assert.Equal(91, CInt(oDb.selectdata("select t_status from t_master where t_id=" & tid)(0)(0)))
         Assert.Equal(0L, CLng(oDb.selectdata("select rpt_t_id from external_hundika where hundi_id=" & box("hundi_id"))(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub CountsAReturnedHomeHundiBoxThenEditsAndDeletesTheCount()
+        Dim box = IssueBox("Holder" & Now.Ticks, Phone())
+        ReceiveBox(box("ent_id"))
+        Brivaria.My.MyProject.Forms.External_hundi_count.Close()
+        Dim f = Brivaria.My.MyProject.Forms.External_hundi_count
+        f.Show()
+        f.btn_clear.PerformClick()
+        f.cmb_col_name.SelectedValue = CInt(box("ent_id"))
+        Assert.Equal(CInt(box("hundi_id")), CInt(f.cmb_col_hundi.SelectedValue))
+        Count(f.grid_col, 9, "2")
+        Count(f.grid_col, 16, "1")
+        Count(f.grid_col, -1, "2.5")
+        Assert.Equal("1020", f.tbtot.Text)
+        f.btn_col_save.PerformClick()
+        Dim tid As Long = oDb.selectdata("select booked_t_id from external_hundika where hundi_id=" & box("hundi_id"))(0)(0)
+        Assert.Equal("5|C1-C|1020.00", String.Join("|", oDb.selectdata("select t_type,r_type,amount from t_master tm inner join receipt_no r on r.t_id=tm.t_id inner join t_details td on td.t_id=tm.t_id and debit=0 and a_code='513002' where tm.t_id=" & tid)(0).ItemArray))
+        Assert.Equal(3, oDb.selectdata("select * from external_hundika_collection where t_id=" & tid).Rows.Count)
+        Assert.Equal("104|2.500", String.Join("|", oDb.selectdata("select maincode,qty from assets_from_hundika where t_id=" & tid)(0).ItemArray))
+
+        ' SEARCH by year and number loads it; EDIT books a new version under the same receipt
+        f.btn_clear.PerformClick()
+        f.cb_hundi_yr.Text = box("year_id")
+        f.txt_hno.Text = box("hundi_num")
+        f.btn_chk.PerformClick()
+        Assert.Equal(tid.ToString, f.txtcoltid.Text)
+        Assert.Equal("1020", f.tbtot.Text)
+        Count(f.grid_col, 7, "1")
+        f.btn_col_edit.PerformClick()
+        Dim newtid As Long = oDb.selectdata("select booked_t_id from external_hundika where hundi_id=" & box("hundi_id"))(0)(0)
+        Assert.Equal(21, CInt(oDb.selectdata("select t_status from t_master where t_id=" & tid)(0)(0)))
+        Assert.Equal(1120D, CDec(oDb.selectdata("select amount from t_details where debit=1 and t_id=" & newtid)(0)(0)))
+        Assert.Equal(oDb.selectdata("select rpt_no from receipt_no where t_id=" & tid)(0)(0), oDb.selectdata("select rpt_no from receipt_no where t_id=" & newtid)(0)(0))
+
+        ' SHOW lists it; a click loads it and DELETE opens the box for counting again
+        f.btn_col_show.PerformClick()
+        ClickRow(f.grid_col_display, f.grid_col_display.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("col_tid").Value = newtid).Index)
+        Assert.Equal(newtid.ToString, f.txtcoltid.Text)
+        f.btn_col_delete.PerformClick()
+        Assert.Equal(91, CInt(oDb.selectdata("select t_status from t_master where t_id=" & newtid)(0)(0)))
+        Assert.Equal(0L, CLng(oDb.selectdata("select booked_t_id from external_hundika where hundi_id=" & box("hundi_id"))(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub HundiCountRefusesAnEmptyCountAndAnUncountedSearch()
+        Dim box = IssueBox("Holder" & Now.Ticks, Phone())
+        ReceiveBox(box("ent_id"))
+        Brivaria.My.MyProject.Forms.External_hundi_count.Close()
+        Dim f = Brivaria.My.MyProject.Forms.External_hundi_count
+        f.Show()
+        f.btn_clear.PerformClick()
+        f.btn_col_save.PerformClick()
+        Assert.Equal("Select Hundika" & vbCrLf & "Nothing to Save", TestSession.Shown.Last)
+        f.btn_chk.PerformClick()
+        Assert.Equal("Select Hundi Number", TestSession.Shown.Last)
+        f.cb_hundi_yr.Text = box("year_id")
+        f.txt_hno.Text = box("hundi_num")
+        f.btn_chk.PerformClick()
+        Assert.Equal("Not yet counted", TestSession.Shown.Last)
+        Assert.Equal(0L, CLng(oDb.selectdata("select booked_t_id from external_hundika where hundi_id=" & box("hundi_id"))(0)(0)))
     End Sub
 End Class

@@ -6,12 +6,17 @@ Public Class receipt_collection_reg
         ' Swaps the preview toolbar's first button for one that opens PrintDialog, so a printer
         ' can be chosen. This relies on the toolbar being Controls(1) and on its first item and
         ' image being the stock print button.
+        ' Controls(1) is the preview's ToolStrip under .NET; under Mono printClass swaps its ToolBar button.
+        If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
         PrintButton.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
         PrintButton.ToolTipText = "Print"
         PrintButton.DisplayStyle = ToolStripItemDisplayStyle.Image
         AddHandler PrintButton.Click, AddressOf PrintPreview_PrintClick
         CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
         CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, PrintButton)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
+        End If
 
         PrintPreviewDialog1.Document = PrintDocument1
         PrintDocument1.OriginAtMargins = False

@@ -115,4 +115,40 @@ Public Class ReceiptBookTests
         Assert.Equal(2, CInt(oDb.selectdata("select status from receipt_book_reg where dm_id=" & b2.book)(0)(0)))
         Assert.Equal(9, CInt(oDb.selectdata("select status from receipt_book_issue_reg where book_id=" & b2.book)(0)(0)))
     End Sub
+
+    ''' <summary>A user's typing in a grid cell, ended as the grid ends an edit.</summary>
+    Private Shared Sub Type(grid As DataGridView, row As Integer, col As String, text As String)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub ListsAHoldersCouponsAndTotalsTheCollection()
+        Dim oBook = New class_dm With {.dm_date = Today, .dm_type = dm_types.Dm_coupon_regn}
+        Assert.True(oBook.SaveCouponBookReg(oBook.GetNextCouponBatch(), 1, 1, 501, 4, 25))
+        Dim ce As New class_entity With {.ent_name = "Seller" & Now.Ticks, .mob = HundiTests.Phone(), .address = "Temple road", .district_id = 0, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Receipt_book_holders, .dm_date = Today, .dm_type = d_type.Entity_Add}
+        Dim ent As Integer = ce.SaveEntities()
+        Dim oIssue = New class_dm With {.dm_date = Today, .dm_type = dm_types.Dm_coupon_issue}
+        Assert.True(oIssue.CouponBookIssueSave(oBook.dm_id, ent, 501, 4, 1))
+
+        Brivaria.My.MyProject.Forms.coupon_collection_reg.Close()
+        Dim f = Brivaria.My.MyProject.Forms.coupon_collection_reg
+        f.Show()
+        f.txt_mob.Text = "9999999999"
+        f.txt_mob.GetType.GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.txt_mob, {New KeyEventArgs(Keys.D9)})
+        Assert.Equal("Not a receipt book holder", TestSession.Shown.Last)
+        f.cmb_name.SelectedValue = ent.ToString
+        Assert.Equal(ce.mob, f.txt_mob.Text)
+        f.cmb_book_no.SelectedValue = oBook.dm_id.ToString
+        Assert.Equal("501,502,503,504", String.Join(",", f.grid_coll.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("coupon_no").Value)))
+        Assert.Equal(25D, CDec(f.txt_value.Text))
+        Type(f.grid_coll, 0, "payee", "Ravi")
+        Type(f.grid_coll, 2, "payee", "Sita")
+        Assert.Equal("50", f.txt_tot.Text)
+        f.btn_save.PerformClick()
+        Assert.Contains(" 50 ", TestSession.Shown.Last)
+        Assert.Equal(0, oDb.selectdata("select * from coupon_collection_reg where booked_id<>0 and book_id=" & oBook.dm_id).Rows.Count)
+    End Sub
 End Class

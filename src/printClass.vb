@@ -10,8 +10,42 @@ Public Class printClass
         ' first button stays and only its action changes: the dialog ignores a Tag of -1.
         Dim btn As ToolBarButton = bar.Buttons(0)
         btn.Tag = -1
-        AddHandler bar.ButtonClick, Sub(s, e) If e.Button Is btn Then onPrint(s, e)
+        AddHandler bar.ButtonClick, Sub(s, e)
+                                        If e.Button IsNot btn Then Return
+                                        dlg.Document.PrintController = New PagePrintController
+                                        onPrint(s, e)
+                                    End Sub
     End Sub
+
+    ''' <summary>
+    ''' Prints on the printer through a bitmap per page. Under Mono the preview leaves its own
+    ''' controller on the document, and disposing e.Graphics, as the PrintPage routines do, frees
+    ''' the printer's drawing context.
+    ''' </summary>
+    Public Class PagePrintController
+        Inherits Printing.StandardPrintController
+        Private page As Bitmap
+        Private printer As Graphics
+
+        Public Overrides Function OnStartPage(document As Printing.PrintDocument, e As Printing.PrintPageEventArgs) As Graphics
+            printer = MyBase.OnStartPage(document, e)
+            ' Twice the page's hundredths of an inch either way up (Mono keeps PageBounds upright for
+            ' a landscape page), with fonts sized at 100 dpi and drawn doubled.
+            Dim side As Integer = Math.Max(e.PageBounds.Width, e.PageBounds.Height)
+            page = New Bitmap(side * 2, side * 2)
+            page.SetResolution(100, 100)
+            Dim g As Graphics = Graphics.FromImage(page)
+            g.Clear(Color.White)
+            g.ScaleTransform(2, 2)
+            Return g
+        End Function
+
+        Public Overrides Sub OnEndPage(document As Printing.PrintDocument, e As Printing.PrintPageEventArgs)
+            printer.DrawImage(page, 0, 0, page.Width \ 2, page.Height \ 2)
+            page.Dispose()
+            MyBase.OnEndPage(document, e)
+        End Sub
+    End Class
 
     Public Sub Drline(oGraphics As Drawing.Graphics, x As Integer, y As Integer, x1 As Integer, y1 As Integer)
         oGraphics.DrawLine(Pens.Black, x, y, x1, y1)

@@ -7,7 +7,7 @@ Imports System.Reflection
 ''' </summary>
 <Collection("Brivaria")>
 Public Class ReportTests
-    Private Shared ReadOnly Day As Date = #1/1/2021#.AddDays(Now.Ticks \ TimeSpan.TicksPerSecond Mod 1400)
+    Private Shared ReadOnly Day As Date = #4/2/2026#.AddDays(Now.Ticks \ TimeSpan.TicksPerSecond Mod 240)
     Private Shared o1, o2 As DataRow
     Private Shared bank As Integer
     ''' <summary>One line per previewed document: its page count, or the error its PrintPage threw.</summary>

@@ -2262,7 +2262,6 @@ Public Class class_trans
 
 
         oDb.transcommit()
-        oDb.transcommit()
         Return t_id
 
     End Function

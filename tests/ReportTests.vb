@@ -20,8 +20,19 @@ Public Class ReportTests
         o1 = NewOffering(50, 5, 2) : o2 = NewOffering(30, 3)
         BookOfferings({"Ravi", 1, o1, 2}, {"Sita", 3, o2, 1})
         BookOfferings({"Mani", 2, o1, 1})
-        Post(2, "101001", "0", "512001", 1000, "D")
-        Post(3, "101001", "0", "513001", 700, "C")
+        Dim don As New class_vazhipadu
+        don.oTm.t_type = 2 : don.oTm.t_date = Day : don.oTm.created_at = Now : don.oTm.pay_mod = 1 : don.oTm.pay_ref = "NA"
+        don.oTm.arrayTrans.Rows.Add("101001", "0", 1000, 1) : don.oTm.arrayTrans.Rows.Add("512001", "0", 1000, 0)
+        Brivaria.My.MyProject.Forms.donation.tbname.Text = "Gopalan" : Brivaria.My.MyProject.Forms.donation.tbrpt.Text = ""
+        Assert.True(don.SaveDonation("G") > 0)
+        Dim h = Brivaria.My.MyProject.Forms.Hundika
+        h.Show() : h.cmbhundi.SelectedIndex = 1 : h.tboldrpt.Text = ""
+        For Each r As DataGridViewRow In h.gvdenominations.Rows
+            r.Cells("cnt").Value = If(r.Cells("deno").Value.ToString.EndsWith("500"), "1", If(r.Cells("deno").Value.ToString.EndsWith("100"), "2", ""))
+        Next
+        Dim hundi As New class_trans With {.t_type = 3, .t_date = Day, .created_at = Now, .pay_mod = 1, .description = "Hundika collection"}
+        hundi.arrayTrans.Rows.Add("101001", "0", 700, 1) : hundi.arrayTrans.Rows.Add("513001", "0", 700, 0)
+        Assert.True(hundi.SaveHundi())
         Post(4, "101001", "0", "521001", 250, "C")
         bank = New class_entity With {.ent_name = "Bank" & Now.Ticks, .mob = "9400000001", .address = "Main road", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Bank, .dm_date = Now, .dm_type = 10001, .dm_status = 11}.SaveEntities()
         Post(51, "102001", bank, "101001", 500, "")
@@ -156,5 +167,182 @@ Public Class ReportTests
         f.cbcashier.SelectedIndex = 0
         f.btshow.PerformClick()
         AssertPrinted(7)
+    End Sub
+    <Fact>
+    Public Sub CashBookCarriesTheCashAndBankBalances()
+        Printed.Clear()
+        Dim hub = Brivaria.My.MyProject.Forms.Report
+        hub.Show()
+        hub.mnu_14.PerformClick()
+        Dim f = Brivaria.My.MyProject.Forms.Report_cashbook
+        Preview(f.PrintPreviewDialog1)
+        f.dtfrom.Value = Day : f.dtto.Value = Day
+        f.Button1.PerformClick()
+        AssertPrinted(1)
+        Dim t As New class_trans
+        Dim day1 = Format(Day, "yyyy-MM-dd")
+        ' Cash in: 180 + 1000 + 700 + 250; out: 500 to the bank and 300 to the deposit.
+        Assert.Equal(1330.0, t.GetAccBalance("101001", "0", day1, "cb") - t.GetAccBalance("101001", "0", day1, "ob"))
+        Assert.Equal(380.0, t.GetAccBalance("102001", bank, day1, "cb"))
+    End Sub
+
+    ''' <summary>Rows put into the Arathi program's database temple: one receipt of an offering, qty 2 at 20.</summary>
+    Private Shared Function ArathiOffering() As Integer
+        Dim id = CInt(Now.Ticks Mod 100000000)
+        Using c As New SqlClient.SqlConnection("server=127.0.0.1," & If(Environment.GetEnvironmentVariable("TDS_PORT"), "14330") & ";uid=sa;pwd=x;database=temple")
+            c.Open()
+            For Each q In {"insert into t_header values(@id,@d,11,1,1,N'Devan')", "insert into receiptmaster values(@id,77)",
+                           "insert into offeringdetails values(@id,@id,@id,1,2,1)", "insert into offering_master values(@id,@id,N'Pushpanjali',@id)",
+                           "insert into devatha values(@id,N'Sastha')", "insert into offering_rates values(@id,20)"}
+                Dim cm As New SqlClient.SqlCommand(q, c)
+                cm.Parameters.AddWithValue("@id", id) : cm.Parameters.AddWithValue("@d", Day)
+                cm.ExecuteNonQuery()
+            Next
+        End Using
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub ArathiReportReadsTheArathiDatabaseForTemples1And13()
+        Printed.Clear()
+        Brivaria.My.MySettings.Default("arathi_server") = "127.0.0.1," & If(Environment.GetEnvironmentVariable("TDS_PORT"), "14330")
+        Dim id = ArathiOffering()
+        Dim collection = New class_Ararhi().ElnemexCollectionFromOfferings(Day, Day)
+        Assert.Equal(40.0, CDbl(collection.Select("poojaid=" & id)(0)("amount")))
+        Try
+            For Each temple In {1, 13}
+                temple_id = temple
+                Dim f As New Report_Offerings_new
+                Preview(f.PrintPreviewDialog1)
+                f.Show()
+                Assert.True(f.chk_elnemex.Enabled)
+                f.dt_from.Value = Day : f.chk_elnemex.Checked = True
+                f.Button1.PerformClick()
+                Dim row = f.grid_off.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("code").Value = id)
+                Assert.Equal(2.0, CDbl(row.Cells("qty").Value))
+                row.Cells("chk").Value = True
+                f.Button3.PerformClick()
+                f.Dispose()
+            Next
+            Dim rc As New Report_collection
+            Preview(rc.PrintPreviewDialog1)
+            rc.Show()
+            rc.dtcollfrom.Value = Day : rc.dtcollto.Value = Day : rc.chk_elnemex.Checked = True
+            rc.btnAll.PerformClick()
+            rc.Dispose()
+        Finally
+            temple_id = 2
+        End Try
+        AssertPrinted(3)
+        Dim other As New Report_Offerings_new
+        other.Show()
+        Assert.False(other.chk_elnemex.Enabled)
+        other.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub DailyOfferingListConsolidatesAndDetailsTheTickedOfferings()
+        Printed.Clear()
+        Dim f = Brivaria.My.MyProject.Forms.Report_Offerings_new
+        Preview(f.PrintPreviewDialog1)
+        f.Show()
+        f.dt_from.Value = Day
+        f.Button1.PerformClick()
+        Dim row = f.grid_off.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("code").Value = o1("offering_id"))
+        Assert.Equal(3.0, CDbl(row.Cells("qty").Value))
+        TestSession.Shown.Clear()
+        f.Button2.PerformClick()
+        Assert.Single(TestSession.Shown)
+        f.chk_all.Checked = True
+        f.Button2.PerformClick()
+        Dim names = f.grid_det.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("devotee").Value).ToList
+        Assert.Contains("Ravi", names) : Assert.Contains("Sita", names) : Assert.Contains("Mani", names)
+        f.Button3.PerformClick()
+        f.Button4.PerformClick()
+        AssertPrinted(2)
+    End Sub
+
+    <Fact>
+    Public Sub LedgerPrintsAnAccountAndItsSubsidiaryLedgers()
+        Printed.Clear()
+        Dim f = Brivaria.My.MyProject.Forms.Report_ledger
+        Preview(f.PrintPreviewDialog1)
+        f.Show()
+        f.dtfrom.Value = Day : f.dtto.Value = Day
+        f.Button1.PerformClick()
+        Dim rows = f.grid_ledger.Rows.Cast(Of DataGridViewRow).ToList
+        ClickCell(f.grid_ledger, rows.FindIndex(Function(r) r.Cells("acc_code").Value.ToString = "101001"), "btn_show")
+        ClickCell(f.grid_ledger, rows.FindIndex(Function(r) r.Cells("acc_code").Value.ToString = "511001"), "btn_show")
+        ClickCell(f.grid_ledger, rows.FindIndex(Function(r) r.Cells("acc_code").Value.ToString = "102001"), "btn_sub")
+        ClickCell(f.grid_sub, f.grid_sub.Rows.Cast(Of DataGridViewRow).ToList.FindIndex(Function(r) r.Cells("sub_acc").Value.ToString = bank.ToString), "btn_sub_show")
+        AssertPrinted(3)
+        Dim ledger As DataTable = New class_report().GetTransactionForLedger(Day, Day, 101001)
+        Assert.Equal(1330.0, ledger.AsEnumerable.Sum(Function(r) If(r("debit") = 1, 1, -1) * CDbl(r("amount"))))
+    End Sub
+
+    <Fact>
+    Public Sub AnnualAccountsPrintEveryStatementOnA4AndLegal()
+        Printed.Clear()
+        Dim f = Brivaria.My.MyProject.Forms.annual_acc
+        Preview(f.PrintPreviewDialog1)
+        f.Show()
+        f.rddt.Checked = True
+        f.dtfrom.Value = Day : f.dtto.Value = Day
+        For Each paper In {f.rad_a4, f.rad_leg}
+            paper.Checked = True
+            For Each b In {f.Button1, f.btn_trial_balance, f.Button2, f.Button3, f.Button4, f.Button5, f.Button6, f.Button7, f.Button8, f.Button9}
+                b.PerformClick()
+            Next
+        Next
+        f.rad_a4.Checked = True
+        AssertPrinted(20)
+        Dim tb = New class_accounts().GetTB(Day, Day)
+        Assert.Equal(0.0, tb.AsEnumerable.Where(Function(r) Not IsDBNull(r("balance"))).Sum(Function(r) CDbl(r("balance"))), 2)
+        Dim ie = New class_accounts().IncomeAndExpense(Day, Day)
+        Assert.Equal(2130.0 - 120, ie.AsEnumerable.Sum(Function(r) CDbl(r("Income")) - CDbl(r("expense"))))
+        Dim hundi = New class_collection_reports().HundiConsolidate(Day, Day)
+        Assert.Equal(700.0, hundi.AsEnumerable.Where(Function(r) Not IsDBNull(r("amt"))).Sum(Function(r) CDbl(r("amt"))))
+    End Sub
+
+    <Fact>
+    Public Sub FixedDepositRegisterListsTheDepositsOfAllOrOneBank()
+        Printed.Clear()
+        Dim f As New Report_FD_Register
+        Preview(f.PrintPreviewDialog1)
+        f.Show()
+        f.dtfd.Value = Day
+        f.Button1.PerformClick()
+        Assert.Contains(f.grid_fd.Rows.Cast(Of DataGridViewRow), Function(r) r.Cells("fd_no").Value = "FD" & Day.Ticks)
+        f.cmb_fd_banks.SelectedValue = bank.ToString
+        f.Button1.PerformClick()
+        Dim row = f.grid_fd.Rows.Cast(Of DataGridViewRow).Single
+        Assert.Equal(300.0, CDbl(row.Cells("amt").Value))
+        Assert.Equal(7.5, CDbl(row.Cells("int").Value))
+        f.Button2.PerformClick()
+        f.Dispose()
+        AssertPrinted(1)
+    End Sub
+
+    <Fact>
+    Public Sub CommissionIsAPercentageOfTheRateOrPerUnitInTemple1()
+        Printed.Clear()
+        Dim f = Brivaria.My.MyProject.Forms.commission
+        Preview(f.PrintPreviewDialog1)
+        f.Show()
+        f.dt_from.Value = Day : f.dt_to.Value = Day
+        Dim det As DataTable = GetType(commission).GetField("det", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+        Dim priest As String = det.Columns(2).ColumnName
+        f.btn_show.PerformClick()
+        ' 5% of 50 for 3, 3% of 30 for 1.
+        Assert.Equal(7.5, CDbl(det.Select("വഴിപാട്='" & o1("offering_name") & "'")(0)(priest)))
+        Assert.Equal(8.4, CDbl(det.Select("വഴിപാട്='ആകെ'")(0)(priest)), 2)
+        temple_id = 1
+        Try
+            f.btn_show.PerformClick()
+        Finally
+            temple_id = 2
+        End Try
+        Assert.Equal(15.0, CDbl(det.Select("വഴിപാട്='" & o1("offering_name") & "'")(0)(priest)))
+        AssertPrinted(2)
     End Sub
 End Class

@@ -13,8 +13,7 @@ Public Class Other_income
     Dim out As DataTable
     Dim psz As New Printing.PaperSize
     Private Sub Other_income_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Mono's preview dialog has a ToolBar, not a ToolStrip, in that place: there its own print
-        ' button (which prints the same document) stays.
+        ' Mono's preview dialog has a ToolBar, not a ToolStrip, in that place.
         If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
         Dim btnp As New ToolStripButton
         btnp.Image = DirectCast(Me.PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)
@@ -26,6 +25,8 @@ Public Class Other_income
         ' and reuses image 0 from its ImageList.
         DirectCast(Me.PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
         DirectCast(Me.PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, DirectCast(btnp, System.Windows.Forms.ToolStripItem))
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
         End If
         PrintPreviewDialog1.Document = PrintDocument1
 

@@ -2,8 +2,7 @@ Partial Public Class donation
     Inherits System.Windows.Forms.Form
 
     Private Sub donation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Mono's preview dialog has a ToolBar, not a ToolStrip, in that place: there its own print
-        ' button (which prints the same document) stays.
+        ' Mono's preview dialog has a ToolBar, not a ToolStrip, in that place.
         If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
         Dim PrintButton As ToolStripButton = New ToolStripButton()
         ' Assumes the preview dialog's second child control is its ToolStrip; any other control
@@ -19,6 +18,8 @@ Partial Public Class donation
         CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0) 'For remove default print button in print preview
         'For add custom printbutton
         CType(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, PrintButton)
+        Else
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf Me.PrintPreview_PrintClick)
         End If
         PrintPreviewDialog1.Document = PrintDocument1
         ' With False, drawing coordinates in the print handler start at the printable area's

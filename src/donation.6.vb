@@ -197,6 +197,30 @@ Partial Public Class donation
         dt3.Dispose()
 
     End Sub
+    ' Mono keeps a picked item's name, not its key, in the cell, and in the new-entry row raises
+    ' CellValueChanged before the row is added: the key is written once the pick is committed,
+    ' and the cell shows the name for it.
+    Private Sub grid_don_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles grid_don.EditingControlShowing
+        Dim cb = TryCast(e.Control, ComboBox)
+        If cb Is Nothing Then Exit Sub
+        RemoveHandler cb.SelectionChangeCommitted, AddressOf ItemPicked
+        AddHandler cb.SelectionChangeCommitted, AddressOf ItemPicked
+    End Sub
+    Private Sub ItemPicked(sender As Object, e As EventArgs)
+        Dim r As Integer = grid_don.CurrentCell.RowIndex, c As Integer = grid_don.CurrentCell.ColumnIndex
+        RemoveHandler grid_don.CellValueChanged, AddressOf grid_don_CellValueChanged
+        grid_don.EndEdit()
+        AddHandler grid_don.CellValueChanged, AddressOf grid_don_CellValueChanged
+        grid_don.CurrentCell = grid_don.Rows(r).Cells(c)
+        grid_don.CurrentCell.Value = CType(sender, ComboBox).SelectedValue
+    End Sub
+    Private Sub grid_don_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles grid_don.CellFormatting
+        Dim cell = TryCast(grid_don.Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewComboBoxCell)
+        If cell Is Nothing OrElse cell.DataSource Is Nothing Then Exit Sub
+        For Each kv As KeyValuePair(Of String, String) In CType(cell.DataSource, BindingSource)
+            If kv.Key = CStr(e.Value) Then e.Value = kv.Value : e.FormattingApplied = True
+        Next
+    End Sub
     Private Sub grid_don_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_don.CellContentClick
 
     End Sub

@@ -134,12 +134,16 @@ Public Class DonationTests
         Dim f = MoneyForm("Goods " & Now.Ticks, "")
         f.rbgoods.Checked = True
         Dim grid = f.grid_don
+        ' each item picked in the new-entry row's list, as the user does
         For Each id In ids
-            Dim row = grid.Rows(grid.Rows.Add())
-            grid.CurrentCell = row.Cells("item_name")
-            row.Cells("item_name").Value = id.ToString
+            grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("item_name")
+            grid.BeginEdit(True)
+            Dim pick = CType(grid.EditingControl, ComboBox)
+            pick.SelectedValue = id.ToString
+            pick.GetType.GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(pick, {EventArgs.Empty})
         Next
-        Assert.Equal("Kg", grid.Rows(0).Cells("unit").Value)
+        Assert.Equal(ids(1).ToString & "|Ltr", grid.Rows(1).Cells("item_id").Value & "|" & grid.Rows(1).Cells("unit").Value)
+        Assert.StartsWith("Rice ", CStr(grid.Rows(0).Cells("item_name").FormattedValue))
         f.btnsub.PerformClick()
         Assert.Contains("Quantiry not entered", TestSession.Shown.Last)
         grid.Rows(0).Cells("qty").Value = "25"

@@ -181,6 +181,29 @@ Public Class DonationTests
         End Try
     End Sub
 
+    ''' <summary>A UPI gift posts to the bank picked; Select loads the bank and phone back.</summary>
+    <Fact>
+    Public Sub UpiDonationGoesToTheChosenBank()
+        Dim ce As New class_entity With {.ent_name = "Bank " & Now.Ticks, .mob = "9400000003", .address = "Main road", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = 2, .dm_date = Now, .dm_type = 10001, .dm_status = 11}
+        Dim bank As Integer = ce.SaveEntities()
+        Dim f = MoneyForm("Upi " & Now.Ticks, "301")
+        f.rbupi.Checked = True
+        f.cmb_bank.SelectedValue = "0"
+        f.btnsub.PerformClick()
+        Assert.Contains("Enter Phone Number", TestSession.Shown.Last)
+        f.cmb_bank.SelectedValue = bank.ToString
+        f.tbcard.Text = "9447000003"
+        f.btnsub.PerformClick()
+        Dim tid = LastDonationTid()
+        Assert.Equal("301.00|102001|" & bank & "|1,301.00|512002|0|0", String.Join(",", oDb.selectdata("select amount,a_code,sub_code,debit from t_details where t_id=" & tid & " order by debit desc").AsEnumerable.Select(Function(r) r(0) & "|" & r(1) & "|" & r(2) & "|" & r(3))))
+        Assert.Equal("6|9447000003", String.Join("|", oDb.selectdata("select pay_mode,pay_ref from receipt_no where t_id=" & tid)(0).ItemArray))
+        f.tbrpt.Text = Rpt(tid)
+        f.Button1.PerformClick()
+        Assert.True(f.rbupi.Checked)
+        Assert.Equal(bank.ToString, f.cmb_bank.SelectedValue)
+        Assert.Equal("9447000003", f.tbcard.Text)
+    End Sub
+
     Private Shared Function AssetForm() As DonationAssets
         Dim f = Brivaria.My.MyProject.Forms.DonationAssets
         f.Show()

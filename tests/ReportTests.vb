@@ -345,4 +345,41 @@ Public Class ReportTests
         Assert.Equal(15.0, CDbl(det.Select("വഴിപാട്='" & o1("offering_name") & "'")(0)(priest)))
         AssertPrinted(2)
     End Sub
+
+    <Fact>
+    Public Sub HomeHundiReportsListIssuedReturnedAndCountedBoxes()
+        Printed.Clear()
+        ' A box allotted to a holder, returned and counted (2 x 500), through the class methods
+        ' Hundika_allot, External_hundi_receipt and External_hundi_count call.
+        Dim holder = New class_entity With {.ent_name = "Holder" & Now.Ticks, .mob = "9400000002", .address = "East street", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = 11, .dm_date = Day, .dm_type = 10001, .dm_status = 11}.SaveEntities()
+        Dim allot = New class_dm With {.dm_id = -1, .dm_type = d_type.Hundi_allot, .dm_date = Day}.SaveExternalHundiAllot(holder, Day)
+        Dim box = oDb.selectdata("select hundi_id, hundi_code from external_hundika where dm_id=" & allot)(0)
+        Assert.True(New class_trans With {.t_date = Day, .t_status = 11, .t_type = 6, .description = "Receipt of hundiks box"}.SaveExternalHundiTempReceipt(box("hundi_code")) > 0)
+        Dim c = Brivaria.My.MyProject.Forms.External_hundi_count
+        c.Show()
+        c.cmb_col_hundi.DataSource = New BindingSource(New Dictionary(Of String, String) From {{box("hundi_id").ToString, box("hundi_code")}}, Nothing)
+        c.cmb_col_hundi.DisplayMember = "Value" : c.cmb_col_hundi.ValueMember = "Key"
+        Dim note500 = oDb.selectdata("select id from denominations where value=50000")(0)(0)
+        For Each r As DataGridViewRow In c.grid_col.Rows
+            r.Cells("cnt").Value = If(r.Cells("id").Value = note500, "2", "")
+        Next
+        Dim count As New class_trans With {.t_type = 5, .t_date = Day, .created_at = Now, .pay_mod = 1, .pay_ref = "0", .description = "Exeternal hundika box collection"}
+        count.arrayTrans.Rows.Add("101001", "0", 1000, 1) : count.arrayTrans.Rows.Add("513002", "0", 1000, 0)
+        Assert.True(count.SaveExternalHundi(box("hundi_id")) > 0)
+
+        Dim f = Brivaria.My.MyProject.Forms.Report_hundika
+        Preview(f.PrintPreviewDialog1)
+        f.Show()
+        f.dt_hundi_from.Value = Day : f.dt_hundi_to.Value = Day
+        f.btn_hundi_holders.PerformClick()
+        f.btn_hundi_return.PerformClick()
+        f.btn_hundi_count.PerformClick()
+        Dim row = f.grid_hundi_count.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("hundi_no").Value = box("hundi_code"))
+        Assert.Equal(1000.0, CDbl(row.Cells("amt").Value))
+        f.grid_hundi_count.CurrentCell = row.Cells("rpt")
+        f.grid_hundi_count.GetType().GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.grid_hundi_count, {New DataGridViewCellEventArgs(f.grid_hundi_count.Columns("rpt").Index, row.Index)})
+        f.btn_hundilist.PerformClick()
+        f.shortprint.PerformClick()
+        AssertPrinted(5)
+    End Sub
 End Class

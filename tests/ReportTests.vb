@@ -382,4 +382,57 @@ Public Class ReportTests
         f.shortprint.PerformClick()
         AssertPrinted(5)
     End Sub
+
+    <Fact>
+    Public Sub ReceiptBookReportsTotalTheCollectionsByHolderBookAndPurpose()
+        Printed.Clear()
+        ' Receipt books are the festival committee's: a book of 10 registered, issued to a holder
+        ' and two of its receipts collected, through the class methods receipt_register and
+        ' receipt_collection_reg call.
+        cmt_id = "C2"
+        Try
+            Dim holder = New class_entity With {.ent_name = "Collector" & Now.Ticks, .mob = "9400000003", .address = "West street", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Receipt_book_holders, .dm_date = Day, .dm_type = 10001, .dm_status = 11}.SaveEntities()
+            Dim batch = CInt(Now.Ticks Mod 1000000)
+            Assert.True(New class_dm With {.dm_date = Day, .dm_type = d_type.ReceiptBookRegister_setup}.SaveReceiptBookReg(batch, 1, 1, 1, 10))
+            Dim book = oDb.selectdata("select dm_id from receipt_book_reg where batch_id=" & batch)(0)(0)
+            Dim issue As New class_dm With {.dm_date = Day, .dm_type = d_type.ReceiptBookIssue}
+            Assert.True(issue.ReceiptBookIssueSave(book, holder, 1, 10, 1))
+            Dim g = Brivaria.My.MyProject.Forms.receipt_collection_reg.grid_rpt
+            g.Rows.Clear()
+            For Each r In {New Object() {1, "Kumar", "Festival", "100"}, New Object() {2, "Latha", "", "50"}}
+                Dim row = g.Rows(g.Rows.Add())
+                row.Cells("dm_id").Value = issue.dm_id : row.Cells("book_id").Value = book
+                row.Cells("rpt_no").Value = r(0) : row.Cells("payee").Value = r(1) : row.Cells("purp").Value = r(2) : row.Cells("amt").Value = r(3)
+            Next
+            Dim t As New class_trans With {.t_type = 8, .t_date = Day, .created_at = Now, .pay_mod = 1, .pay_ref = "NA", .description = "Receipt book collection"}
+            t.arrayTrans.Rows.Add("101001", "0", 150, 1) : t.arrayTrans.Rows.Add("514001", "0", 150, 0)
+            Assert.True(t.ReceeiptCollectionSave(holder) > 0)
+            g.Rows.Clear()
+
+            Dim f As New Report_receipt
+            Preview(f.PrintPreviewDialog1)
+            f.Show()
+            f.dt_from.Value = Day : f.dt_to.Value = Day
+            f.btn_rpt_holders.PerformClick()
+            Dim click = Sub(grid As DataGridView, row As Integer, col As String)
+                            grid.CurrentCell = grid.Rows(row).Cells(col)
+                            grid.GetType().GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(col).Index, row)})
+                        End Sub
+            For Each b In {f.btn_coll, f.btn_bookwise}
+                b.PerformClick()
+                Dim row = f.grid_entitywise.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("ent_id").Value = holder)
+                Assert.Equal(150.0, CDbl(row.Cells("amt").Value))
+                click(f.grid_entitywise, row.Index, "detail")
+            Next
+            f.btn_purpose.PerformClick()
+            Dim general = f.grid_purp.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("purpose").Value = "General")
+            Assert.True(CDbl(general.Cells("purp_amt").Value) >= 50)
+            click(f.grid_purp, general.Index, "det")
+            f.Button1.PerformClick()
+            f.Dispose()
+        Finally
+            cmt_id = "C1"
+        End Try
+        AssertPrinted(5)
+    End Sub
 End Class

@@ -162,7 +162,7 @@ Partial Class receipt_collection_reg
         Me.grid_rpt.RowHeadersWidth = 62
         DataGridViewCellStyle5.Font = New System.Drawing.Font("AnjaliOldLipi", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.grid_rpt.RowsDefaultCellStyle = DataGridViewCellStyle5
-        Me.grid_rpt.RowTemplate.Height = 24
+        Me.grid_rpt.RowTemplate.Height = 30
         Me.grid_rpt.Size = New System.Drawing.Size(855, 671)
         Me.grid_rpt.TabIndex = 4
         '

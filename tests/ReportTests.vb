@@ -20,6 +20,7 @@ Public Class ReportTests
         o1 = NewOffering(50, 5, 2) : o2 = NewOffering(30, 3)
         BookOfferings({"Ravi", 1, o1, 2}, {"Sita", 3, o2, 1})
         BookOfferings({"Mani", 2, o1, 1})
+        Assert.True(New class_trans().TransDelete(BookOfferings({"Cancelled", 4, o2, 5}), 91))
         Dim don As New class_vazhipadu
         don.oTm.t_type = 2 : don.oTm.t_date = Day : don.oTm.created_at = Now : don.oTm.pay_mod = 1 : don.oTm.pay_ref = "NA"
         don.oTm.arrayTrans.Rows.Add("101001", "0", 1000, 1) : don.oTm.arrayTrans.Rows.Add("512001", "0", 1000, 0)
@@ -60,7 +61,7 @@ Public Class ReportTests
     End Function
 
     ''' <summary>Books (devotee, star, offering, qty) lines on Day, paid in cash, through class_vazhipadu.SaveOfferings as VazhipaduRpt calls it.</summary>
-    Private Shared Sub BookOfferings(ParamArray lines As Object()())
+    Private Shared Function BookOfferings(ParamArray lines As Object()()) As Long
         Dim g = Brivaria.My.MyProject.Forms.VazhipaduRpt.vashipadu_grid
         g.Rows.Clear()
         Dim total As Double = 0
@@ -76,9 +77,11 @@ Public Class ReportTests
         v.oTm.t_type = 1 : v.oTm.t_date = Day : v.oTm.created_at = Now : v.oTm.pay_mod = 1 : v.oTm.pay_ref = "NA"
         v.oTm.arrayTrans.Rows.Add("101001", "0", total, 1)
         v.oTm.arrayTrans.Rows.Add("511001", "0", total, 0)
-        Assert.True(v.SaveOfferings(0) > 0)
+        Dim tid = v.SaveOfferings(0)
+        Assert.True(tid > 0)
         g.Rows.Clear()
-    End Sub
+        Return tid
+    End Function
 
     ''' <summary>A cash (or bank) entry of t_type through class_trans.TransSave with a receipt of series r_type, as the entry screens make it.</summary>
     Private Shared Sub Post(t_type As Integer, dr As String, dr_sub As String, cr As String, amt As Double, r_type As String)
@@ -166,7 +169,32 @@ Public Class ReportTests
         Assert.Contains("Administrator", f.cbcashier.Items.Cast(Of Object).Select(Function(i) f.cbcashier.GetItemText(i)))
         f.cbcashier.SelectedIndex = 0
         f.btshow.PerformClick()
-        AssertPrinted(7)
+        Assert.Contains(New class_collection_reports().GetDeletedOfferings(Day, Day).AsEnumerable, Function(r) r("devotee") = "Cancelled")
+        f.btnhundi.PerformClick()
+        TestSession.Shown.Clear()
+        f.btshow.PerformClick()
+        Assert.Equal({"You have not selected anything"}, TestSession.Shown)
+        Dim hundi = f.gvhundi.Rows.Cast(Of DataGridViewRow).Single(Function(r) CDbl(r.Cells("amt").Value) = 700)
+        hundi.Cells("id").Value = True
+        f.btshow.PerformClick()
+        Assert.False(f.Button4.Visible)
+        ' No screen sets an offering's group; temple 16's offerings have theirs.
+        oDb.execqry("update offerings set group_id=1 where offering_id=" & o1("offering_id"))
+        oDb.execqry("update offerings set group_id=2 where offering_id=" & o2("offering_id"))
+        temple_id = 16
+        Try
+            Dim groups As New Report_collection
+            Preview(groups.PrintPreviewDialog1)
+            groups.Show()
+            groups.dtcollfrom.Value = Day : groups.dtcollto.Value = Day
+            Assert.True(groups.Button4.Visible)
+            groups.Button4.PerformClick()
+            groups.Dispose()
+        Finally
+            temple_id = 2
+        End Try
+        Assert.Equal(2130.0, New class_collection_reports().GetGroupWiseCollection(Day, Day).AsEnumerable.Sum(Function(r) CDbl(r("amt"))))
+        AssertPrinted(9)
     End Sub
     <Fact>
     Public Sub CashBookCarriesTheCashAndBankBalances()

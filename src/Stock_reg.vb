@@ -19,8 +19,7 @@ Public Class Stock_reg
     ''' position.
     ''' </summary>
     Private Sub Stock_reg_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Mono's preview dialog has a ToolBar, not a ToolStrip, in that place, and its own print
-        ' button prints nothing: that button is joined to PrintPreview_PrintClick instead.
+        ' Mono's preview dialog has a ToolBar, not a ToolStrip, in that place.
         If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
         Dim tbtnPrint As New ToolStripButton
         tbtnPrint.Image = DirectCast(DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0), Image)
@@ -32,8 +31,7 @@ Public Class Stock_reg
         DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).Items.RemoveAt(0)
         DirectCast(PrintPreviewDialog1.Controls(1), ToolStrip).Items.Insert(0, tbtnPrint)
         Else
-            Dim bar As ToolBar = PrintPreviewDialog1.Controls.OfType(Of ToolBar)().First()
-            AddHandler bar.ButtonClick, Sub(s, ev) If ev.Button Is bar.Buttons(0) Then PrintPreview_PrintClick(s, ev)
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, AddressOf PrintPreview_PrintClick)
         End If
         dt1.Format = DateTimePickerFormat.Custom
         dt2.Format = DateTimePickerFormat.Custom
@@ -109,9 +107,6 @@ Public Class Stock_reg
             PrintDialog1.Document = PrintDocument1
             PrintDialog1.AllowSomePages = True
             If PrintDialog1.ShowDialog() = DialogResult.OK Then
-                ' Mono's preview leaves its own controller on the document, which prints to the
-                ' preview again.
-                PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
                 PrintDocument1.Print()
             End If
 
@@ -129,9 +124,6 @@ Public Class Stock_reg
     ''' 780, and each row is 40 units lower than the last. Each call resumes from rowCount.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        printClass.DrawPage(e, AddressOf RegisterPage)
-    End Sub
-    Private Sub RegisterPage(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim font = "AnjaliOldlipi"
         Dim marginTop, marginLeft, pageRows As Integer
         Using gr As Graphics = e.Graphics

@@ -135,3 +135,41 @@ Public Class AssetTests
         f.Dispose()
     End Sub
 End Class
+
+Partial Public Class AssetTests
+    ''' <summary>A credit purchase needs a supplier, and a sale of more than the lot holds is refused.</summary>
+    <Fact>
+    Public Sub CreditPurchaseNeedsASupplierAndASaleNoMoreThanTheStock()
+        Dim tk = Now.Ticks
+        Dim sup_id = NewSupplier("Supplier" & tk)
+        Assert.True(New class_accounts().SaveAssetCodes(113001, "Crown" & tk, "Nos"))
+        Dim p = Brivaria.My.MyProject.Forms.Asset_purchase
+        p.Show()
+        AddLine(p, "113", 113001, "Crown" & tk, "Gold crown" & tk, "1", "50000")
+        p.rd_credit.Checked = True
+        p.txt_invoice.Text = "A" & tk
+        p.btn_save.PerformClick()
+        Assert.Equal("Select supplier", TestSession.Shown.Last)
+        Assert.Equal(0, oDb.selectdata("select count(*) from purchase_master where invoice_no='A" & tk & "'")(0)(0))
+        p.cmb_supplier.SelectedValue = sup_id
+        p.btn_save.PerformClick()
+        Dim bought As Long = oDb.selectdata("select t_id from purchase_master where invoice_no='A" & tk & "'")(0)(0)
+        Assert.Equal("113001 dr 50000 201001 cr 50000", Details(bought))
+        p.Dispose()
+
+        Dim f = Brivaria.My.MyProject.Forms.asset_sales
+        f.Show()
+        f.cmb_group.SelectedValue = 113L
+        f.cmb_asset.SelectedValue = 113001L
+        Click(f, "grid_asset_CellClick", f.grid_asset, RowOf(f.grid_asset, "aquired_id", bought), "asset_name")
+        f.txt_s_qty.Text = "2"
+        f.txt_s_value.Text = "90000"
+        f.cmb_buyer.SelectedValue = CLng(sup_id)
+        f.rad_cash.Checked = True
+        f.txt_descri.Text = "Sale " & tk
+        f.Button1.PerformClick()
+        Assert.Contains("വില്പന അളവ് സ്റ്റോക്കിനെക്കാൾ കൂടുതൽ", TestSession.Shown.Last)
+        Assert.Equal(0, oDb.selectdata("select count(*) from t_master where description='Sale " & tk & "'")(0)(0))
+        f.Dispose()
+    End Sub
+End Class

@@ -170,3 +170,32 @@ Partial Public Class StockTests
         r.Dispose()
     End Sub
 End Class
+
+Partial Public Class StockTests
+    ''' <summary>
+    ''' A purchase without an invoice number is refused; temple 12 numbers its vouchers by the
+    ''' calendar year (the seeded temple 2 by the financial year, as the purchase test shows).
+    ''' </summary>
+    <Fact>
+    Public Sub PurchaseNeedsAnInvoiceAndTemple12VouchersByYear()
+        Dim rice = NewMaterial("Rice" & Now.Ticks)
+        Dim f = Brivaria.My.MyProject.Forms.Purchase
+        f.Show()
+        AddLine(f, rice, "5", "250")
+        f.txtsupplier.Text = "Sree Stores"
+        Dim before = oDb.selectdata("select count(*) from purchase_master")(0)(0)
+        f.Button1.PerformClick()
+        Assert.Equal("Enter invoice number", TestSession.Shown.Last)
+        Assert.Equal(before, oDb.selectdata("select count(*) from purchase_master")(0)(0))
+        Dim inv As String = "INV" & Now.Ticks
+        f.txtInvoice.Text = inv
+        temple_id = 12
+        Try
+            f.Button1.PerformClick()
+        Finally
+            temple_id = 2
+        End Try
+        Assert.Equal(Format(Today, "yyyy"), oDb.selectdata("select voucher_yr from voucher_details v inner join purchase_master p on p.t_id=v.t_id where invoice_no='" & inv & "'")(0)(0))
+        f.Dispose()
+    End Sub
+End Class

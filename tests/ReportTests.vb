@@ -18,9 +18,9 @@ Public Class ReportTests
         Assert.True(New Login().LogIn("admin", "admin"))
         If o1 IsNot Nothing Then Return
         o1 = NewOffering(50, 5, 2) : o2 = NewOffering(30, 3)
-        BookOfferings({"Ravi", 1, o1, 2}, {"Sita", 3, o2, 1})
-        BookOfferings({"Mani", 2, o1, 1})
-        Assert.True(New class_trans().TransDelete(BookOfferings({"Cancelled", 4, o2, 5}), 91))
+        BookOfferings(Day, {"Ravi", 1, o1, 2}, {"Sita", 3, o2, 1})
+        BookOfferings(Day, {"Mani", 2, o1, 1})
+        Assert.True(New class_trans().TransDelete(BookOfferings(Day, {"Cancelled", 4, o2, 5}), 91))
         Dim don As New class_vazhipadu
         don.oTm.t_type = 2 : don.oTm.t_date = Day : don.oTm.created_at = Now : don.oTm.pay_mod = 1 : don.oTm.pay_ref = "NA"
         don.oTm.arrayTrans.Rows.Add("101001", "0", 1000, 1) : don.oTm.arrayTrans.Rows.Add("512001", "0", 1000, 0)
@@ -60,8 +60,8 @@ Public Class ReportTests
         Return oDb.selectdata("select * from offerings where offering_name='" & name & "'")(0)
     End Function
 
-    ''' <summary>Books (devotee, star, offering, qty) lines on Day, paid in cash, through class_vazhipadu.SaveOfferings as VazhipaduRpt calls it.</summary>
-    Private Shared Function BookOfferings(ParamArray lines As Object()()) As Long
+    ''' <summary>Books (devotee, star, offering, qty) lines on dt, paid in cash, through class_vazhipadu.SaveOfferings as VazhipaduRpt calls it.</summary>
+    Private Shared Function BookOfferings(dt As Date, ParamArray lines As Object()()) As Long
         Dim g = Brivaria.My.MyProject.Forms.VazhipaduRpt.vashipadu_grid
         g.Rows.Clear()
         Dim total As Double = 0
@@ -70,11 +70,11 @@ Public Class ReportTests
             Dim r = g.Rows(g.Rows.Add())
             r.Cells("ent_name").Value = l(0) : r.Cells("star_id").Value = l(1).ToString
             r.Cells("dev_code").Value = o("devatha_id") : r.Cells("off_id").Value = o("offering_id")
-            r.Cells("qty").Value = l(3) : r.Cells("dt").Value = Format(Day, "dd-MM-yyyy")
+            r.Cells("qty").Value = l(3) : r.Cells("dt").Value = Format(dt, "dd-MM-yyyy")
             total += o("rate") * l(3)
         Next
         Dim v As New class_vazhipadu
-        v.oTm.t_type = 1 : v.oTm.t_date = Day : v.oTm.created_at = Now : v.oTm.pay_mod = 1 : v.oTm.pay_ref = "NA"
+        v.oTm.t_type = 1 : v.oTm.t_date = dt : v.oTm.created_at = Now : v.oTm.pay_mod = 1 : v.oTm.pay_ref = "NA"
         v.oTm.arrayTrans.Rows.Add("101001", "0", total, 1)
         v.oTm.arrayTrans.Rows.Add("511001", "0", total, 0)
         Dim tid = v.SaveOfferings(0)
@@ -462,5 +462,47 @@ Public Class ReportTests
             cmt_id = "C1"
         End Try
         AssertPrinted(5)
+    End Sub
+
+    <Fact>
+    Public Sub Temple2PackageReportsListTheBookingsTheirOfferingsAndAPhoneSearch()
+        Printed.Clear()
+        ' A package and a booking of it (birth month 1, a phone of its own) the day after Day,
+        ' through class_vazhipadu.SavePackage and SaveOfferings as package_creation and
+        ' VazhipaduRpt call them.
+        Dim pday = Day.AddDays(1)
+        Dim pc = Brivaria.My.MyProject.Forms.package_creation
+        pc.txt_pack.Text = "Pack" & Now.Ticks : pc.txt_rate.Text = "500"
+        Assert.True(New class_vazhipadu With {.dm_date = pday, .dm_status = 11, .dm_type = 10006}.SavePackage())
+        Dim vr = Brivaria.My.MyProject.Forms.VazhipaduRpt
+        Dim phone = "9" & (Now.Ticks Mod 1000000000).ToString("000000000")
+        vr.chk_pack.Checked = True
+        vr.txt_pack_id.Text = oDb.selectdata("select pack_id from package_master where pack_name='" & pc.txt_pack.Text & "'")(0)(0)
+        vr.cmb_mal_month.DataSource = oDb.selectdata("select * from mal_month") : vr.cmb_mal_month.ValueMember = "id"
+        vr.cmb_mal_month.SelectedValue = 1
+        vr.txt_bkd_phone.Text = phone : vr.txt_bkd_name.Text = "Booked by" : vr.txt_bkd_address.Text = "North street"
+        Try
+            BookOfferings(pday, {"Anu", 5, o1, 1})
+        Finally
+            vr.chk_pack.Checked = False
+        End Try
+
+        Dim f = Brivaria.My.MyProject.Forms.Report_offerings
+        Preview(f.PrintPreviewDialog1)
+        f.Show()
+        Assert.True(f.Button2.Visible)
+        f.dtrptofferfrom.Value = pday : f.dtrptoffto.Value = pday
+        For Each b In {f.Button2, f.Button3}
+            b.PerformClick()
+            Dim row = f.grid_display.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("mob").Value = phone)
+            Assert.Equal("Anu", row.Cells("divotee_name").Value)
+            f.btnpack.PerformClick()
+        Next
+        TestSession.Shown.Clear()
+        f.txtphone.Text = "" : f.btnsearch.PerformClick()
+        Assert.Equal({"Please enter Mobile No."}, TestSession.Shown)
+        f.txtphone.Text = phone : f.btnsearch.PerformClick()
+        Assert.Equal(1, f.grid_display.Rows.Count)
+        AssertPrinted(2)
     End Sub
 End Class

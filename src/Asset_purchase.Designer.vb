@@ -257,6 +257,7 @@ Partial Class Asset_purchase
         'dt_asset
         '
         Me.dt_asset.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dt_asset.CustomFormat = "dd-MM-yyyy"
         Me.dt_asset.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dt_asset.Location = New System.Drawing.Point(816, 58)
         Me.dt_asset.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
@@ -691,6 +692,7 @@ Partial Class Asset_purchase
         '
         'dt_to
         '
+        Me.dt_to.CustomFormat = "dd-MM-yyyy"
         Me.dt_to.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dt_to.Location = New System.Drawing.Point(694, 26)
         Me.dt_to.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
@@ -700,6 +702,7 @@ Partial Class Asset_purchase
         '
         'dt_from
         '
+        Me.dt_from.CustomFormat = "dd-MM-yyyy"
         Me.dt_from.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dt_from.Location = New System.Drawing.Point(460, 24)
         Me.dt_from.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)

@@ -2546,7 +2546,7 @@ Public Class class_trans
         End If
 
         Dim dt As DataTable = oDb.selectdata(qry)
-        Dim ob As Integer = 0
+        Dim ob As Double = 0
         If dt.Rows.Count > 0 Then
             If IsDBNull(dt(0)("stock")) Then
                 ob = 0

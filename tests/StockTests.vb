@@ -117,15 +117,15 @@ End Class
 
 Partial Public Class StockTests
     ''' <summary>
-    ''' Opening stock 40, a purchase of 10 on 1 May, and an issue of 3 today (re-saved as 4, which
-    ''' replaces it); the register shows them from the year's first day and from 1 June.
+    ''' Opening stock 40.5, a purchase of 10 on 1 May, and an issue of 3 today (re-saved as 4, which
+    ''' replaces it); the register and its print's opening show them from the year's first day and from 1 June.
     ''' </summary>
     <Fact>
     Public Sub IssueAndRegisterFollowTheStock()
         Dim rice = NewMaterial("Rice" & Now.Ticks)
         Dim os = Brivaria.My.MyProject.Forms.Opening_stock
         os.Show()
-        RowOf(os.grid_cl_stock, "mat_id", rice).Cells("qty").Value = 40
+        RowOf(os.grid_cl_stock, "mat_id", rice).Cells("qty").Value = 40.5
         os.btn_save.PerformClick()
         os.Dispose()
         Dim p = Brivaria.My.MyProject.Forms.Purchase
@@ -140,7 +140,7 @@ Partial Public Class StockTests
         Dim f = Brivaria.My.MyProject.Forms.Stock_issue
         f.Show()
         f.Button1.PerformClick()
-        Assert.Equal(50D, CDec(RowOf(f.stock_grid, "mat_id", rice).Cells("ob").Value))
+        Assert.Equal(50.5D, CDec(RowOf(f.stock_grid, "mat_id", rice).Cells("ob").Value))
         RowOf(f.stock_grid, "mat_id", rice).Cells("issue").Value = 3
         f.btn_save.PerformClick()
         Assert.Equal("Success....", TestSession.Shown.Last)
@@ -150,7 +150,7 @@ Partial Public Class StockTests
         f.btn_save.PerformClick()
         Assert.Equal(t_id.ToString, f.txt_tid.Text)
         Assert.Equal(4D, Qty(rice, 9))
-        Assert.Equal(50D, CDec(RowOf(f.stock_grid, "mat_id", rice).Cells("ob").Value))
+        Assert.Equal(50.5D, CDec(RowOf(f.stock_grid, "mat_id", rice).Cells("ob").Value))
         f.Dispose()
 
         Dim r = Brivaria.My.MyProject.Forms.Stock_reg
@@ -159,11 +159,13 @@ Partial Public Class StockTests
         r.dt2.Value = Today
         r.Button1.PerformClick()
         Dim row = RowOf(r.mat_grid, "mat_id", rice)
-        Assert.Equal({40D, 10D, 4D, 46D}, {"ob", "receipt", "issue", "balance"}.Select(Function(c) CDec(row.Cells(c).Value)).ToArray)
+        Assert.Equal({40.5D, 10D, 4D, 46.5D}, {"ob", "receipt", "issue", "balance"}.Select(Function(c) CDec(row.Cells(c).Value)).ToArray)
         r.dt1.Value = New Date(2026, 6, 1)
         r.Button1.PerformClick()
         row = RowOf(r.mat_grid, "mat_id", rice)
-        Assert.Equal({50D, 0D, 4D, 46D}, {"ob", "receipt", "issue", "balance"}.Select(Function(c) CDec(row.Cells(c).Value)).ToArray)
+        Assert.Equal({50.5D, 0D, 4D, 46.5D}, {"ob", "receipt", "issue", "balance"}.Select(Function(c) CDec(row.Cells(c).Value)).ToArray)
+        Assert.Equal(50.5, New class_trans().GetOpeingStock(r.dt1.Value, rice))
+        Assert.Equal(40.5, New class_trans().GetOpeingStock(GetAccountStartDate(), rice))
         Dim shown = TestSession.Shown.Count
         Click(r, "mat_grid_CellClick", r.mat_grid, row, "shows")
         Assert.Equal(shown + 1, TestSession.Shown.Count)

@@ -7,7 +7,7 @@ Imports System.Reflection
 ''' </summary>
 <Collection("Brivaria")>
 Public Class ReportTests
-    Private Shared ReadOnly Day As Date = #4/2/2026#.AddDays(Now.Ticks \ TimeSpan.TicksPerSecond Mod 240)
+    Private Shared ReadOnly Day As Date = FreeDay()
     Private Shared o1, o2 As DataRow
     Private Shared bank As Integer
     ''' <summary>One line per previewed document: its page count, or the error its PrintPage threw.</summary>
@@ -44,6 +44,15 @@ Public Class ReportTests
         v.arrayTrans.Rows.Add("612001", "0", 120, 1) : v.arrayTrans.Rows.Add("102001", bank, 120, 0)
         Assert.True(v.TransSave()) : Assert.True(v.SaveVoucher("KSEB", Day) > 0) : Assert.True(v.SaveChequeIssue(v.t_id, "1234", bank))
     End Sub
+
+    ''' <summary>A day of the accounting year before today with nothing entered on it or the next.</summary>
+    Private Shared Function FreeDay() As Date
+        Dim d = #4/2/2026#.AddDays(Now.Ticks \ TimeSpan.TicksPerSecond Mod 200)
+        While oDb.selectdata("select count(*) from t_master where t_date between '" & Format(d, "yyyy-MM-dd") & "' and '" & Format(d.AddDays(1), "yyyy-MM-dd") & "'")(0)(0) > 0
+            d = d.AddDays(2)
+        End While
+        Return d
+    End Function
 
     ''' <summary>An offering of the first deity with commission per category, through vazhipadu_creation's ADD.</summary>
     Private Shared Function NewOffering(rate As Double, ParamArray commission As Double()) As DataRow

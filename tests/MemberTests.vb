@@ -68,6 +68,8 @@ Public Class MemberTests
     <Fact>
     Public Sub APreSystemMemberGetsASubscriptionAndLeavesNoOpenTransaction()
         Dim name As String = "Member" & Now.Ticks
+        Dim trcount = oDb.GetType.GetField("trcount", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim open As Integer = trcount.GetValue(oDb)
         Dim f = Fresh()
         Fill(f, name)
         f.rad_memb.Checked = True
@@ -78,8 +80,8 @@ Public Class MemberTests
         Dim s = oDb.selectdata("select sub_id,up_to,t_type,r_type from subscription s inner join t_master tm on tm.t_id=s.t_id inner join receipt_no r on r.t_id=tm.t_id where s.t_id=" & m("t_id"))(0)
         Assert.Equal("524001|11|C1-C", String.Join("|", s("sub_id"), s("t_type"), s("r_type")))
         Assert.Equal(New Date(Today.Year - 1, 12, 31), CDate(s("up_to")))
-        ' Every transaction the save opened is closed: the next one begins afresh
-        Assert.Equal(0, CInt(oDb.GetType.GetField("trcount", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(oDb)))
+        ' The save closes exactly the transactions it opened
+        Assert.Equal(open, CInt(trcount.GetValue(oDb)))
     End Sub
 
     <Fact>

@@ -93,7 +93,7 @@ Partial Class Purchase
         Me.grid_mat.RowHeadersWidth = 62
         DataGridViewCellStyle4.BackColor = System.Drawing.Color.White
         Me.grid_mat.RowsDefaultCellStyle = DataGridViewCellStyle4
-        Me.grid_mat.RowTemplate.Height = 24
+        Me.grid_mat.RowTemplate.Height = 40
         Me.grid_mat.Size = New System.Drawing.Size(777, 517)
         Me.grid_mat.TabIndex = 0
         '

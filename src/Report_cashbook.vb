@@ -429,6 +429,9 @@ Public Class Report_cashbook
         prnt.Drline(oGraphics, x + 1080, y - 10, x + 1080, y + 30)
     End Sub
     Private Sub Report_cashbook_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Custom pickers with no format of their own show the short date under .NET and nothing under Mono.
+        dtfrom.CustomFormat = "dd-MM-yyyy"
+        dtto.CustomFormat = "dd-MM-yyyy"
         If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
             Dim mybutton As New ToolStripButton
             ' Replaces the preview's first toolbar button with one that reuses its image, so printing

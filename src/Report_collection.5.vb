@@ -4,6 +4,9 @@ Partial Public Class Report_collection
     Inherits System.Windows.Forms.Form
 
     Private Sub Report_collection_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Custom pickers with no format of their own show the short date under .NET and nothing under Mono.
+        dtcollfrom.CustomFormat = "dd-MM-yyyy"
+        dtcollto.CustomFormat = "dd-MM-yyyy"
 
 
         If TypeOf Me.PrintPreviewDialog1.Controls(1) Is ToolStrip Then

@@ -35,6 +35,9 @@ Public Class Report_ledger
     ''' preview then goes through PrintPreview_PrintClick, where a page range can be chosen.
     ''' </summary>
     Private Sub Report_ledger_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Custom pickers with no format of their own show the short date under .NET and nothing under Mono.
+        dtfrom.CustomFormat = "dd-MM-yyyy"
+        dtto.CustomFormat = "dd-MM-yyyy"
         If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
             Dim btn As New ToolStripButton
             btn.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)

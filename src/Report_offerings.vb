@@ -255,6 +255,9 @@ Public Class Report_offerings
     End Sub
 
     Private Sub Report_offerings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Custom pickers with no format of their own show the short date under .NET and nothing under Mono.
+        dtrptofferfrom.CustomFormat = "dd-MM-yyyy"
+        dtrptoffto.CustomFormat = "dd-MM-yyyy"
         If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
             Dim printbut As New ToolStripButton()
             printbut.Image = CType(PrintPreviewDialog1.Controls(1), ToolStrip).ImageList.Images(0)

@@ -501,6 +501,8 @@ Public Class ReportTests
         f.Show()
         Assert.True(f.Button2.Visible)
         f.dtrptofferfrom.Value = pday : f.dtrptoffto.Value = pday
+        ' The package headings print the pickers' text.
+        Assert.Equal(Format(pday, "dd-MM-yyyy"), f.dtrptofferfrom.Text)
         For Each b In {f.Button2, f.Button3}
             b.PerformClick()
             Dim row = f.grid_display.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("mob").Value = phone)

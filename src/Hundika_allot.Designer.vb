@@ -318,13 +318,13 @@ Partial Class Hundika_allot
         '
         'txt_code
         '
-        Me.txt_code.AutoSize = True
+        Me.txt_code.AutoSize = False
         Me.txt_code.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_code.Font = New System.Drawing.Font("Microsoft Sans Serif", 48.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_code.ForeColor = System.Drawing.Color.Navy
         Me.txt_code.Location = New System.Drawing.Point(12, 146)
         Me.txt_code.Name = "txt_code"
-        Me.txt_code.Size = New System.Drawing.Size(2, 93)
+        Me.txt_code.Size = New System.Drawing.Size(410, 93)
         Me.txt_code.TabIndex = 8
         '
         'txt_dmid

@@ -267,9 +267,6 @@ Public Class External_hundi_receipt
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        printClass.DrawPage(e, AddressOf ReceiptPage)
-    End Sub
-    Private Sub ReceiptPage(e As PrintPageEventArgs)
         Using g As Graphics = e.Graphics
 
             Dim itemfontstd As String = "AnjaliOldlipi"

@@ -670,8 +670,8 @@ Module global1
         Dim sql0 As String = "select acc_start_month as min_date from system_dat"
         Dim ds = oDb.selectdata(sql0)
         Dim min_date As Date = GetAccountingYearOpening(ds(0)("min_date"))
-        ' When t_master has no rows, max(t_date) is DBNull and the conversion to Date throws.
-        Dim max_date As Date = GetAccountingYearOpening(t(0)("max_date"))
+        ' With no transaction yet, the list holds the start year alone.
+        Dim max_date As Date = GetAccountingYearOpening(If(IsDBNull(t(0)("max_date")), ds(0)("min_date"), t(0)("max_date")))
         ' DateDiff by year counts calendar-year boundaries, not whole years; the loop adds one
         ' entry per year, both ends included.
         Dim dys As Long = DateDiff(DateInterval.Year, min_date, max_date)

@@ -60,6 +60,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub EveryMenuButtonOpensItsScreenInsideMain()
+        Assert.True(New Login().LogIn("admin", "admin"))
+        Dim m As Main = Brivaria.My.MyProject.Forms.Main
+        m.Show()
+        For Each id In AllMenuIds
+            Dim boxes As Integer = TestSession.Shown.Count
+            CType(m.Controls.Find("mnu_" & id, True)(0), Button).PerformClick()
+            Application.DoEvents()
+            Assert.True(m.main_form_panel.Controls.OfType(Of Form).Single.Visible, "mnu_" & id)
+            ' No screen complains while it loads.
+            Assert.Equal("mnu_" & id, "mnu_" & id & String.Concat(TestSession.Shown.Skip(boxes)))
+        Next
+        m.closeMainForms()
+        Assert.Empty(m.main_form_panel.Controls.OfType(Of Form))
+        m.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswordIsRefused()
         Assert.False(New Login().LogIn("admin", "wrong"))
         Assert.False(New Login().LogIn("nobody", "admin"))

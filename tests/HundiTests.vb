@@ -27,7 +27,7 @@ Public Class HundiTests
     End Function
 
     Private Shared Function LastHundiTid() As Long
-        Return oDb.selectdata("select max(t_id) from hundika_collection")(0)(0)
+        Return Val(oDb.selectdata("select max(t_id) from hundika_collection")(0)(0).ToString)
     End Function
 
     <Fact>

@@ -25,9 +25,14 @@ set +e
 mono "$runner" Brivaria.Tests.dll -parallel none -noappdomain -xml results.xml "$@"
 rc=$?
 set -e
-python3 - <<'PY'
-import xml.etree.ElementTree as ET
+# The verdict is the runner's results: Mono's libgdiplus has been seen to crash while the process
+# ends, after every result was written.
+python3 - "$rc" <<'PY'
+import sys, xml.etree.ElementTree as ET
 a = ET.parse('results.xml').getroot().find('assembly')
-print(f"{a.get('passed')} passed, {int(a.get('failed')) + int(a.get('errors', 0))} failed, {a.get('skipped')} skipped")
+failed = int(a.get('failed')) + int(a.get('errors', 0))
+print(f"{a.get('passed')} passed, {failed} failed, {a.get('skipped')} skipped")
+if sys.argv[1] != '0' and failed == 0:
+    print(f"(the test process ended with code {sys.argv[1]} after writing all results)")
+sys.exit(1 if failed or int(a.get('total')) == 0 else 0)
 PY
-exit $rc

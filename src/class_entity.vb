@@ -492,7 +492,8 @@ LAST_INSERT:
 
 
         oDb.transbegin()
-        Dim ent_dm As Integer = SaveEntities()
+        ' An edited member is an edited entity: its old row must leave the live list.
+        Dim ent_dm As Integer = If(old_dm_id > 0, EditEntity(), SaveEntities())
         If ent_dm = 0 Then
             oDb.transrollback()
             Return 0

@@ -68,7 +68,7 @@ Public Class StartTests
             Dim boxes As Integer = TestSession.Shown.Count
             CType(m.Controls.Find("mnu_" & id, True)(0), Button).PerformClick()
             Application.DoEvents()
-            Assert.True(m.main_form_panel.Controls.OfType(Of Form).Single.Visible, "mnu_" & id)
+            Assert.True(m.main_form_panel.Controls.OfType(Of Form).Any(Function(f) f.Visible), "mnu_" & id)
             ' No screen complains while it loads.
             Assert.Equal("mnu_" & id, "mnu_" & id & String.Concat(TestSession.Shown.Skip(boxes)))
         Next

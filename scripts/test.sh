@@ -22,6 +22,7 @@ fi
 runner=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe
 cd build/tests
 set +e
+rm -f results.xml
 mono "$runner" Brivaria.Tests.dll -parallel none -noappdomain -xml results.xml "$@"
 rc=$?
 set -e

@@ -16,15 +16,6 @@ bash scripts/printer.sh
 # the working directory. The Arathi database (elnemexConnect) is the setting arathi_server.
 printf '127.0.0.1,%s' "$port" >"$app/C:\\\\Shivas Infotech\\config.txt"
 sed -i "/name=\"arathi_server\"/,/<\/value>/ s|<value>.*</value>|<value>127.0.0.1,$port</value>|" "$app/Brivaria.exe.config"
-if ! locale -a | grep -qi '^en_IN\.utf8$'; then
-  sed -i 's/^# *\(en_IN UTF-8\)/\1/' /etc/locale.gen
-  grep -q '^en_IN UTF-8' /etc/locale.gen || echo 'en_IN UTF-8' >>/etc/locale.gen
-  locale-gen >/dev/null
-fi
-export LANG=en_IN.UTF-8
-if [ -z "$DISPLAY" ]; then
-  export DISPLAY=:${XVFB_DISPLAY:-99}
-  xdpyinfo >/dev/null 2>&1 || { Xvfb "$DISPLAY" -screen 0 1920x1080x24 >/dev/null 2>&1 & sleep 2; }
-fi
+. "$root/scripts/session.sh"
 cd "$app"
 exec mono Brivaria.exe "$@"

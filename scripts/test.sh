@@ -9,16 +9,7 @@ dotnet build stubs/SqlServer/SqlServer.vbproj -o stubs/SqlServer/bin -v q -nolog
 dotnet build tests/Brivaria.Tests.vbproj -o build/tests -v q -nologo
 bash scripts/sqlserver.sh
 bash scripts/printer.sh
-if ! locale -a | grep -qi '^en_IN\.utf8$'; then
-  sed -i 's/^# *\(en_IN UTF-8\)/\1/' /etc/locale.gen
-  grep -q '^en_IN UTF-8' /etc/locale.gen || echo 'en_IN UTF-8' >>/etc/locale.gen
-  locale-gen >/dev/null
-fi
-export LANG=en_IN.UTF-8
-if [ -z "$DISPLAY" ]; then
-  export DISPLAY=:${XVFB_DISPLAY:-99}
-  xdpyinfo >/dev/null 2>&1 || { Xvfb "$DISPLAY" -screen 0 1920x1080x24 >/dev/null 2>&1 & sleep 2; }
-fi
+. "$root/scripts/session.sh"
 runner=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe
 cd build/tests
 set +e

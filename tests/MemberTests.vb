@@ -57,6 +57,8 @@ Public Class MemberTests
         Assert.Equal(m("ent_id"), edited("ent_id"))
         Assert.Equal("L", Trim(edited("membership_type")))
         Assert.Equal(21, CInt(oDb.selectdata("select dm_status from dm where dm_id=" & m("dm_id"))(0)(0)))
+        ' Only the new version stays among the live entities the other screens list
+        Assert.Single(New class_entity().GetLiveFullEntities().Select("ent_id=" & m("ent_id")))
 
         ' Delete moves it to 91, out of the register
         SelectRow(f, name & "b")

@@ -31,6 +31,10 @@ Public Class DonationAssets
         filldoncmbacc()
         ComboStates(cmb_don_state, 0)
         ComboDist(cmb_don_dist, cmb_don_state.SelectedText, 308)
+        ' Mono's preview (a ToolBar, not a ToolStrip) does not print from its own button.
+        If Not TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, Sub(s, ev) PrintDocument1.Print())
+        End If
     End Sub
     Private Sub filldonSubcmb()
         Dim sub_accs As New Dictionary(Of Integer, String)

@@ -12,8 +12,11 @@ Public Class printClass
         btn.Tag = -1
         AddHandler bar.ButtonClick, Sub(s, e)
                                         If e.Button IsNot btn Then Return
+                                        Dim preview As Printing.PrintController = dlg.Document.PrintController
                                         dlg.Document.PrintController = New PagePrintController
                                         onPrint(s, e)
+                                        ' The next preview of the document renders through the preview's controller again.
+                                        dlg.Document.PrintController = preview
                                     End Sub
     End Sub
 

@@ -342,6 +342,16 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub BalanceSheetReserveAddsUpEveryOpeningBalance()
+        ' Ob_setup_Subaccounts saves each opening balance as a transaction of its own.
+        Dim start As Date = oDb.selectdata("select acc_start_month from system_dat")(0)(0)
+        Assert.True(New class_trans With {.t_type = 1000, .t_date = start}.SaveOB(-1, 101001, 0, 40, 1))
+        Dim before = New class_accounts().GetOpeningSurplus(start)
+        Assert.True(New class_trans With {.t_type = 1000, .t_date = start}.SaveOB(-1, 102001, bank, 60, 1))
+        Assert.Equal(before + 60, New class_accounts().GetOpeningSurplus(start), 2)
+    End Sub
+
+    <Fact>
     Public Sub FixedDepositRegisterListsTheDepositsOfAllOrOneBank()
         Printed.Clear()
         Dim f As New Report_FD_Register

@@ -42,6 +42,9 @@ Public Class External_hundi_count
         PrintDocument1.OriginAtMargins = False
         ' Only later SHOW clicks use this accounting-year start.
         dt_col_from.Value = GetAccountingYearOpening(Now())
+        ' Custom pickers with no format of their own show the short date under .NET and nothing under Mono.
+        dt_col_from.CustomFormat = "dd-MM-yyyy"
+        dt_col_to.CustomFormat = "dd-MM-yyyy"
 
     End Sub
 

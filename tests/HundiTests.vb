@@ -196,6 +196,8 @@ Public Class HundiTests
         Brivaria.My.MyProject.Forms.External_hundi_count.Close()
         Dim f = Brivaria.My.MyProject.Forms.External_hundi_count
         f.Show()
+        ' The SHOW pickers show their dates.
+        Assert.Equal(Format(Now, "dd-MM-yyyy"), f.dt_col_to.Text)
         f.btn_clear.PerformClick()
         f.cmb_col_name.SelectedValue = CInt(box("ent_id"))
         Assert.Equal(CInt(box("hundi_id")), CInt(f.cmb_col_hundi.SelectedValue))

@@ -337,6 +337,9 @@ group by  a_code,main_name,acc_name ) t1  group by a_code,main_name,acc_name  or
             Dim qry As String
             qry = "select sum(case when debit=0 then amount else -amount end) as amount from t_master t inner join t_details d on t.t_id=d.t_id where a_code=499001 and t_type=1000 and  t_date='" & Format(dt, "yyyy-MM-dd") & "' and t_status=11"
             Dim dt_s As DataTable = oDb.selectdata(qry)
+            If IsDBNull(dt_s(0)("amount")) Then
+                Return 0
+            End If
             Return dt_s(0)("amount")
         Else
             Dim enddate As Date = DateAdd(DateInterval.Day, -1, dt)

@@ -349,6 +349,8 @@ Public Class ReportTests
         Dim before = New class_accounts().GetOpeningSurplus(start)
         Assert.True(New class_trans With {.t_type = 1000, .t_date = start}.SaveOB(-1, 102001, bank, 60, 1))
         Assert.Equal(before + 60, New class_accounts().GetOpeningSurplus(start), 2)
+        ' A year that opened with no opening balance has none, as the balance sheet of a new temple reads it.
+        Assert.Equal(0.0, New class_accounts().GetOpeningSurplus(DateAdd(DateInterval.Year, -1, start)))
     End Sub
 
     <Fact>

@@ -229,9 +229,9 @@ Public Class Bill_payment
     End Function
 
     Private Sub btn_save_billpay_Click(sender As Object, e As EventArgs) Handles btn_save_billpay.Click
-        ' A filled txt_tid means a past payment was loaded from gridbill. Save always posts a new
-        ' payment, so saving now would record a second one; CLEAR must empty txt_tid first.
-        If Not txt_tid.Text = "" Then
+        ' A filled txt_tid means a past payment was loaded from gridbill. SAVE would record a second
+        ' one, so CLEAR must empty txt_tid first; only EDIT comes here with it, to replace it.
+        If Not txt_tid.Text = "" AndAlso sender IsNot btn_edit Then
             MsgBox("Please click CLEAR button and try again")
             Exit Sub
         End If
@@ -297,6 +297,8 @@ Public Class Bill_payment
 
         oTrans.pay_ref = pay_ref
         oTrans.pay_mod = pay_mode
+        ' On EDIT the loaded payment goes to status 21 and the new one keeps its voucher number.
+        oTrans.old_tid = Val(txt_tid.Text)
 
         ' The transaction opens before TransSave so the payment entry, every bill allocation and
         ' the voucher are kept or dropped together; a failed BillPaySave rolls back the entry
@@ -364,7 +366,7 @@ Public Class Bill_payment
             grid_billpay.Rows(k).Cells("bill_amt").Value = opaydetails(i).Item("bill_amount")
             grid_billpay.Rows(k).Cells("t_id").Value = opaydetails(i).Item("bill_id")
             grid_billpay.Rows(k).Cells("balance").Value = opaydetails(i).Item("amount")
-            total = total + opaydetails(i).Item("bill_amount")
+            total = total + opaydetails(i).Item("amount")
         Next
         Texttotal.Text = total
         txtdescri.Text = opaydetails(0).Item("description")
@@ -412,7 +414,11 @@ Public Class Bill_payment
     End Sub
 
     Private Sub btn_edit_Click(sender As Object, e As EventArgs) Handles btn_edit.Click
-
+        If txt_tid.Text = "" Then
+            MsgBox("Nothing to Edit")
+            Exit Sub
+        End If
+        btn_save_billpay_Click(btn_edit, e)
     End Sub
 
     Private Sub btn_del_Click(sender As Object, e As EventArgs) Handles btn_del.Click

@@ -242,6 +242,38 @@ Public Class BankTests
     End Sub
 
     <Fact>
+    Public Sub EditsABillPaymentToANewAmountUnderItsVoucher()
+        Dim bill As Long
+        Dim sup = CreditBill(bill)
+        TestSession.Shown.Clear()
+        Dim f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
+        f.Show()
+        f.btn_edit.PerformClick()
+        Assert.Contains("Nothing to Edit", TestSession.Shown)
+        f.cmb_payee.SelectedValue = CStr(sup)
+        f.grid_billpay.Rows(0).Cells("balance").Value = 600
+        f.Texttotal.Text = "600"
+        f.rbcash.Checked = True
+        f.btn_save_billpay.PerformClick()
+        Dim old = Rows("select rt.t_id, voucher_no from repayment_trans rt inner join voucher_details v on v.t_id=rt.t_id where bill_id=" & bill)(0)
+        f.Button1.PerformClick()
+        ClickRow(f, "gridbill_CellClick", f.gridbill, f.gridbill.Rows.Cast(Of DataGridViewRow).First(Function(x) CLng(x.Cells("tid").Value) = CLng(old("t_id"))).Index)
+        Assert.Equal("600", f.Texttotal.Text)
+        f.grid_billpay.Rows(0).Cells("balance").Value = 800
+        f.Texttotal.Text = "800"
+        f.btn_edit.PerformClick()
+        Assert.Equal(21, CInt(Rows("select t_status from t_master where t_id=" & old("t_id"))(0)(0)))
+        Dim edited = Rows("select rt.t_id, rt.amount, voucher_no from trans_edit_ref r inner join repayment_trans rt on rt.t_id=r.new_tid inner join voucher_details v on v.t_id=rt.t_id where old_tid=" & old("t_id"))(0)
+        Assert.Equal(800D, CDec(edited("amount")))
+        Assert.Equal(CInt(old("voucher_no")), CInt(edited("voucher_no")))
+        Assert.Contains(f.gridbill.Rows.Cast(Of DataGridViewRow), Function(x) CLng(x.Cells("tid").Value) = CLng(edited("t_id")) AndAlso CDec(x.Cells("amt").Value) = 800D)
+        f.cmb_payee.SelectedIndex = 0
+        f.cmb_payee.SelectedValue = CStr(sup)
+        Assert.Equal(200D, CDec(f.grid_billpay.Rows.Cast(Of DataGridViewRow).Single(Function(x) CLng(x.Cells("t_id").Value) = bill).Cells("balance_topay").Value))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub BillPaymentTakesOnlyATotalThatIsTheSumOfThePaidBills()
         Dim bill As Long
         Dim sup = CreditBill(bill)

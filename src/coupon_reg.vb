@@ -200,13 +200,13 @@ Public Class coupon_reg
             ' Only books with status New_issue or Re_issue are listed. The hidden issue_status
             ' column keeps the raw status so it can be passed to CouponBookIssueSave.
             Dim dt As DataTable = obj_dm.GetCoupons(" and coupon_value=" & cmb_value.SelectedValue & " and cr.status in(" & Rpt_book_status.New_issue & "," & Rpt_book_status.Re_issue & ")")
+            grid_coupon_issue.Rows.Clear()
             If dt.Rows.Count = 0 Then
                 MsgBox(cmb_value.Text & "  രൂപ നിരക്കിലുള്ള കൂപ്പൺ ബാക്കിയില്ല")
                 Exit Sub
             End If
             Dim str_remark As String = ""
             With grid_coupon_issue
-                .Rows.Clear()
                 For i As Integer = 0 To dt.Rows.Count - 1
                     Dim rowindex As Integer = .Rows.Add
                     .Rows(rowindex).Cells("book_id").Value = dt(i)("dm_id")

@@ -25,11 +25,11 @@ Public Class class_trans
         End Set
     End Property
 
-    Public Property bank_int() As Integer
+    Public Property bank_int() As Double
         Get
             Return bank_int_1
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As Double)
             bank_int_1 = value
         End Set
     End Property

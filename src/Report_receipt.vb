@@ -69,8 +69,8 @@ Public Class Report_receipt
             out = rptclss.GetReceiptBookHoders(" and dm.dm_date between '" & Format(dt_from.Value, "yyyy-MM-dd") & "' and '" & Format(dt_to.Value, "yyyy-MM-dd") & "' order by ri.ent_id,batch_id,book_no")
             sl = 0
             ' Seeding e_id with the first row's ent_id makes row 0 count as a continuation, so the
-            ' loop never reads out(i - 1) at i = 0. An empty result makes out(0) raise an
-            ' exception here.
+            ' loop never reads out(i - 1) at i = 0; PrintReceiptHolders seeds it again for the next
+            ' pass. An empty result makes out(0) raise an exception here.
             e_id = out(0)("ent_id")
             PrintDocument1.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(PrintDocument1, "A4")
             PrintDocument1.DefaultPageSettings.Landscape = True
@@ -670,6 +670,9 @@ Public Class Report_receipt
                 e.hasMorePages = False
                 rowCount = 0
                 ln = 0
+                ' The printer's pass after the preview's starts as the preview's did.
+                sl = 0
+                e_id = out(0)("ent_id")
             End If
 
         End Using

@@ -486,6 +486,53 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub ReceiptHoldersReportPrintsFromItsPreviewThePageThePreviewShows()
+        ' Two holders with a book each, issued on the day before Day as receipt_register issues them.
+        cmt_id = "C2"
+        Dim issued = Day.AddDays(-1)
+        Dim passes As New List(Of String)
+        Try
+            For Each who In {"Holder one ", "Holder two "}
+                Dim holder = New class_entity With {.ent_name = who & Now.Ticks, .mob = "9400000004", .address = "East street", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Receipt_book_holders, .dm_date = issued, .dm_type = 10001, .dm_status = 11}.SaveEntities()
+                Dim batch = CInt(Now.Ticks Mod 1000000)
+                Assert.True(New class_dm With {.dm_date = issued, .dm_type = d_type.ReceiptBookRegister_setup}.SaveReceiptBookReg(batch, 1, 1, 1, 10))
+                Dim book = oDb.selectdata("select dm_id from receipt_book_reg where batch_id=" & batch)(0)(0)
+                Assert.True(New class_dm With {.dm_date = issued, .dm_type = d_type.ReceiptBookIssue}.ReceiptBookIssueSave(book, holder, 1, 10, 1))
+            Next
+            Dim f As New Report_receipt
+            ' The preview's pass, then the printer's, each drawn in memory; the page above its
+            ' footer (which prints the time) is kept.
+            AddHandler f.PrintPreviewDialog1.Load, Sub()
+                                                       f.PrintPreviewDialog1.Document = Nothing
+                                                       For pass = 1 To 2
+                                                           Dim pc As New PreviewPrintController
+                                                           f.PrintDocument1.PrintController = pc
+                                                           Try
+                                                               f.PrintDocument1.Print()
+                                                               Dim page As New Bitmap(pc.GetPreviewPageInfo()(0).Image)
+                                                               Dim bottom = Enumerable.Range(0, page.Height).Last(Function(y) Enumerable.Range(0, page.Width \ 10).Count(Function(x) page.GetPixel(x * 10, y).GetBrightness < 0.5) > page.Width \ 20)
+                                                               Dim ms As New IO.MemoryStream
+                                                               page.Clone(New Rectangle(0, 0, page.Width, bottom + 1), page.PixelFormat).Save(ms, Imaging.ImageFormat.Bmp)
+                                                               passes.Add(Convert.ToBase64String(ms.ToArray))
+                                                           Catch ex As Exception
+                                                               passes.Add(ex.ToString)
+                                                           End Try
+                                                       Next
+                                                       f.PrintPreviewDialog1.BeginInvoke(Sub() f.PrintPreviewDialog1.Close())
+                                                   End Sub
+            f.Show()
+            f.dt_from.Value = issued : f.dt_to.Value = issued
+            f.btn_rpt_holders.PerformClick()
+            f.Dispose()
+        Finally
+            cmt_id = "C1"
+        End Try
+        Assert.Equal(2, passes.Count)
+        Assert.DoesNotContain("Exception", passes(0))
+        Assert.Equal(passes(0), passes(1))
+    End Sub
+
+    <Fact>
     Public Sub Temple2PackageReportsListTheBookingsTheirOfferingsAndAPhoneSearch()
         Printed.Clear()
         ' A package and a booking of it (birth month 1, a phone of its own) the day after Day,

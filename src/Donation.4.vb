@@ -243,9 +243,6 @@ Partial Public Class donation
     ''' through to DonationGeneralPrint.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        printClass.DrawPage(e, AddressOf DonationPage)
-    End Sub
-    Private Sub DonationPage(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         If temple_id = 9 Then
             DonationPrintForWelnevel(e)
             Exit Sub

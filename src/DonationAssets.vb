@@ -31,6 +31,8 @@ Public Class DonationAssets
         filldoncmbacc()
         ComboStates(cmb_don_state, 0)
         ComboDist(cmb_don_dist, cmb_don_state.SelectedText, 308)
+        ' Pages reach the printer through a bitmap; the preview swaps in its own controller.
+        PrintDocument1.PrintController = New printClass.PagePrintController
         ' Mono's preview (a ToolBar, not a ToolStrip) does not print from its own button.
         If Not TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
             printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, Sub(s, ev) PrintDocument1.Print())
@@ -558,9 +560,6 @@ Public Class DonationAssets
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        printClass.DrawPage(e, AddressOf DonationPage)
-    End Sub
-    Private Sub DonationPage(e As PrintPageEventArgs)
         ' The same temple_id test picks the layout. Print_donation_Taltador also draws a closing
         ' footer line.
         If temple_id = 20 Then

@@ -16,6 +16,8 @@ Public Class Loan
         cg.fillCombo(cmb_ent, ce.GetLiveFullEntities(), "ent_name", "ent_id", 0)
         cg.fillCombo(cbbank, ce.GetLiveEntities(2), "ent_name", "ent_id", 0)
         fillGrid()
+        ' The receipt reaches the printer through a bitmap of the page.
+        PrintDocument1.PrintController = New printClass.PagePrintController
     End Sub
 
     Private Sub rbbank_CheckedChanged(sender As Object, e As EventArgs) Handles rbbank.CheckedChanged
@@ -151,10 +153,6 @@ Public Class Loan
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        printClass.DrawPage(e, AddressOf LoanReceipt)
-    End Sub
-
-    Private Sub LoanReceipt(ByVal e As Printing.PrintPageEventArgs)
         Dim graph As Graphics = e.Graphics
         Dim fonttype As String = "AnjaliOldlipi"
         Dim vs As Integer = 30, hr As Integer = 30

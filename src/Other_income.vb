@@ -13,6 +13,8 @@ Public Class Other_income
     Dim out As DataTable
     Dim psz As New Printing.PaperSize
     Private Sub Other_income_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Pages reach the printer through a bitmap; the preview swaps in its own controller.
+        PrintDocument1.PrintController = New printClass.PagePrintController
         ' Mono's preview dialog has a ToolBar, not a ToolStrip, in that place.
         If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
         Dim btnp As New ToolStripButton
@@ -492,9 +494,6 @@ Public Class Other_income
     ''' the rows PrintReceipt left in out.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        printClass.DrawPage(e, AddressOf IncomePage)
-    End Sub
-    Private Sub IncomePage(e As Printing.PrintPageEventArgs)
         If temple_id = 16 Then
             Receipt_Ixveto(e)
             Exit Sub

@@ -155,6 +155,8 @@ Partial Public Class VazhipaduRpt
 
     End Sub
     Private Sub VazhipaduRpt_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Receipts reach the printer through a bitmap of each page.
+        PrintDocument1.PrintController = New printClass.PagePrintController
         Dim cmbsource As New Dictionary(Of Long, String)()
         If temple_id = 2 Then
             chk_laser.Visible = True

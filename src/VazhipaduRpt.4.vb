@@ -472,9 +472,6 @@ Partial Public Class VazhipaduRpt
 
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        printClass.DrawPage(e, AddressOf ReceiptPage)
-    End Sub
-    Private Sub ReceiptPage(e As Printing.PrintPageEventArgs)
         ' This dispatch must stay in step with PrintReceipt, because each layout reads the data
         ' that PrintReceipt loaded for that temple.
         Select Case temple_id

@@ -2,6 +2,8 @@ Partial Public Class donation
     Inherits System.Windows.Forms.Form
 
     Private Sub donation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Pages reach the printer through a bitmap; the preview swaps in its own controller.
+        PrintDocument1.PrintController = New printClass.PagePrintController
         ' Mono's preview dialog has a ToolBar, not a ToolStrip, in that place.
         If TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
         Dim PrintButton As ToolStripButton = New ToolStripButton()

@@ -13,13 +13,9 @@ Public Class fund_transfer
     Private Sub fund_transfer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Setting this raises the transfer-in handler, which hides panel_out.
         rad_transfer_in.Checked = True
-        ' Mono's preview (a ToolBar, not a ToolStrip) does not print from its own button, and it
-        ' leaves its preview controller on the document: the voucher is printed with a standard one.
+        ' Mono's preview (a ToolBar, not a ToolStrip) does not print from its own button.
         If Not TypeOf PrintPreviewDialog1.Controls(1) Is ToolStrip Then
-            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, Sub(s, ev)
-                                                                         PrintDocument1.PrintController = New StandardPrintController
-                                                                         PrintDocument1.Print()
-                                                                     End Sub)
+            printClass.ReplacePreviewPrintButton(PrintPreviewDialog1, Sub(s, ev) PrintDocument1.Print())
         End If
         dt.Format = DateTimePickerFormat.Custom
         dt.CustomFormat = "dd-MM-yyyy"
@@ -318,10 +314,6 @@ Public Class fund_transfer
     ''' the committee row (debit 1) the account.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        printClass.DrawPage(e, AddressOf Voucher)
-    End Sub
-
-    Private Sub Voucher(ByVal e As PrintPageEventArgs)
         Dim graph As Graphics = e.Graphics
         Dim fonttype As String = "AnjaliOldlipi"
         Dim vs As Integer = 10, hr As Integer = 30

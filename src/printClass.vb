@@ -21,9 +21,11 @@ Public Class printClass
     End Sub
 
     ''' <summary>
-    ''' Prints on the printer through a bitmap per page. Under Mono the preview leaves its own
-    ''' controller on the document, and disposing e.Graphics, as the PrintPage routines do, frees
-    ''' the printer's drawing context.
+    ''' Prints on the printer through a bitmap per page, the one way pages reach the printer:
+    ''' the forms that print straight set it on their document, and the preview's Print button
+    ''' sets it for its print. Under Mono the printer's Graphics places text in points and drops
+    ''' text drawn in a box, the preview leaves its own controller on the document, and disposing
+    ''' e.Graphics, as the PrintPage routines do, frees the printer's drawing context.
     ''' </summary>
     Public Class PagePrintController
         Inherits Printing.StandardPrintController
@@ -272,23 +274,5 @@ Public Class printClass
         oGraphics.DrawLine(Pens.Black, 0, y - 20, x + 500, y - 20)
         oGraphics.DrawString("BRIVARIA-" & DateTime.Now.ToString("dd/MM/yyyy-hh:mm tt"), font, Brushes.Black, oDrawingRectangle, oStringFormat)
     End Function
-
-    ''' <summary>
-    ''' Mono's printer Graphics places text in points while lines go in hundredths of an inch, and
-    ''' drops text drawn in a box: the layout draws on a bitmap of the page (hundredths of an inch,
-    ''' three pixels each) and the bitmap is printed.
-    ''' </summary>
-    Public Shared Sub DrawPage(e As Printing.PrintPageEventArgs, layout As Action(Of Printing.PrintPageEventArgs))
-        Using bmp As New Bitmap(e.PageBounds.Width * 3, e.PageBounds.Height * 3)
-            bmp.SetResolution(100, 100)
-            Dim g As Graphics = Graphics.FromImage(bmp)
-            g.ScaleTransform(3, 3)
-            Dim page As New Printing.PrintPageEventArgs(g, e.MarginBounds, e.PageBounds, e.PageSettings)
-            layout(page)
-            g.Dispose()
-            e.Graphics.DrawImage(bmp, 0, 0, e.PageBounds.Width, e.PageBounds.Height)
-            e.HasMorePages = page.HasMorePages
-        End Using
-    End Sub
 
 End Class

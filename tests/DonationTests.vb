@@ -38,13 +38,13 @@ Public Class DonationTests
 
     ''' <summary>The page the donation screen prints for a saved receipt, drawn in memory.</summary>
     Private Shared Function PrintedPage(f As donation, tid As Long) As Bitmap
-        Dim pc As New PreviewPrintController
+        Dim pc As New PreviewPrintController, was = f.PrintDocument1.PrintController
         f.PrintDocument1.PrintController = pc
         Try
             f.tbtid.Text = tid
             f.btnduplicate.PerformClick()
         Finally
-            f.PrintDocument1.PrintController = New StandardPrintController
+            f.PrintDocument1.PrintController = was
         End Try
         Return pc.GetPreviewPageInfo()(0).Image
     End Function
@@ -225,6 +225,43 @@ Public Class DonationTests
     End Sub
 
     <Fact>
+    Public Sub PrintsTheAssetDonationReceiptFromItsPreviewFiveTimes()
+        Dim f = AssetForm()
+        AddLamp(f, "2")
+        f.cmb_don_name.Text = "Asset donor " & Now.Ticks
+        f.txt_don_address.Text = "Temple road"
+        f.txt_don_mob.Text = "9447000003"
+        Dim started = Now
+        Dim printed = 0
+        Dim count As PrintPageEventHandler = Sub() If TypeOf f.PrintDocument1.PrintController Is printClass.PagePrintController Then printed += 1
+        Dim bar = f.PrintPreviewDialog1.Controls.OfType(Of ToolBar).First
+        Dim press As EventHandler = Sub()
+                                        For i = 1 To 5
+                                            bar.GetType.GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
+                                        Next
+                                    End Sub
+        AddHandler f.PrintDocument1.PrintPage, count
+        AddHandler f.PrintPreviewDialog1.Load, press
+        Try
+            f.btn_save.PerformClick()
+        Finally
+            RemoveHandler f.PrintPreviewDialog1.Load, press
+            RemoveHandler f.PrintDocument1.PrintPage, count
+            ' The next test starts from a new screen, without this donor's address.
+            Brivaria.My.MyProject.Forms.DonationAssets = Nothing
+        End Try
+        Assert.Equal(5, printed)
+        Dim pdf = If(Environment.GetEnvironmentVariable("BRIVARIA_PDF"), "/tmp/brivaria-pdf")
+        ' Each print reaches the PDF printer as a file of its own.
+        Dim landed = Function() IO.Directory.GetFiles(pdf, "*.pdf", IO.SearchOption.AllDirectories).Count(Function(p) IO.File.GetLastWriteTime(p) >= started.AddSeconds(-1) AndAlso New IO.FileInfo(p).Length > 1000)
+        Dim waited = Stopwatch.StartNew
+        While landed() < 5 AndAlso waited.Elapsed.TotalSeconds < 60
+            Threading.Thread.Sleep(500)
+        End While
+        Assert.True(landed() >= 5)
+    End Sub
+
+    <Fact>
     Public Sub DonatesAFixedAssetWithItsReceipt()
         Dim f = AssetForm()
         f.btn_save.PerformClick()
@@ -265,14 +302,14 @@ Public Class DonationTests
         f.btn_save.PerformClick()
         Assert.Equal("Please click CLEAR button and proceed", TestSession.Shown.Last)
         Dim keep = temple_id
-        Dim pc As New PreviewPrintController
+        Dim pc As New PreviewPrintController, was = f.PrintDocument1.PrintController
         f.PrintDocument1.PrintController = pc
         Try
             temple_id = 20
             f.Button5.PerformClick()
         Finally
             temple_id = keep
-            f.PrintDocument1.PrintController = New StandardPrintController
+            f.PrintDocument1.PrintController = was
         End Try
         Dim page As Bitmap = pc.GetPreviewPageInfo()(0).Image
         Assert.True(Ink(page, New Rectangle(0, 0, page.Width, page.Height)) > 1500)

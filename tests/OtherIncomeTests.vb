@@ -57,14 +57,14 @@ Public Class OtherIncomeTests
         ' DUPLICATE of a loaded receipt prints it again: a temple printing straight gets a filled page
         ClickRow(f, tid)
         Dim keep = temple_id
-        Dim pc As New PreviewPrintController
+        Dim pc As New PreviewPrintController, was = f.PrintDocument1.PrintController
         f.PrintDocument1.PrintController = pc
         Try
             temple_id = 20
             f.btnprnt.PerformClick()
         Finally
             temple_id = keep
-            f.PrintDocument1.PrintController = New StandardPrintController
+            f.PrintDocument1.PrintController = was
         End Try
         Dim page As Bitmap = pc.GetPreviewPageInfo()(0).Image
         Assert.Equal(New Size(800, 400), page.Size)

@@ -213,6 +213,7 @@ Public Class MasterTests
         Assert.Equal(25000D, CDec(Scalar("select amount from t_details where debit=1 and a_code=102002 and sub_code=" & bank_id & " and t_id=" & t_id)))
         Assert.Equal(25000D, CDec(Scalar("select amount from t_details where debit=0 and a_code=499001 and t_id=" & t_id)))
         Assert.Equal(1000, CInt(Scalar("select t_type from t_master where t_id=" & t_id)))
+        Assert.Equal(7.5D, CDec(Scalar("select interest from bank_fd where t_id=" & t_id)))
 
         ' X on a line just added takes its balance out again.
         s.txt_bankac.Text = "FDX" & tag
@@ -434,5 +435,24 @@ Public Class MasterTests
         Raise(f, "grid_issue_CellContentClick")
         Assert.Equal(1, CInt(Scalar("select status from coupon_reg where dm_id=" & books(0)("dm_id"))))
         Assert.Equal(2, f.grid_coupon_issue.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub IssuingTheLastCouponBookLeavesNothingToIssueAgain()
+        Dim value = 100 + (CLng(tag) \ 10) Mod 9000000 + 1
+        Dim f = Brivaria.My.MyProject.Forms.coupon_reg
+        f.Show()
+        f.rad_reg.Checked = True
+        f.txt_value.Text = CStr(value) : f.txt_book_nos.Text = "1" : f.txt_book_count.Text = "1" : f.txt_rpt_start.Text = "1" : f.txt_leaf_count.Text = "10"
+        f.btn_coupen_save.PerformClick()
+        Dim book = oDb.selectdata("select dm_id, coupon_value from coupon_reg where coupon_value=" & value)(0)
+        f.rad_issue.Checked = True
+        f.cmb_value.SelectedValue = CStr(book("coupon_value"))
+        f.grid_coupon_issue.Rows(0).Cells("issue_select").Value = True
+        f.txt_mob.Text = "96" & tag.PadLeft(8, "0"c) : f.txt_name.Text = "Last taker " & tag
+        f.btn_issue_save.PerformClick()
+        Assert.Equal(0, f.grid_coupon_issue.Rows.Count)
+        f.btn_issue_save.PerformClick()
+        Assert.Equal(1, CInt(Scalar("select count(*) from coupon_book_issue_reg where book_id=" & book("dm_id"))))
     End Sub
 End Class

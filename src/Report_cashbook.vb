@@ -407,6 +407,7 @@ Public Class Report_cashbook
             e.HasMorePages = False
             rowCount = 0
             pageCount = 1
+            d = CDate("2000-01-01")
             ct1 = 0.0
             ct2 = 0.0
             bt1 = 0.0

@@ -128,6 +128,39 @@ Public Class ReportTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' When the preview opens, has its document printed twice, as the preview and then the
+    ''' printer print it, each drawn in memory, and closes the preview. Gives per pass the area of
+    ''' its first page that area picks out, or the error the pass threw.
+    ''' </summary>
+    Private Shared Function PrintTwice(dlg As PrintPreviewDialog, doc As PrintDocument, area As Func(Of Bitmap, Rectangle)) As List(Of String)
+        Dim passes As New List(Of String)
+        AddHandler dlg.Load, Sub()
+                                 dlg.Document = Nothing
+                                 For pass = 1 To 2
+                                     Dim pc As New PreviewPrintController
+                                     doc.PrintController = pc
+                                     Try
+                                         doc.Print()
+                                         Dim page As New Bitmap(pc.GetPreviewPageInfo()(0).Image)
+                                         Dim ms As New IO.MemoryStream
+                                         page.Clone(area(page), page.PixelFormat).Save(ms, Imaging.ImageFormat.Bmp)
+                                         passes.Add(Convert.ToBase64String(ms.ToArray))
+                                     Catch ex As Exception
+                                         passes.Add(ex.ToString)
+                                     End Try
+                                 Next
+                                 dlg.BeginInvoke(Sub() dlg.Close())
+                             End Sub
+        Return passes
+    End Function
+
+    ''' <summary>The page down to its last line across the page, above the footer that prints the time.</summary>
+    Private Shared Function AboveFooter(page As Bitmap) As Rectangle
+        Dim bottom = Enumerable.Range(0, page.Height).Last(Function(y) Enumerable.Range(0, page.Width \ 10).Count(Function(x) page.GetPixel(x * 10, y).GetBrightness < 0.5) > page.Width \ 20)
+        Return New Rectangle(0, 0, page.Width, bottom + 1)
+    End Function
+
     ''' <summary>Presses a grid's button cell as a click on it does.</summary>
     Private Shared Sub ClickCell(grid As DataGridView, row As Integer, col As String)
         grid.CurrentCell = grid.Rows(row).Cells(col)
@@ -221,6 +254,20 @@ Public Class ReportTests
         ' Cash in: 180 + 1000 + 700 + 250; out: 500 to the bank and 300 to the deposit.
         Assert.Equal(1330.0, t.GetAccBalance("101001", "0", day1, "cb") - t.GetAccBalance("101001", "0", day1, "ob"))
         Assert.Equal(380.0, t.GetAccBalance("102001", bank, day1, "cb"))
+    End Sub
+
+    <Fact>
+    Public Sub CashBookPrintedAfterItsPreviewDatesItsFirstDay()
+        Dim f As New Report_cashbook
+        ' The date column, left of the particulars.
+        Dim passes = PrintTwice(f.PrintPreviewDialog1, f.PrintDocument1, Function(page) New Rectangle(50, 0, 100, page.Height))
+        f.Show()
+        f.dtfrom.Value = Day : f.dtto.Value = Day
+        f.Button1.PerformClick()
+        f.Dispose()
+        Assert.Equal(2, passes.Count)
+        Assert.DoesNotContain("Exception", passes(0))
+        Assert.Equal(passes(0), passes(1))
     End Sub
 
     ''' <summary>Rows put into the Arathi program's database temple: one receipt of an offering, qty 2 at 20.</summary>
@@ -490,7 +537,7 @@ Public Class ReportTests
         ' Two holders with a book each, issued on the day before Day as receipt_register issues them.
         cmt_id = "C2"
         Dim issued = Day.AddDays(-1)
-        Dim passes As New List(Of String)
+        Dim passes As List(Of String)
         Try
             For Each who In {"Holder one ", "Holder two "}
                 Dim holder = New class_entity With {.ent_name = who & Now.Ticks, .mob = "9400000004", .address = "East street", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Receipt_book_holders, .dm_date = issued, .dm_type = 10001, .dm_status = 11}.SaveEntities()
@@ -500,26 +547,7 @@ Public Class ReportTests
                 Assert.True(New class_dm With {.dm_date = issued, .dm_type = d_type.ReceiptBookIssue}.ReceiptBookIssueSave(book, holder, 1, 10, 1))
             Next
             Dim f As New Report_receipt
-            ' The preview's pass, then the printer's, each drawn in memory; the page above its
-            ' footer (which prints the time) is kept.
-            AddHandler f.PrintPreviewDialog1.Load, Sub()
-                                                       f.PrintPreviewDialog1.Document = Nothing
-                                                       For pass = 1 To 2
-                                                           Dim pc As New PreviewPrintController
-                                                           f.PrintDocument1.PrintController = pc
-                                                           Try
-                                                               f.PrintDocument1.Print()
-                                                               Dim page As New Bitmap(pc.GetPreviewPageInfo()(0).Image)
-                                                               Dim bottom = Enumerable.Range(0, page.Height).Last(Function(y) Enumerable.Range(0, page.Width \ 10).Count(Function(x) page.GetPixel(x * 10, y).GetBrightness < 0.5) > page.Width \ 20)
-                                                               Dim ms As New IO.MemoryStream
-                                                               page.Clone(New Rectangle(0, 0, page.Width, bottom + 1), page.PixelFormat).Save(ms, Imaging.ImageFormat.Bmp)
-                                                               passes.Add(Convert.ToBase64String(ms.ToArray))
-                                                           Catch ex As Exception
-                                                               passes.Add(ex.ToString)
-                                                           End Try
-                                                       Next
-                                                       f.PrintPreviewDialog1.BeginInvoke(Sub() f.PrintPreviewDialog1.Close())
-                                                   End Sub
+            passes = PrintTwice(f.PrintPreviewDialog1, f.PrintDocument1, AddressOf AboveFooter)
             f.Show()
             f.dt_from.Value = issued : f.dt_to.Value = issued
             f.btn_rpt_holders.PerformClick()

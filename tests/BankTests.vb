@@ -274,6 +274,33 @@ Public Class BankTests
     End Sub
 
     <Fact>
+    Public Sub OffersAsPayeeOnlyASupplierWithABillDueAfterItsLivePayments()
+        Dim bill As Long
+        Dim sup = CreditBill(bill)
+        Dim payees = Function(form As Bill_payment) form.cmb_payee.Items.Cast(Of KeyValuePair(Of String, String)).Any(Function(x) x.Key = CStr(sup))
+        Dim f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
+        f.Show()
+        f.cmb_payee.SelectedValue = CStr(sup)
+        f.grid_billpay.Rows(0).Cells("balance").Value = 1000
+        f.Texttotal.Text = "1000"
+        f.rbcash.Checked = True
+        f.btn_save_billpay.PerformClick()
+        f.Close()
+        f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
+        f.Show()
+        Assert.False(payees(f))
+        Dim pay = CLng(Rows("select t_id from repayment_trans where bill_id=" & bill)(0)(0))
+        f.Button1.PerformClick()
+        ClickRow(f, "gridbill_CellClick", f.gridbill, f.gridbill.Rows.Cast(Of DataGridViewRow).First(Function(x) CLng(x.Cells("tid").Value) = pay).Index)
+        f.btn_del.PerformClick()
+        f.Close()
+        f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
+        f.Show()
+        Assert.True(payees(f))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub BillPaymentTakesOnlyATotalThatIsTheSumOfThePaidBills()
         Dim bill As Long
         Dim sup = CreditBill(bill)

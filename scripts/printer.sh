@@ -17,8 +17,11 @@ if ! lpstat -r >/dev/null 2>&1 || lpstat -r | grep -q "not running"; then
   cupsd
   for i in $(seq 1 20); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.5; done
 fi
-if ! lpstat -v PDF >/dev/null 2>&1; then
-  lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
-fi
+# cups-pdf's PPD, which Mono reads for the paper sizes, with the PostScript handed to the backend as
+# Mono drew it: CUPS's pstops applied a landscape job's turn again and landed its page 2 turned.
+ppd=$(mktemp)
+sed 's|^\*% cupsFilter: .*|*cupsFilter: "application/postscript 0 -"|' /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd >"$ppd"
+lpadmin -p PDF -E -v cups-pdf:/ -P "$ppd"
+rm -f "$ppd"
 lpadmin -d PDF
 echo "Default printer PDF; printed pages land in $pdf"

@@ -174,6 +174,7 @@ Partial Public Class Report_collection
         vtot = 0
         tot = 0
         rowCount = 0
+        pageCount = 1
     End Sub
 
     Private Sub PrintGrouWiseCollection(ByVal e As Object)
@@ -264,6 +265,7 @@ Partial Public Class Report_collection
         vtot = 0
         tot = 0
         rowCount = 0
+        pageCount = 1
     End Sub
 
 End Class

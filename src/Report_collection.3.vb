@@ -186,13 +186,14 @@ Partial Public Class Report_collection
             ' Setting this to False ends the print job after this page.
             e.HasMorePages = False 'to end the loop
         End Using
-        ' These run only after the last page, so the next print starts from zero. ttid and
-        ' pageCount are not reset here.
+        ' These run only after the last page, so the next print starts from zero and page 1. ttid
+        ' is not reset here.
         vtot = 0
         tot = 0
         tot1 = 0
         cashtot = 0
         banktot = 0
         rowCount = 0
+        pageCount = 1
     End Sub
 End Class

@@ -187,6 +187,7 @@ Partial Public Class Report_collection
         cashtot = 0
         banktot = 0
         rowCount = 0
+        pageCount = 1
     End Sub
 
 
@@ -280,6 +281,7 @@ Partial Public Class Report_collection
         vtot = 0
         tot = 0
         rowCount = 0
+        pageCount = 1
     End Sub
 
 End Class

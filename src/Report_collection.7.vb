@@ -287,6 +287,7 @@ Partial Public Class Report_collection
         vtot = 0
         tot = 0
         rowCount = 0
+        pageCount = 1
     End Sub
 
 End Class

@@ -270,6 +270,28 @@ Public Class ReportTests
         Assert.Equal(passes(0), passes(1))
     End Sub
 
+    <Fact>
+    Public Sub DonationCollectionPrintedAfterItsPreviewNumbersItsPagesFromOne()
+        ' Twenty donations: two pages of the donation collection report.
+        For i = 1 To 20
+            Dim don As New class_vazhipadu
+            don.oTm.t_type = 2 : don.oTm.t_date = Day.AddDays(1) : don.oTm.created_at = Now : don.oTm.pay_mod = 1 : don.oTm.pay_ref = "NA"
+            don.oTm.arrayTrans.Rows.Add("101001", "0", 100 + i, 1) : don.oTm.arrayTrans.Rows.Add("512001", "0", 100 + i, 0)
+            Brivaria.My.MyProject.Forms.donation.tbname.Text = "Donor " & i : Brivaria.My.MyProject.Forms.donation.tbrpt.Text = ""
+            Assert.True(don.SaveDonation("G") > 0)
+        Next
+        Dim f As New Report_collection
+        ' The page number, above the heading.
+        Dim passes = PrintTwice(f.PrintPreviewDialog1, f.PrintDocument1, Function(page) New Rectangle(0, 0, page.Width, 20))
+        f.Show()
+        f.dtcollfrom.Value = Day.AddDays(1) : f.dtcollto.Value = Day.AddDays(1)
+        f.btn_donation.PerformClick()
+        f.Dispose()
+        Assert.Equal(2, passes.Count)
+        Assert.DoesNotContain("Exception", passes(0))
+        Assert.Equal(passes(0), passes(1))
+    End Sub
+
     ''' <summary>Rows put into the Arathi program's database temple: one receipt of an offering, qty 2 at 20.</summary>
     Private Shared Function ArathiOffering() As Integer
         Dim id = CInt(Now.Ticks Mod 100000000)

@@ -32,6 +32,28 @@ Public Class BankTests
         Return getf()
     End Function
 
+    ''' <summary>A new Bill payment screen, shown.</summary>
+    Private Shared Function BillPayment() As Bill_payment
+        Dim f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>Pays the supplier's first bill due in cash through SAVE.</summary>
+    Private Shared Sub PayCash(ByVal f As Bill_payment, ByVal sup As Integer, ByVal amount As Double)
+        f.cmb_payee.SelectedValue = CStr(sup)
+        f.grid_billpay.Rows(0).Cells("balance").Value = amount
+        f.Texttotal.Text = CStr(amount)
+        f.rbcash.Checked = True
+        f.btn_save_billpay.PerformClick()
+    End Sub
+
+    ''' <summary>Loads a payment from the list of payments, as VIEW and a click on its row do.</summary>
+    Private Shared Sub LoadPayment(ByVal f As Bill_payment, ByVal tid As Long)
+        f.Button1.PerformClick()
+        ClickRow(f, "gridbill_CellClick", f.gridbill, f.gridbill.Rows.Cast(Of DataGridViewRow).First(Function(x) CLng(x.Cells("tid").Value) = tid).Index)
+    End Sub
+
     Private Shared Function Rows(ByVal qry As String) As DataTable
         Return oDb.selectdata(qry)
     End Function
@@ -217,8 +239,7 @@ Public Class BankTests
         Dim bill As Long
         Dim sup = CreditBill(bill)
         Dim bank = NewEntity("Bank of Baroda ", 2)
-        Dim f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
-        f.Show()
+        Dim f = BillPayment()
         f.cmb_payee.SelectedValue = CStr(sup)
         Assert.Equal("1000", f.Texttotal.Text)
         f.grid_billpay.Rows(0).Cells("balance").Value = 400
@@ -232,9 +253,7 @@ Public Class BankTests
         Assert.Equal(5, CInt(pay("pay_mode")))
         Assert.Equal(2, Rows("select * from t_details where t_id=" & pay("t_id") & " and amount=400 and ((a_code='201001' and debit=1 and sub_code='" & sup & "') or (a_code='102001' and debit=0 and sub_code='" & bank & "'))").Rows.Count)
         Assert.Equal(600D, CDec(New class_trans().GetCreditersBillDue(sup).Select("t_id=" & bill)(0)("amount")) - 400D)
-        f.Button1.PerformClick()
-        Dim r = f.gridbill.Rows.Cast(Of DataGridViewRow).First(Function(x) CLng(x.Cells("tid").Value) = CLng(pay("t_id"))).Index
-        ClickRow(f, "gridbill_CellClick", f.gridbill, r)
+        LoadPayment(f, CLng(pay("t_id")))
         Assert.True(f.rbonline.Checked)
         f.btn_del.PerformClick()
         Assert.Equal(91, CInt(Rows("select t_status from t_master where t_id=" & pay("t_id"))(0)(0)))
@@ -246,18 +265,12 @@ Public Class BankTests
         Dim bill As Long
         Dim sup = CreditBill(bill)
         TestSession.Shown.Clear()
-        Dim f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
-        f.Show()
+        Dim f = BillPayment()
         f.btn_edit.PerformClick()
         Assert.Contains("Nothing to Edit", TestSession.Shown)
-        f.cmb_payee.SelectedValue = CStr(sup)
-        f.grid_billpay.Rows(0).Cells("balance").Value = 600
-        f.Texttotal.Text = "600"
-        f.rbcash.Checked = True
-        f.btn_save_billpay.PerformClick()
+        PayCash(f, sup, 600)
         Dim old = Rows("select rt.t_id, voucher_no from repayment_trans rt inner join voucher_details v on v.t_id=rt.t_id where bill_id=" & bill)(0)
-        f.Button1.PerformClick()
-        ClickRow(f, "gridbill_CellClick", f.gridbill, f.gridbill.Rows.Cast(Of DataGridViewRow).First(Function(x) CLng(x.Cells("tid").Value) = CLng(old("t_id"))).Index)
+        LoadPayment(f, CLng(old("t_id")))
         Assert.Equal("600", f.Texttotal.Text)
         f.grid_billpay.Rows(0).Cells("balance").Value = 800
         f.Texttotal.Text = "800"
@@ -278,24 +291,15 @@ Public Class BankTests
         Dim bill As Long
         Dim sup = CreditBill(bill)
         Dim payees = Function(form As Bill_payment) form.cmb_payee.Items.Cast(Of KeyValuePair(Of String, String)).Any(Function(x) x.Key = CStr(sup))
-        Dim f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
-        f.Show()
-        f.cmb_payee.SelectedValue = CStr(sup)
-        f.grid_billpay.Rows(0).Cells("balance").Value = 1000
-        f.Texttotal.Text = "1000"
-        f.rbcash.Checked = True
-        f.btn_save_billpay.PerformClick()
+        Dim f = BillPayment()
+        PayCash(f, sup, 1000)
         f.Close()
-        f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
-        f.Show()
+        f = BillPayment()
         Assert.False(payees(f))
-        Dim pay = CLng(Rows("select t_id from repayment_trans where bill_id=" & bill)(0)(0))
-        f.Button1.PerformClick()
-        ClickRow(f, "gridbill_CellClick", f.gridbill, f.gridbill.Rows.Cast(Of DataGridViewRow).First(Function(x) CLng(x.Cells("tid").Value) = pay).Index)
+        LoadPayment(f, CLng(Rows("select t_id from repayment_trans where bill_id=" & bill)(0)(0)))
         f.btn_del.PerformClick()
         f.Close()
-        f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
-        f.Show()
+        f = BillPayment()
         Assert.True(payees(f))
         f.Close()
     End Sub
@@ -305,8 +309,7 @@ Public Class BankTests
         Dim bill As Long
         Dim sup = CreditBill(bill)
         TestSession.Shown.Clear()
-        Dim f = Fresh(Function() Brivaria.My.MyProject.Forms.Bill_payment, Sub() Brivaria.My.MyProject.Forms.Bill_payment = Nothing)
-        f.Show()
+        Dim f = BillPayment()
         f.cmb_payee.SelectedValue = CStr(sup)
         f.grid_billpay.Rows(0).Cells("balance").Value = 300
         f.Texttotal.Text = "450"

@@ -21,11 +21,7 @@ Public Class ReportTests
         BookOfferings(Day, {"Ravi", 1, o1, 2}, {"Sita", 3, o2, 1})
         BookOfferings(Day, {"Mani", 2, o1, 1})
         Assert.True(New class_trans().TransDelete(BookOfferings(Day, {"Cancelled", 4, o2, 5}), 91))
-        Dim don As New class_vazhipadu
-        don.oTm.t_type = 2 : don.oTm.t_date = Day : don.oTm.created_at = Now : don.oTm.pay_mod = 1 : don.oTm.pay_ref = "NA"
-        don.oTm.arrayTrans.Rows.Add("101001", "0", 1000, 1) : don.oTm.arrayTrans.Rows.Add("512001", "0", 1000, 0)
-        Brivaria.My.MyProject.Forms.donation.tbname.Text = "Gopalan" : Brivaria.My.MyProject.Forms.donation.tbrpt.Text = ""
-        Assert.True(don.SaveDonation("G") > 0)
+        Donate(Day, 1000, "Gopalan")
         Dim h = Brivaria.My.MyProject.Forms.Hundika
         h.Show() : h.cmbhundi.SelectedIndex = 1 : h.tboldrpt.Text = ""
         For Each r As DataGridViewRow In h.gvdenominations.Rows
@@ -46,6 +42,15 @@ Public Class ReportTests
     End Sub
 
     ''' <summary>A day of the accounting year before today with nothing entered on it or the next.</summary>
+    ''' <summary>A cash general donation, through class_vazhipadu.SaveDonation as the donation screen saves it.</summary>
+    Private Shared Sub Donate(day As Date, amount As Double, name As String)
+        Dim don As New class_vazhipadu
+        don.oTm.t_type = 2 : don.oTm.t_date = day : don.oTm.created_at = Now : don.oTm.pay_mod = 1 : don.oTm.pay_ref = "NA"
+        don.oTm.arrayTrans.Rows.Add("101001", "0", amount, 1) : don.oTm.arrayTrans.Rows.Add("512001", "0", amount, 0)
+        Brivaria.My.MyProject.Forms.donation.tbname.Text = name : Brivaria.My.MyProject.Forms.donation.tbrpt.Text = ""
+        Assert.True(don.SaveDonation("G") > 0)
+    End Sub
+
     Private Shared Function FreeDay() As Date
         Dim d = #4/2/2026#.AddDays(Now.Ticks \ TimeSpan.TicksPerSecond Mod 200)
         While oDb.selectdata("select count(*) from t_master where t_date between '" & Format(d, "yyyy-MM-dd") & "' and '" & Format(d.AddDays(1), "yyyy-MM-dd") & "'")(0)(0) > 0
@@ -154,6 +159,13 @@ Public Class ReportTests
                              End Sub
         Return passes
     End Function
+
+    ''' <summary>Both passes of PrintTwice drew the page, and drew it alike.</summary>
+    Private Shared Sub AssertSamePasses(passes As List(Of String))
+        Assert.Equal(2, passes.Count)
+        Assert.DoesNotContain("Exception", passes(0))
+        Assert.Equal(passes(0), passes(1))
+    End Sub
 
     ''' <summary>The page down to its last line across the page, above the footer that prints the time.</summary>
     Private Shared Function AboveFooter(page As Bitmap) As Rectangle
@@ -265,20 +277,14 @@ Public Class ReportTests
         f.dtfrom.Value = Day : f.dtto.Value = Day
         f.Button1.PerformClick()
         f.Dispose()
-        Assert.Equal(2, passes.Count)
-        Assert.DoesNotContain("Exception", passes(0))
-        Assert.Equal(passes(0), passes(1))
+        AssertSamePasses(passes)
     End Sub
 
     <Fact>
     Public Sub DonationCollectionPrintedAfterItsPreviewNumbersItsPagesFromOne()
         ' Twenty donations: two pages of the donation collection report.
         For i = 1 To 20
-            Dim don As New class_vazhipadu
-            don.oTm.t_type = 2 : don.oTm.t_date = Day.AddDays(1) : don.oTm.created_at = Now : don.oTm.pay_mod = 1 : don.oTm.pay_ref = "NA"
-            don.oTm.arrayTrans.Rows.Add("101001", "0", 100 + i, 1) : don.oTm.arrayTrans.Rows.Add("512001", "0", 100 + i, 0)
-            Brivaria.My.MyProject.Forms.donation.tbname.Text = "Donor " & i : Brivaria.My.MyProject.Forms.donation.tbrpt.Text = ""
-            Assert.True(don.SaveDonation("G") > 0)
+            Donate(Day.AddDays(1), 100 + i, "Donor " & i)
         Next
         Dim f As New Report_collection
         ' The page number, above the heading.
@@ -287,9 +293,7 @@ Public Class ReportTests
         f.dtcollfrom.Value = Day.AddDays(1) : f.dtcollto.Value = Day.AddDays(1)
         f.btn_donation.PerformClick()
         f.Dispose()
-        Assert.Equal(2, passes.Count)
-        Assert.DoesNotContain("Exception", passes(0))
-        Assert.Equal(passes(0), passes(1))
+        AssertSamePasses(passes)
     End Sub
 
     ''' <summary>Rows put into the Arathi program's database temple: one receipt of an offering, qty 2 at 20.</summary>
@@ -577,9 +581,7 @@ Public Class ReportTests
         Finally
             cmt_id = "C1"
         End Try
-        Assert.Equal(2, passes.Count)
-        Assert.DoesNotContain("Exception", passes(0))
-        Assert.Equal(passes(0), passes(1))
+        AssertSamePasses(passes)
     End Sub
 
     <Fact>

@@ -2303,7 +2303,7 @@ Public Class class_trans
         qry = "select distinct ent_name,sub_code from (select t_id,a_code,sub_code,amount,case when amt is null then 0 else amt end as amt from " & _
             " (select d.*,t.t_type from t_master t inner join t_details d on t.t_id=d.t_id" & _
             " where a_code in(201001,201002) " & _
-            " and t_status=11 and debit=0)t1 left join (select sum(amount)as amt,bill_id from repayment_trans r " & _
+            " and t_status=11)t1 left join (select sum(amount)as amt,bill_id from repayment_trans r " & _
             " inner join t_master tm on tm.t_id=r.t_id where tm.t_status=11 group by bill_id)t2 " & _
             " on t1.t_id=t2.bill_id)t3 inner join vw_entities e on e.ent_id=t3.sub_code where amount>amt"
         Return oDb.selectdata(qry)

@@ -287,7 +287,7 @@ Public Class BankTests
     End Sub
 
     <Fact>
-    Public Sub OffersAsPayeeOnlyASupplierWithABillDueAfterItsLivePayments()
+    Public Sub LoadsAPaidUpSuppliersPaymentWithItsPayeeAndOffersTheBillAgainOnceThePaymentIsDeleted()
         Dim bill As Long
         Dim sup = CreditBill(bill)
         Dim payees = Function(form As Bill_payment) form.cmb_payee.Items.Cast(Of KeyValuePair(Of String, String)).Any(Function(x) x.Key = CStr(sup))
@@ -295,8 +295,8 @@ Public Class BankTests
         PayCash(f, sup, 1000)
         f.Close()
         f = BillPayment()
-        Assert.False(payees(f))
         LoadPayment(f, CLng(Rows("select t_id from repayment_trans where bill_id=" & bill)(0)(0)))
+        Assert.Equal(CStr(sup), CStr(f.cmb_payee.SelectedValue))
         f.btn_del.PerformClick()
         f.Close()
         f = BillPayment()

@@ -41,7 +41,6 @@ Public Class ReportTests
         Assert.True(v.TransSave()) : Assert.True(v.SaveVoucher("KSEB", Day) > 0) : Assert.True(v.SaveChequeIssue(v.t_id, "1234", bank))
     End Sub
 
-    ''' <summary>A day of the accounting year before today with nothing entered on it or the next.</summary>
     ''' <summary>A cash general donation, through class_vazhipadu.SaveDonation as the donation screen saves it.</summary>
     Private Shared Sub Donate(day As Date, amount As Double, name As String)
         Dim don As New class_vazhipadu
@@ -51,6 +50,7 @@ Public Class ReportTests
         Assert.True(don.SaveDonation("G") > 0)
     End Sub
 
+    ''' <summary>A day of the accounting year before today with nothing entered on it or the next.</summary>
     Private Shared Function FreeDay() As Date
         Dim d = #4/2/2026#.AddDays(Now.Ticks \ TimeSpan.TicksPerSecond Mod 200)
         While oDb.selectdata("select count(*) from t_master where t_date between '" & Format(d, "yyyy-MM-dd") & "' and '" & Format(d.AddDays(1), "yyyy-MM-dd") & "'")(0)(0) > 0

@@ -39,9 +39,9 @@ Partial Public Class annual_acc
             If cmb_monthcal.Enabled = True Then
 
                 If dt3.ToString <> "" Then
-                    prnt.WriteString(grp, 50, 140, 700, 30, pnfont, 12, "r", "center", "For the year ending   " & Format(GetAccountingYearEnd(cmb_monthcal.SelectedValue), "dd-MM-yyyy") & "  (Interim - upto  " & dt4 & " only)", "black")
+                    prnt.WriteString(grp, 50, 100, 700, 30, pnfont, 12, "r", "center", "For the year ending   " & Format(GetAccountingYearEnd(cmb_monthcal.SelectedValue), "dd-MM-yyyy") & "  (Interim - upto  " & dt4 & " only)", "black")
                 Else
-                    prnt.WriteString(grp, 50, 140, 700, 30, pnfont, 15, "r", "center", "For the year ending   " & Format(GetAccountingYearEnd(cmb_monthcal.SelectedValue), "dd-MM-yyyy"), "black")
+                    prnt.WriteString(grp, 50, 100, 700, 30, pnfont, 15, "r", "center", "For the year ending   " & Format(GetAccountingYearEnd(cmb_monthcal.SelectedValue), "dd-MM-yyyy"), "black")
                 End If
 
             Else
@@ -86,7 +86,7 @@ Partial Public Class annual_acc
                         clsTran.GetAccBalance("102001", dtent(i).Item("ent_id"), Format(dtfrom.Value, "yyyy-MM-dd"), "ob")
                     Next
                     prnt.WriteString(grp, xpos + 250, ypos, 450, 30, pnfont, 8, "r", "left", "Bank", "black")
-                    prnt.WriteString(grp, xpos + 550, ypos, 100, 30, pnfont, 10, "r", "right", FormatNumber(bankob, -1), 2)
+                    prnt.WriteString(grp, xpos + 550, ypos, 100, 30, pnfont, 10, "r", "right", FormatNumber(bankob, -1), "black")
                     startpos = startpos + 1
                 End If
 

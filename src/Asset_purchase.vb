@@ -14,7 +14,7 @@ Public Class Asset_purchase
         cmb_ac_name.DataSource = (New BindingSource(dict, Nothing))
         cmb_ac_name.DisplayMember = "Value"
         cmb_ac_name.ValueMember = "Key"
-        cmb_ac_name.SelectedValue = 0
+        cmb_ac_name.SelectedValue = "0"
     End Sub
     Private Sub Asset_purchase_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         fillSupplierCombo()
@@ -106,6 +106,7 @@ Public Class Asset_purchase
         If cmb_ac_name.SelectedValue = "0" Then
             msg = "Asset group not selected"
         End If
+        If cmb_sub_name.SelectedIndex < 1 Then msg = msg & vbNewLine & "Asset type not selected"
         If cmb_asset.Text = "" Then msg = msg & vbNewLine & "Enter asset name"
         If Not IsNumeric(txt_qty.Text) Then msg = msg & vbNewLine & "Enter valid quantity"
         If Not IsNumeric(txt_amt.Text) Then msg = msg & vbNewLine & "Enter valid value"
@@ -217,6 +218,9 @@ Public Class Asset_purchase
             lbl_bank.Visible = True
             lbl_bank.Text = "Bank"
             lbl_cheque.Text = "Transaction ID."
+            lbl_cheque.Visible = True
+            txt_cheque.Visible = True
+            fillCmbBank()
         ElseIf rd_credit.Visible Then
             cmb_bank.Visible = False
             lbl_bank.Visible = False
@@ -278,7 +282,7 @@ Public Class Asset_purchase
         ElseIf rd_online.Checked Then
             bal_trans_code = "102001"
             bal_sub_code = cmb_bank.SelectedValue
-            trans.pay_mod = global1.payment_mode.bank
+            trans.pay_mod = global1.payment_mode.online
             trans.pay_ref = txt_cheque.Text
             bal_sub_id = 0
 
@@ -358,14 +362,14 @@ Public Class Asset_purchase
         FillGrid()
     End Sub
     ''' <summary>
-    ''' The date range is inclusive at both ends. When nothing matches, the method returns before
-    ''' clearing, so the grid keeps its previous rows.
+    ''' The date range is inclusive at both ends. The grid is cleared first, so it is left empty
+    ''' when nothing matches.
     ''' </summary>
     Private Sub FillGrid()
         Dim trans As New class_trans
         Dim v_table As DataTable = trans.GetAssetVouchers(" and t_date between '" & Format(dt_from.Value, "yyyy-MM-dd") & " ' and '" & Format(dt_to.Value, "yyyy-MM-dd") & "'")
-        If v_table.Rows.Count = 0 Then Exit Sub
         grid_diaplay.Rows.Clear()
+        If v_table.Rows.Count = 0 Then Exit Sub
         For i = 0 To v_table.Rows.Count - 1
             Dim j As Integer = grid_diaplay.Rows.Add()
             grid_diaplay.Rows(j).Cells("t_id").Value = v_table(i)("t_id")
@@ -388,6 +392,7 @@ Public Class Asset_purchase
     ''' row becomes a detail line. Setting txt_tid blocks SAVE and enables EDIT and DELETE.
     ''' </summary>
     Private Sub grid_diaplay_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_diaplay.CellClick
+        If grid_diaplay.CurrentRow Is Nothing Then Exit Sub
         Dim t_id = grid_diaplay.CurrentRow.Cells("t_id").Value
         Dim trans As New class_trans
         Dim p_table As DataTable = trans.GetAsstetPurchase(" and tm.t_id = " & t_id)
@@ -410,8 +415,9 @@ Public Class Asset_purchase
             rd_cash.Checked = True
             cmb_supplier.Text = p_table(0)("payee_name")
         ElseIf p_table(0)("pay_mode") = global1.payment_mode.online Then
-            rd_bank.Checked = True
+            rd_online.Checked = True
             cmb_bank.SelectedValue = p_table(0)("sub_code")
+            cmb_supplier.Text = p_table(0)("payee_name")
         ElseIf p_table(0)("pay_mode") = global1.payment_mode.credit Then
             rd_credit.Checked = True
             cmb_supplier.SelectedValue = CInt(p_table(0)("sub_code"))

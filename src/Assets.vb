@@ -171,8 +171,8 @@ Public Class Assets
             Exit Sub
         ElseIf MsgBox("Your trying to edit account code " + txt_main_code.Text, MsgBoxStyle.OkCancel) <> MsgBoxResult.Cancel Then
             MsgBox(genc.updateAcc(txt_main_code.Text, txt_acc_name.Text))
-            ' The reload reads the current group row, not lbl_acc.
-            FillAssetTypes()
+            ' The reload reads the group held in lbl_acc.
+            FillAssetTypes(lbl_acc.Text)
             clear2()
         End If
     End Sub

@@ -69,6 +69,8 @@ Public Class Bank_remit
         message = ""
         If tbamount.Text = "" Then
             message = "Please Enter Amount"
+        ElseIf Not IsNumeric(tbamount.Text) Then
+            message = "Please Enter a numeric Amount"
         End If
         If tbdescri.Text = "" Then
             message = message & vbNewLine & "Enter description..."
@@ -109,24 +111,23 @@ Public Class Bank_remit
             ac_type = "s"
             ' The a_code 102001/102002/102003 and t_type 51/53/54 pairs must stay in step with
             ' fillGrid's filter and labels and with the radio mapping in gvremit_CellClick.
-            trans.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, Val(tbamount.Text), 1)
+            trans.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, CDbl(tbamount.Text), 1)
             trans.t_type = 51
 
         ElseIf rbfixed.Checked = True Then
-            trans.arrayTrans.Rows.Add("102002", cbbank.SelectedValue, Val(tbamount.Text), 1)
+            trans.arrayTrans.Rows.Add("102002", cbbank.SelectedValue, CDbl(tbamount.Text), 1)
             trans.t_type = 53
             ac_type = "f"
             ac_no = txt_ac.Text
         ElseIf rbrec.Checked = True Then
             ac_no = txt_ac.Text
             trans.t_type = 54
-            trans.arrayTrans.Rows.Add("102003", cbbank.SelectedValue, Val(tbamount.Text), 1)
+            trans.arrayTrans.Rows.Add("102003", cbbank.SelectedValue, CDbl(tbamount.Text), 1)
             ac_type = "r"
         End If
 
         ' The second leg carries the same amount with flag 0, so it matches the flag-1 row above.
-        ' Val reads only leading digits: "1,500" gives 1, and an empty or non-numeric box gives 0.
-        trans.arrayTrans.Rows.Add("101001", "0", Val(tbamount.Text), 0)
+        trans.arrayTrans.Rows.Add("101001", "0", CDbl(tbamount.Text), 0)
         Dim cheque_id As Integer = 0
         If rbcheque.Checked Then
             cheque_id = cbcheque.SelectedValue
@@ -245,7 +246,7 @@ Public Class Bank_remit
 
 
             If IsDBNull(remi(i)("pay_mode")) = False Then
-                If remi(0)("pay_mode") = global1.payment_mode.cheque Then
+                If remi(i)("pay_mode") = global1.payment_mode.cheque Then
                     rbcheque.Checked = True
                 Else
                     rbcash.Checked = True

@@ -129,8 +129,8 @@ Public Class Date_form
         ' that pass, no rows would be found to repeat for the later dates.
         For i = rowcount To (mgrid.Rows.Count - 1) Step 1
             If VazhipaduRpt.chkjoint.Checked = True Then
-                ' In joint mode a row whose qty is "0" keeps 0 for every repeated date. Any other
-                ' row takes txt_qty, or 1 when txt_qty is blank.
+                ' In joint mode a row whose qty is "0" keeps 0 for every repeated date. A blank
+                ' row takes txt_qty, or 1 when txt_qty is blank; any other row keeps its own qty.
                 If CStr(mgrid.Rows(i).Cells("qty").Value) = "0" Then
                     qty = 0
                 ElseIf CStr(mgrid.Rows(i).Cells("qty").Value) = "" Then
@@ -140,7 +140,7 @@ Public Class Date_form
                         qty = Val(VazhipaduRpt.txt_qty.Text)
                     End If
                 Else
-                    qty = Val(VazhipaduRpt.txt_qty.Text)
+                    qty = Val(CStr(mgrid.Rows(i).Cells("qty").Value))
                 End If
             Else ' joint not checked
                 If VazhipaduRpt.txt_qty.Text = "" Then
@@ -216,7 +216,7 @@ Public Class Date_form
                         Else
                             ' With no rate for this date the row stays in the grid with amount 0
                             ' and red text. Its rate and off_id are left as they were.
-                            MsgBox(mgrid.Rows(j).Cells("vazhipadu").Value & "  is not available on " & VazhipaduRpt.txt_date.Text)
+                            MsgBox(mgrid.Rows(j).Cells("vazhipadu").Value & "  is not available on " & Format(dtdates.Rows(i)("dt"), "dd-MM-yyyy"))
                             mgrid.Rows(j).Cells("amount").Value = 0
                             mgrid.Rows(j).DefaultCellStyle.ForeColor = Color.Red
                         End If
@@ -268,7 +268,7 @@ Public Class Date_form
                     If dtmain.Rows.Count > 0 Then
                         mgrid.Rows(n1).Cells("off_id").Value = dtmain(0)("offering_id")
                         mgrid.Rows(n1).Cells("rate").Value = dtmain(0)("rate")
-                        mgrid.Rows(n1).Cells("amount").Value = newdt(j)("qty") * dtmain(0)("rate")
+                        mgrid.Rows(n1).Cells("amount").Value = mgrid.Rows(n1).Cells("qty").Value * dtmain(0)("rate")
                     Else
                         MsgBox(newdt(j)("off_name") & "  is not available on " & dtdates.Rows(i)("dt"))
                         mgrid.Rows(n1).Cells("amount").Value = 0
@@ -314,13 +314,13 @@ Public Class Date_form
                     ' A star date that falls before sunrise plus 8640 seconds (2 h 24 min) on that
                     ' day is moved back one day. With no sunrise row for that day the date is kept
                     ' as is.
-                    Dim sunsql As String = "select dateadd(SS,8640,rise)as rise from sun_rise where convert(varchar(10),rise,105) = '" & Format(dtdiv(j)("e_date"), "dd/MM/yyyy") & "'"
+                    Dim sunsql As String = "select dateadd(SS,8640,rise)as rise from sun_rise where convert(varchar(10),rise,105) = '" & Format(dtdiv(j)("e_date"), "dd-MM-yyyy") & "'"
                     Dim dtper As DataTable = oDb.selectdata(sunsql)
                     Dim sdate As Date
                     If dtper.Rows.Count < 1 Then
                         sdate = dtdiv(j)("e_date")
                     ElseIf dtdiv(j)("e_date") < dtper(0)("rise") Then
-                        Dim dtdivbef As DataTable = oDb.selectdata("select dateadd(D,-1,e_date) as e_date from new_cal where format(e_date,'dd-MM-yyyy HH:mm:ss') = '" & dtdiv(j)("e_date") & "'")
+                        Dim dtdivbef As DataTable = oDb.selectdata("select dateadd(D,-1,e_date) as e_date from new_cal where format(e_date,'dd-MM-yyyy HH:mm:ss') = '" & Format(dtdiv(j)("e_date"), "dd-MM-yyyy HH:mm:ss") & "'")
                         sdate = dtdivbef(0)("e_date")
                     Else
                         sdate = dtdiv(j)("e_date")

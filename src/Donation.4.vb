@@ -10,8 +10,14 @@ Partial Public Class donation
         End If
         Dim dn = New class_vazhipadu
         Dim strow As Integer
-        ' CLng throws on text that is not a whole number. Only an empty box is caught above.
-        Dim dt = dn.GetDonationDetails(CLng(tbrpt.Text), cmbdontype.Text)
+        ' Text that is not a whole number is rejected before the lookup.
+        Dim rptno As Long
+        If Not Long.TryParse(tbrpt.Text, rptno) Then
+            MsgBox("Not a valid Receipt")
+            clear()
+            Exit Sub
+        End If
+        Dim dt = dn.GetDonationDetails(rptno, cmbdontype.Text)
         If dt.Rows.Count = 0 Then
             MsgBox("Not a valid Receipt")
             clear()
@@ -356,11 +362,13 @@ Partial Public Class donation
                 wpc.WriteString(g, otsampount + 560, marginY, 100, 40, Inter, 12, fstr, aligr, [out](0).Item("amount"), "black")
             End If
             ' The description is drawn at marginY after the item lines. With six items that puts
-            ' it at 297, just above the footer.
+            ' it at 297.
             wpc.WriteString(g, otsampount + 230, marginY, 230, 40, Inter, 12, fstr, aligl, [out](0).Item("description"), "black")
             marginY = marginY + 35
-            ' The footer uses the fixed footerY of 300, not marginY, so it stays at y 305 however
-            ' many items print.
+            ' The footer uses footerY of 300, moved down to marginY when the body runs past it.
+            If marginY > footerY Then
+                footerY = marginY
+            End If
             wpc.WriteString(g, otsampount + 5, footerY + 5, 100, 25, Inter, 12, fstr, aligr, "By:", "black")
             wpc.WriteString(g, otsampount + 105, footerY + 5, 300, 25, Inter, 12, fstr, aligl, by, "black")
             ' For money donations the amount is printed twice, in the body and in the footer.

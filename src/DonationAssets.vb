@@ -123,16 +123,18 @@ Public Class DonationAssets
         Dim ent_obj As New class_entity
         Dim dm_obj As New class_dm
         Dim tb_ent, tb_dist As DataTable
-        txt_don_mob.Text = ""
         If cmb_don_name.Text = "" Then Exit Sub
         ' Matched by the displayed name with quotes doubled. If names repeat, the first row
         ' returned wins.
         tb_ent = ent_obj.GetEntitiesDetails(" and ent_name='" & Replace(cmb_don_name.Text, "'", "''") & "'")
         If tb_ent.Rows.Count = 0 Then Exit Sub
+        txt_don_mob.Text = ""
         If Not IsDBNull(tb_ent(0)("mob")) Then
             txt_don_mob.Text = tb_ent(0)("mob")
         End If
-        txt_don_address.Text = tb_ent(0)("address")
+        If Not IsDBNull(tb_ent(0)("address")) Then
+            txt_don_address.Text = tb_ent(0)("address")
+        End If
         If Not IsDBNull(tb_ent(0)("post")) Then
             txt_don_post.Text = tb_ent(0)("post")
         End If

@@ -88,13 +88,16 @@ Public Class Entity
         clsent.post = txt_po.Text
         clsent.pin = txt_pin.Text
         Dim dmid = clsent.SaveEntities()
-        ' Only name, address and mobile are reset. The ticks stay, so the refreshed list keeps the
-        ' same filter.
+        ' Name, address, mobile, e-mail, post office and PIN are reset. The ticks stay, so the
+        ' refreshed list keeps the same filter.
         If dmid > 0 Then
             MsgBox("Saved.....")
             txt_ent_name.Text = ""
             txt_address.Text = ""
             txt_mob.Text = ""
+            txt_mail.Text = ""
+            txt_po.Text = ""
+            txt_pin.Text = ""
         End If
         DisplayEntities()
     End Sub
@@ -151,18 +154,24 @@ Public Class Entity
         Dim dt As DataTable
         dt = clsent.GetEntityDetails(entity_display_grid.CurrentRow.Cells("dm_id").Value)
         txt_ent_name.Text = dt(0)("ent_name")
-        txt_mob.Text = dt(0)("mob")
-        txt_address.Text = dt(0)("address")
+        txt_mob.Text = dt(0)("mob").ToString()
+        txt_address.Text = dt(0)("address").ToString()
         txt_dm_id.Text = dt(0)("dm_id")
         txt_ent_id.Text = dt(0)("ent_id")
         If Not IsDBNull(dt(0)("pin")) Then
             txt_pin.Text = dt(0)("pin")
+        Else
+            txt_pin.Text = ""
         End If
         If Not IsDBNull(dt(0)("post")) Then
             txt_po.Text = dt(0)("post")
+        Else
+            txt_po.Text = ""
         End If
         If Not IsDBNull(dt(0)("e_mail")) Then
             txt_mail.Text = dt(0)("e_mail")
+        Else
+            txt_mail.Text = ""
         End If
         ' The state is set before the district. Changing the state reloads the district list
         ' through cmb_state_SelectedIndexChanged, which would wipe a district chosen earlier.
@@ -180,11 +189,14 @@ Public Class Entity
     End Sub
 
     ''' <summary>
-    ''' Resets only these text boxes and the type ticks. Email, post office, PIN and the state and
+    ''' Resets only these text boxes and the type ticks. The state and
     ''' district combos keep their values.
     ''' </summary>
     Private Sub clear()
         txt_address.Text = ""
+        txt_mail.Text = ""
+        txt_po.Text = ""
+        txt_pin.Text = ""
         txt_dm_id.Text = ""
         txt_ent_name.Text = ""
         txt_mob.Text = ""

@@ -239,7 +239,7 @@ Public Class External_hundi_receipt
             End If
 
         Catch ex As Exception
-
+            MsgBox("Printing failed: " & ex.Message)
         End Try
     End Sub
     Private Sub PrintReceipt(ByVal tid As Long)
@@ -347,6 +347,10 @@ Public Class External_hundi_receipt
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If Val(txt_t_id.Text) = 0 Then
+            MsgBox("Nothing to print")
+            Exit Sub
+        End If
         PrintReceipt(Val(txt_t_id.Text))
         clear()
     End Sub
@@ -397,12 +401,12 @@ Public Class External_hundi_receipt
             Exit Sub
         End If
 
-        ' This raises cmb_rpt_hundiNo_SelectedValueChanged, which refills cmb_yr and txt_num from
-        ' the code.
-        cmb_rpt_hundiNo.SelectedValue = rs(0).Item("hundi_id")
         ' When the holder changes, its SelectedIndexChanged handler rebinds the box list to that
         ' holder's open boxes.
         cmb_hundi_receipt.SelectedValue = rs(0).Item("entity_id")
+        ' This raises cmb_rpt_hundiNo_SelectedValueChanged, which refills cmb_yr and txt_num from
+        ' the code.
+        cmb_rpt_hundiNo.SelectedValue = rs(0).Item("hundi_id")
         txt_rpt_mob.Text = rs(0).Item("mob")
         txt_address.Text = rs(0).Item("address")
 
@@ -424,8 +428,12 @@ Public Class External_hundi_receipt
         ' The lookup runs only once exactly 10 characters are typed, so partial numbers never
         ' query.
         If Len(txt_rpt_mob.Text) = 10 Then
-            ' The search is also filtered by the currently selected holder's ent_id.
-            Dim rs As DataTable = dm.GetExternalHundiAllotDetails(" and mob= '" & txt_rpt_mob.Text.Replace("'", "''") & "' and rpt_t_id=0 and h.ent_id=" & cmb_hundi_receipt.SelectedValue)
+            ' When a holder is selected, the search is also filtered by that holder's ent_id.
+            Dim flt As String = ""
+            If cmb_hundi_receipt.SelectedIndex > 0 Then
+                flt = " and h.ent_id=" & cmb_hundi_receipt.SelectedValue
+            End If
+            Dim rs As DataTable = dm.GetExternalHundiAllotDetails(" and mob= '" & txt_rpt_mob.Text.Replace("'", "''") & "' and rpt_t_id=0" & flt)
 
             If rs.Rows.Count = 0 Then
                 MsgBox("Phone Number not in list")
@@ -444,8 +452,8 @@ Public Class External_hundi_receipt
                 Exit Sub
             End If
 
-            cmb_rpt_hundiNo.SelectedValue = rs(0).Item("hundi_id")
             cmb_hundi_receipt.SelectedValue = rs(0).Item("entity_id")
+            cmb_rpt_hundiNo.SelectedValue = rs(0).Item("hundi_id")
             txt_rpt_mob.Text = rs(0).Item("mob")
             txt_address.Text = rs(0).Item("address")
             cmb_yr.Text = rs(0).Item("year_id")

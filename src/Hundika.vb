@@ -30,9 +30,8 @@ Public Class Hundika
     End Sub
 
     Private Sub gvdenominations_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles gvdenominations.CellValueChanged
-        ' The total is an Integer, so each fractional amount added to it is rounded to a whole
-        ' number.
-        Dim totamt As Integer = 0
+        ' The total is a Double, so fractional amounts are kept as they are.
+        Dim totamt As Double = 0
         ' Writing cnt or amount below raises this handler again, so the totals are recomputed over
         ' every row each time.
         For i = 0 To gvdenominations.Rows.Count - 1
@@ -63,6 +62,8 @@ Public Class Hundika
                             totamt = totamt + (Val(gvdenominations.Rows(i).Cells("cnt").Value) * Val(gvdenominations.Rows(i).Cells("value").Value) / 100)
 
                         End If
+                    Else
+                        gvdenominations.Rows(i).Cells("amount").Value = ""
                     End If
                 End If
 
@@ -133,14 +134,14 @@ Public Class Hundika
 
 
 
+        ' The list is refreshed and the form reset only when the save succeeded.
         If objtrans.SaveHundi() Then
             MsgBox("Success")
+            fillHundi()
+            clear()
         Else
             MsgBox("Error")
         End If
-        ' The list is refreshed and the form reset whether or not the save succeeded.
-        fillHundi()
-        clear()
 
     End Sub
     Private Sub fillHundi()
@@ -183,8 +184,8 @@ Public Class Hundika
 
         Else
             If IsDBNull(dt(0)("rpt_no")) Then
+                tboldrpt.Text = ""
             Else
-                ' When rpt_no is null, tboldrpt keeps whatever it held before.
                 tboldrpt.Text = dt(0)("rpt_no")
             End If
             For a As Integer = 0 To gvdenominations.Rows.Count - 1

@@ -44,7 +44,7 @@ Public Class Hundika_allot
         ElseIf Len(txt_phone.Text) <> 10 Then
             msg = msg & vbCrLf & "Please enter a valid phone number"
 
-        ElseIf Val(txt_phone.Text) < 1 Then
+        ElseIf Val(txt_phone.Text) < 1 Or Not (txt_phone.Text Like "##########") Then
 
             msg = msg & vbCrLf & "Please enter a valid phone number"
         End If

@@ -20,10 +20,10 @@ Public Class Ob_setup
             grid_ob.Rows.Clear()
             Dim total As Double = 0
             For i As Integer = 0 To r.Rows.Count - 1
-                Dim row_index As Integer = grid_ob.Rows.Add()
                 ' Rows for account 499001 are not listed one by one; their balances are summed
                 ' into total and shown as a single summary row after the loop.
                 If r(i)("acc_code") <> 499001 Then
+                    Dim row_index As Integer = grid_ob.Rows.Add()
                     grid_ob.Rows.Item(row_index).Cells("acc_code").Value = r(i)("acc_code")
                     grid_ob.Rows.Item(row_index).Cells("acc_name").Value = r(i)("main_name") + " - " + r(i)("acc_name") + " - " + r(i)("ent_name")
 
@@ -46,7 +46,7 @@ Public Class Ob_setup
             grid_ob.Rows.Item(ro).Cells("acc_name").Value = "Surplus/Deficit"
 
             If total > 0 Then
-                grid_ob.Rows.Item(ro).Cells("credit").Value = FormatNumber(total, 2)
+                grid_ob.Rows.Item(ro).Cells("debit").Value = FormatNumber(total, 2)
             Else
                 grid_ob.Rows.Item(ro).Cells("credit").Value = FormatNumber(total * -1, 2)
             End If

@@ -25,6 +25,7 @@ Public Class Offerings
 
         ' Clicking toggles the mark. In joint mode a new mark is refused while any other row is
         ' already marked.
+        If e.RowIndex < 0 Then Return
         If grid_offer.CurrentRow.Cells("off_mark").Value = True Then
             grid_offer.CurrentRow.Cells("off_mark").Value = False
         Else
@@ -65,7 +66,7 @@ Public Class Offerings
                         End If
                     Next
                 End If
-                grid_offer.CurrentRow.Cells("off_mark").Value = False
+                grid_offer.CurrentRow.Cells("off_mark").Value = True
 
             End If
         ElseIf Asc(e.KeyChar) = 13 Then

@@ -116,6 +116,7 @@ Public Class Other_income
     Private Sub rbonline_CheckedChanged(sender As Object, e As EventArgs) Handles rbonline.CheckedChanged
         cbbank.Visible = True
         lbbank.Visible = True
+        lblx.Visible = True
         lblx.Text = "Ref."
         tbtype.Visible = True
     End Sub
@@ -366,6 +367,8 @@ Public Class Other_income
         tbdescri.Text = ""
         tbtype.Text = ""
         lbltid.Text = ""
+        btnsave.Text = "SAVE"
+        dtincome.Enabled = True
     End Sub
 
     Private Sub fillGrid()
@@ -895,7 +898,7 @@ Public Class Other_income
         Dim pd As New Printing.PrintDocument
         Dim vzp As New class_vazhipadu
         Dim ct As New class_trans
-        If CStr(tid) = "" AndAlso lbltid.Text = "" Then
+        If tid < 1 Then
             MsgBox("Nothing to print")
             Exit Sub
         End If
@@ -1001,7 +1004,7 @@ Public Class Other_income
 
     Private Sub btndelete_Click(sender As Object, e As EventArgs) Handles btndelete.Click
         Dim ct As New class_trans
-        If lbltid.Text = "X" Then
+        If lbltid.Text = "X" OrElse lbltid.Text = "" Then
             MsgBox("Please select a transaction to delete")
             Exit Sub
         End If

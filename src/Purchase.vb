@@ -69,7 +69,7 @@ Public Class Purchase
             lblbank.Visible = False
             cmbbank.Visible = False
             cmbsupplier.Visible = False
-            lblbank.Visible = False
+            lblcheque.Visible = False
             txtCequeNo.Visible = False
 
         ElseIf radbank.Checked Then
@@ -95,7 +95,7 @@ Public Class Purchase
             lblbank.Visible = False
             cmbbank.Visible = False
             cmbsupplier.Visible = True
-            lblbank.Visible = False
+            lblcheque.Visible = False
             txtCequeNo.Visible = False
             Dim tbl As DataTable = ents.GetLiveEntities(7)
             Dim gnl As New class_general

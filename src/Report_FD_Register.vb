@@ -120,6 +120,7 @@ Public Class Report_FD_Register
             PrintDialog1.AllowSomePages = True
             If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 out1 = Orpt1.CollRptArr
+                If PrintDialog1.PrinterSettings.PrintRange = Drawing.Printing.PrintRange.SomePages Then
                 For i As Integer = 0 To out1.Rows.Count - 1
                     ' CollRptArr maps page numbers (pgno) to row indexes (rno). The entry for page
                     ' FromPage-1 gives the first row to print, and the entry for ToPage gives the
@@ -132,16 +133,18 @@ Public Class Report_FD_Register
                         lastRow = out1(i)("rno") - 1
                     End If
                 Next
+                End If
                 ' If the range gives no usable end row, or no range was chosen (ToPage 0),
                 ' printing runs to the last row.
                 If lastRow <= rowCount Then
                     lastRow = out.Rows.Count - 1
                 End If
-                If PrintDialog1.PrinterSettings.ToPage = 0 Then
+                If PrintDialog1.PrinterSettings.ToPage = 0 OrElse PrintDialog1.PrinterSettings.PrintRange <> Drawing.Printing.PrintRange.SomePages Then
                     lastRow = out.Rows.Count - 1
 
                 End If
                 noprint = True
+                bankid = 0
                 PrintDialog1.Document = PrintDocument1
                 PrintDialog1.Document.Print()
                 noprint = False
@@ -150,7 +153,8 @@ Public Class Report_FD_Register
 
 
         Catch ex As Exception
-
+            noprint = False
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub

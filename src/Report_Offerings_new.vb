@@ -177,6 +177,7 @@ Public Class Report_Offerings_new
         rowCount = 0
         out = New DataTable
         pageCount = 1
+        Orpt1.RptArr.Rows.Clear()
         printType = "Detail"
         Dim offIds As String = GetOffIds()
         If (offIds = "") Then
@@ -234,12 +235,13 @@ Public Class Report_Offerings_new
                         lastRow = out1(intRow)("row_end") - 1
                     End If
                 Next
-                ' A FromPage or ToPage of 0 means no range was chosen, so printing starts at row 0
-                ' or runs to the final row.
-                If (PrintDialog1.PrinterSettings.FromPage = 0) Then
+                ' With no page range chosen (not SomePages, or a FromPage or ToPage of 0), printing
+                ' starts at row 0 and page 1 or runs to the final row.
+                If (PrintDialog1.PrinterSettings.FromPage = 0 OrElse PrintDialog1.PrinterSettings.PrintRange <> PrintRange.SomePages) Then
                     rowCount = 0
+                    pageCount = 1
                 End If
-                If (PrintDialog1.PrinterSettings.ToPage = 0) Then
+                If (PrintDialog1.PrinterSettings.ToPage = 0 OrElse PrintDialog1.PrinterSettings.PrintRange <> PrintRange.SomePages) Then
                     lastRow = out.Rows.Count - 1
                 End If
                 ' While noprint is True, the print pass does not add page records a second time on
@@ -251,7 +253,8 @@ Public Class Report_Offerings_new
 
             End If
         Catch ex As Exception
-            ' do nothing
+            noprint = False
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
@@ -424,6 +427,9 @@ Public Class Report_Offerings_new
                 linecount = linecount + 1
                 toppos = toppos + 10
             Next
+            If (noprint = False) Then Orpt1.RptArr.Rows.Add(pageCount, firstRow, rowCount)
+            rowCount = 0
+            pageCount = 1
             prnt.Drline(g, leftpos, toppos, 780, toppos)
             prnt.Footer(g, 10, toppos + 10)
 
@@ -441,6 +447,7 @@ Public Class Report_Offerings_new
         rowCount = 0
         out = New DataTable
         pageCount = 1
+        Orpt1.RptArr.Rows.Clear()
         ' The summary prints every offering of the day, whether or not it is ticked.
         printType = "Consolidated"
         Dim offIds As String = GetOffIds()

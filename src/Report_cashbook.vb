@@ -37,6 +37,7 @@ Public Class Report_cashbook
 
         out = rprt.GetCashBookEntries(Format(dtfrom.Value, "yyyy-MM-dd"), Format(dtto.Value, "yyyy-MM-dd"))
         rowCount = 0
+        Orpt1.pgn_arr.Rows.Clear()
         d = CDate("2000-01-01")
         Dim ppr As New PrintDocument
         Dim psizes As New PaperSize
@@ -71,7 +72,9 @@ Public Class Report_cashbook
                 ' pgn_arr is filled only while the preview renders, so a page range can be printed
                 ' only after the preview has been shown.
                 out1 = Orpt1.pgn_arr
+                lastRow = out.Rows.Count - 1
                 For i1 = 0 To out1.Rows.Count - 1
+                    If PrintDialog1.PrinterSettings.PrintRange <> PrintRange.SomePages Then Exit For
                     ' Each snapshot row records the state at the end of page pgno: rno is the
                     ' first row of the next page, plus the running day totals at that point.
                     ' Restoring the snapshot of page FromPage-1 lets printing resume exactly where
@@ -108,6 +111,8 @@ Public Class Report_cashbook
 
             End If
         Catch ex As System.Exception
+            noprint = False
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

@@ -194,7 +194,7 @@ Partial Public Class Report_collection
     Private Sub PrintOtherIncome(ByVal e As Object)
         Dim fnt, mname As String
         fnt = "AnjaliOldlipi"
-        tot1 = 0
+        If rowCount = 0 Then tot1 = 0
         Using g As Graphics = e.Graphics
             prnt.WriteString(g, 350, 10, 150, 30, fnt, 10, "r", "left", pageCount, "black")
             prnt.Heading(g, 40, 20, 700, 30, 15, "Blue", Address())
@@ -280,6 +280,7 @@ Partial Public Class Report_collection
         ' 0 for the next print job.
         vtot = 0
         tot = 0
+        tot1 = 0
         rowCount = 0
         pageCount = 1
     End Sub

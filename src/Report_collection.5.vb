@@ -130,9 +130,11 @@ Partial Public Class Report_collection
             ' The integer 1 becomes the string key "1", the value of the All entry.
             dic_bank1.Add(1, "All")
             For i As Integer = 0 To searchData.Rows.Count - 1
-                ' Dictionary keys must be unique. Add throws ArgumentException if a u_id repeats
-                ' or equals "0" or "1", the keys already used by the placeholder and All.
-                dic_bank1.Add(searchData(i)!u_id, searchData(i)!ent_name)
+                ' Dictionary keys must be unique. A u_id that repeats or equals "0" or "1", the keys
+                ' already used by the placeholder and All, is not added again.
+                If Not dic_bank1.ContainsKey(CStr(searchData(i)!u_id)) Then
+                    dic_bank1.Add(searchData(i)!u_id, searchData(i)!ent_name)
+                End If
             Next
             cbcashier.DataSource = New BindingSource(dic_bank1, Nothing)
             cbcashier.DisplayMember = "Value"
@@ -194,11 +196,11 @@ Partial Public Class Report_collection
         Dim ps1 As New PaperSize
         ' Temple 12 and temple 8 print on legal paper, and every other temple prints on A4.
         If temple_id = 12 Then
-            Me.printCashwiseDocument.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(printCashwiseDocument, "legal")
+            Me.prntHundiDoc.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(prntHundiDoc, "legal")
         ElseIf temple_id = 8 Then
-            Me.printCashwiseDocument.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(printCashwiseDocument, "legal")
+            Me.prntHundiDoc.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(prntHundiDoc, "legal")
         Else
-            Me.printCashwiseDocument.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(printCashwiseDocument, "A4")
+            Me.prntHundiDoc.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(prntHundiDoc, "A4")
         End If
         Me.prntHundiDilog.Document = Me.prntHundiDoc
         With Me.prntHundiDoc

@@ -146,11 +146,11 @@ Partial Public Class Report_collection
                     cashtot += amt
                     cashier_cash += amt
                 ElseIf pay_mode = 4 Then
-                    prnt.WriteString(mygraphic, y + 380, x, 100, 30, malayalam, 10, "r", "right", amt, "black")
+                    prnt.WriteString(mygraphic, y + 380, x, 80, 30, malayalam, 10, "r", "right", amt, "black")
                     chequetot += amt
                     cashier_cheque += amt
                 Else
-                    prnt.WriteString(mygraphic, y + 460, x, 100, 30, malayalam, 10, "r", "right", amt, "black")
+                    prnt.WriteString(mygraphic, y + 460, x, 80, 30, malayalam, 10, "r", "right", amt, "black")
                     banktot += amt
                     cashier_bank += amt
                 End If
@@ -299,12 +299,11 @@ Partial Public Class Report_collection
         hdate1 = Format(dtcollfrom.Value, "yyyy-MM-dd")
         hdate2 = Format(dtcollto.Value, "yyyy-MM-dd")
         dtdisp = obj.GetHundiCollectionMaster(hdate1, hdate2)
-        ' With no rows found, this returns before Rows.Clear, so rows from an earlier search stay
-        ' in the grid.
+        ' The grid is cleared first, so with no rows found it is left empty.
+        gvhundi.Rows.Clear()
         If dtdisp.Rows.Count = 0 Then
             Return
         End If
-        gvhundi.Rows.Clear()
         For i = 0 To dtdisp.Rows.Count - 1
             Dim row = gvhundi.Rows.Add
             gvhundi.Rows(row).Cells("dt").Value = Format(dtdisp(i)("t_date"), "dd-MM-yyyy")

@@ -13,7 +13,7 @@ Partial Public Class Report_collection
             Dim sy As Integer = 80
             Dim sx As Integer = 20
 
-            Dim tot As Integer = 0
+            Dim tot As Decimal = 0
             sy += 30
             prnt.WriteString(g, sx, sy, 800, 30, fName, 15, "r", "center", hundi_name & " -  Collection Report ", "black")
             sy += 30
@@ -103,6 +103,8 @@ Partial Public Class Report_collection
                 noprint = False
             End If
         Catch ex As Exception
+            noprint = False
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub Print_PrintClick(sender As Object, e As EventArgs)
@@ -131,6 +133,8 @@ Partial Public Class Report_collection
                 noprint = False
             End If
         Catch ex As Exception
+            noprint = False
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub PrintHundi_PrintClick(sender As Object, e As EventArgs)
@@ -159,6 +163,8 @@ Partial Public Class Report_collection
                 noprint = False
             End If
         Catch ex As Exception
+            noprint = False
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -183,11 +189,11 @@ Partial Public Class Report_collection
         out = Orpt.GetIncomeForCollectionStatement(" and parent_code=52 and t_date between '" & Format(dtcollfrom.Value, "yyyy-MM-dd") & "' And '" & Format(dtcollto.Value, "yyyy-MM-dd") & "'")
 
         If temple_id = 12 Then
-            printCashwiseDocument.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(printCashwiseDocument, "legal")
+            PrintDocument1.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(PrintDocument1, "legal")
         ElseIf temple_id = 8 Then
-            printCashwiseDocument.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(printCashwiseDocument, "legal")
+            PrintDocument1.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(PrintDocument1, "legal")
         Else
-            printCashwiseDocument.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(printCashwiseDocument, "A4")
+            PrintDocument1.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(PrintDocument1, "A4")
         End If
 
         PrintPreviewDialog1.Document = PrintDocument1
@@ -275,7 +281,7 @@ Partial Public Class Report_collection
             prnt.Drline(g, sx, ty - 10, 780, ty - 10)
             If lastRow = out.Rows.Count - 1 Then  ' for last page extra row by row count
                 prnt.Drline(g, sx, ty - 10, sx, ty + 30)
-                prnt.Drline(g, 780, tx - 10, 780, ty + 30)
+                prnt.Drline(g, 780, ty - 10, 780, ty + 30)
                 prnt.WriteString(g, sx + 380, ty, 200, 30, fName, 12, "b", "left", "", "black")
                 prnt.WriteString(g, sx + 380, ty, 200, 30, fName, 12, "b", "left", "ആകെ", "black")
                 prnt.WriteString(g, sx + 600, ty, 150, 30, fName, 12, "b", "right", FormatNumber(tot, 2), "black")

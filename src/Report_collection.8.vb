@@ -36,11 +36,11 @@ Partial Public Class Report_collection
 
         ' Temple ids 12 and 8 use legal paper. Every other temple uses A4.
         If temple_id = 12 Then
-            printCashwiseDocument.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(printCashwiseDocument, "legal")
+            PrintDocument1.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(PrintDocument1, "legal")
         ElseIf temple_id = 8 Then
-            printCashwiseDocument.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(printCashwiseDocument, "legal")
+            PrintDocument1.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(PrintDocument1, "legal")
         Else
-            printCashwiseDocument.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(printCashwiseDocument, "A4")
+            PrintDocument1.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(PrintDocument1, "A4")
         End If
 
         PrintPreviewDialog1.Document = PrintDocument1

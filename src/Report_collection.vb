@@ -186,6 +186,7 @@ Partial Public Class Report_collection
                             prnt.Drline(gr, xpos, lineheight, xpos, i - 25)
                             xpos += 105
                         Next
+                        pageCount += 1
                         e.HasMorePages = True
                         Return
                     End If
@@ -228,7 +229,7 @@ Partial Public Class Report_collection
                         c += 105
 
                     Next
-                    prnt.WriteString(gr, c - 105, i, 110, 20, "AnjaliOldlipi", 9, "r", "right", vtot, "black")
+                    prnt.WriteString(gr, c - 105, i, 110, 20, "AnjaliOldlipi", 9, "r", "right", FormatNumber(vtot, 2), "black")
                     i = i + 20
                     prnt.Drline(gr, xpos - 10, i, 815, i)
                     i += 10
@@ -248,6 +249,7 @@ Partial Public Class Report_collection
                 ' the first row.
                 out.Dispose()
                 tt = 0
+                pageCount = 1
 
                 e.HasMorePages = False
             End If

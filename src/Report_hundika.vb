@@ -58,7 +58,7 @@ Public Class Report_hundika
                 PrintDialog1.Document.Print()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -178,7 +178,7 @@ Public Class Report_hundika
 
                 n = n + 1
                 ' n passes 20 after the 20th row, so each landscape page holds 20 boxes.
-                If n > 20 Then
+                If n > 20 AndAlso i < out.Rows.Count - 1 Then
                     prnt.Drline(g, x, y, x, t - 10)
                     prnt.Drline(g, x + 50, y, x + 50, t - 10)
                     prnt.Drline(g, x + 350, y, x + 350, t - 10)
@@ -232,10 +232,11 @@ Public Class Report_hundika
     Private Sub FillGridCount(condition As String)
         Dim cd As New class_dm
         out = cd.GetCountedHundies(condition)
+        grid_hundi_count.Rows.Clear()
+        lbl_tot.Text = "TOTAL : 0"
         If out.Rows.Count = 0 Then Exit Sub
 
         Dim i As Integer, t = 0.0
-        grid_hundi_count.Rows.Clear()
         For i = 0 To out.Rows.Count - 1
             Dim rindex = grid_hundi_count.Rows.Add
             grid_hundi_count.Rows(rindex).Cells("sl").Value = i + 1
@@ -370,7 +371,7 @@ Public Class Report_hundika
             Dim x As Integer = 20
             ' This local tot hides the class field of the same name, so a receipt never adds into
             ' the list totals.
-            Dim tot = 0
+            Dim tot = 0.0
             Dim d As Date
             ' The last non-null t_date wins. If every row is null, d keeps the default Date value.
             For i = 0 To out.Rows.Count - 1
@@ -520,6 +521,7 @@ Public Class Report_hundika
         Dim fname = "AnjaliOldlipi"
         Dim t As Integer = 0
         Dim y As Integer = 50
+        Dim leftEnd As Integer = 0
         Dim x As Integer = 20
         Dim n As Integer = 1
         pageCount += 1
@@ -550,6 +552,7 @@ Public Class Report_hundika
                 ' moves to 400 and t back to 80, so the first row of the right column sits level
                 ' with the first row of the left.
                 If n = 42 Then
+                    leftEnd = t - 10
                     x = 400
                     t = 80
                 End If
@@ -577,11 +580,17 @@ Public Class Report_hundika
                     prnt.Drline(g, x + 50, y, x + 50, t)
                     prnt.Drline(g, x + 270, y, x + 270, t)
                     prnt.Drline(g, x + 350, y, x + 350, t)
+                    If x = 400 Then
+                        prnt.Drline(g, 20, y, 20, leftEnd)
+                        prnt.Drline(g, 20 + 50, y, 20 + 50, leftEnd)
+                        prnt.Drline(g, 20 + 270, y, 20 + 270, leftEnd)
+                        prnt.Drline(g, 20 + 350, y, 20 + 350, leftEnd)
+                    End If
                 End If
                 ' After the 82nd row on a page n is 83, so each page holds 82 rows, 41 per column.
                 ' The vertical rules are drawn here because the column height is only known at
                 ' this point.
-                If n > 82 Then
+                If n > 82 AndAlso i < out.Rows.Count - 1 Then
                     x = 20
                     prnt.Drline(g, x, y, x, t - 10)
                     prnt.Drline(g, x + 50, y, x + 50, t - 10)

@@ -142,6 +142,7 @@ Public Class Report_ledger
             ' A fresh preview covers every row. PrintPreview_PrintClick narrows lastRow for a page
             ' range.
             lastRow = out.Rows.Count - 1
+            Orpt1.CollLdgrArr().Rows.Clear()
             Dim pgs As New PrintDocument
             Dim pgsize As New PaperSize
             Dim acode = grid_ledger.CurrentRow.Cells("acc_code").Value
@@ -191,6 +192,7 @@ Public Class Report_ledger
                 ' Each row is (pgno, rno, dtot, crtot): the page just finished, the first row of
                 ' the following page, and the totals carried into it. When several rows match a
                 ' page, the last one read wins.
+                lastRow = out.Rows.Count - 1
                 out1 = Orpt1.CollLdgrArr()
                 For i = 0 To out1.Rows.Count - 1
                     ' The checkpoint of the page before FromPage restores the start row and
@@ -200,7 +202,7 @@ Public Class Report_ledger
                         rowCount = out1(i)("rno")
                         dtot = out1(i)("dtot")
                         crtot = out1(i)("crtot")
-                        pageCount = PrintDialog1.PrinterSettings.FromPage
+                        pageCount = PrintDialog1.PrinterSettings.FromPage - 1
                     ElseIf out1(i)("pgno") = PrintDialog1.PrinterSettings.ToPage Then
                         lastRow = out1(i)("rno") - 1
                     End If
@@ -224,7 +226,9 @@ Public Class Report_ledger
                 noprint = False
             End If
         Catch ex As Exception
-
+            noprint = False
+            dtot = 0 : crtot = 0 : rowCount = 0 : pageCount = 0
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -555,6 +559,7 @@ Public Class Report_ledger
 
             ' A fresh preview covers every transaction of the sub code.
             lastRow = out.Rows.Count - 1
+            Orpt1.CollLdgrArr().Rows.Clear()
             Dim pgs As New PrintDocument
             Dim pgsize As New PaperSize
             Dim acode = grid_ledger.CurrentRow.Cells("acc_code").Value

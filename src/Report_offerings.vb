@@ -245,10 +245,13 @@ Public Class Report_offerings
             End If
 
         Catch ex As Exception
+            noprint = False
+            MsgBox(ex.Message)
         End Try
     End Sub
 
     Private Sub Report_offerings_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If grid_display.Visible Then Return
         fillgrid()
         btnpack.Visible = False
         btn_allOffPrint.Visible = False
@@ -574,7 +577,7 @@ Public Class Report_offerings
     End Sub
 
     Private Sub gridAllOff_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridAllOff.CellClick
-        If gridAllOff.CurrentCell.Value <> "SHOW" Then
+        If Convert.ToString(gridAllOff.CurrentCell.Value) <> "SHOW" Then
             Exit Sub
         End If
 

@@ -105,13 +105,13 @@ Public Class Stock_reg
 
             Dim objCT As New Brivaria.class_trans
             PrintDialog1.Document = PrintDocument1
-            PrintDialog1.AllowSomePages = True
+            PrintDialog1.AllowSomePages = False
             If PrintDialog1.ShowDialog() = DialogResult.OK Then
                 PrintDocument1.Print()
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -223,9 +223,9 @@ Public Class Stock_reg
 
                 prnt.WriteString(gr, marginLeft + 650, marginTop, 100, 30, font, 10, "r", "right", stock, "black")
                 pageRows += 1
-                ' A page holds 19 transaction rows. After the 19th, the page's box is closed, the
-                ' next index is saved and another page is requested.
-                If pageRows > 18 Then
+                ' A page holds 19 transaction rows. After the 19th, when rows remain, the page's box
+                ' is closed, the next index is saved and another page is requested.
+                If pageRows > 18 AndAlso j < lastRow Then
                     e.HasMorePages = True
                     Me.rowCount = j + 1
                     prnt.Drline(gr, marginLeft, marginTop - 10, marginLeft, marginTop + 30)

@@ -198,8 +198,8 @@ Partial Public Class VazhipaduRpt
 
                 pg1 = pg1 + 1
                 ' mrCount starts at 1 and is tested after its row is drawn, so the 16th row on a
-                ' page ends it with the continuation note.
-                If (mrCount > 15) Then
+                ' page ends it with the continuation note when more rows remain.
+                If (mrCount > 15) AndAlso (pg < out.Rows.Count - 1) Then
 
                     pc.Drline(MR, x, tly, 770, tly)
                     pc.WriteString(MR, x, tly + 20, 200, 25, fonttype, 10, BoldFont, LeftAlign, "അടുത്ത പേജിലേക്ക്‌", "black")

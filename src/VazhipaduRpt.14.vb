@@ -58,7 +58,7 @@ Partial Public Class VazhipaduRpt
                 pg1 = pg1 + 1
                 ' w starts at 1 and breaks once it passes 3, giving 4 rows per page. These land at
                 ' y 150, 190, 230 and 270, above the total line at 340.
-                If w > 3 Then
+                If w > 3 AndAlso pg1 < out.Rows.Count Then
                     w = 0
                     e.HasMorePages = True
                     Return
@@ -136,7 +136,7 @@ Partial Public Class VazhipaduRpt
                 pg1 = pg1 + 1
                 ' On the first page, x is at most 6 until the eighth row, so that page holds 8
                 ' rows. Later pages start past row 6 and break after 7 rows.
-                If w > 6 AndAlso x > 6 Then
+                If w > 6 AndAlso x > 6 AndAlso pg1 < out.Rows.Count Then
                     w = 0
                     e.HasMorePages = True
                     Return
@@ -206,7 +206,7 @@ Partial Public Class VazhipaduRpt
                 pg1 = pg1 + 1
                 ' Breaks after 5 rows per page. Once w exceeds 4, x is already at least 4, so the
                 ' x test never holds a page open.
-                If w > 4 AndAlso x > 3 Then
+                If w > 4 AndAlso x > 3 AndAlso pg1 < out.Rows.Count Then
                     w = 0
                     e.HasMorePages = True
                     Return

@@ -27,7 +27,7 @@ Partial Public Class VazhipaduRpt
             ' Receipt number and date always come from the first row, so every page repeats them.
             obj.WriteString(graphics, x + 130, y, 100, 20, font, 10, sty, alil, "A :" & out(0)("rpt_no"), "black")
 
-            ' dt2 changes only on a date break, so the first page shows whatever it held before
+            ' dt2 changes on a deity or date break, so the first page shows whatever it held before
             ' printing began.
             obj.WriteString(graphics, x + 180, y, 300, 20, font, 12, sty, ali, dt2, "black")
 
@@ -61,11 +61,12 @@ Partial Public Class VazhipaduRpt
 
                     Dim offdate2 = Format(out(m + 1)("off_date"), "dd/MM/yyyy")
 
-                    ' Deity is tested first; when deity and date both change, only devath is
-                    ' updated.
+                    ' Deity is tested first; when deity and date both change, devath and dt2
+                    ' are both updated.
                     If out(m + 1)("dev_name") <> devath Then
                         e.HasMorePages = True
                         devath = out(m + 1)("dev_name")
+                        dt2 = offdate2
 
                         Exit Sub
                     End If

@@ -271,7 +271,7 @@ Partial Public Class VazhipaduRpt
                 MsgBox("Enter name")
                 ' With no name typed and no earlier row to copy from, the added row is removed and
                 ' False is returned.
-                vashipadu_grid.Rows.Remove(Me.vashipadu_grid.CurrentRow)
+                vashipadu_grid.Rows.RemoveAt(ind)
                 txt_name.Focus()
                 Return False
             End If

@@ -46,6 +46,7 @@ Partial Public Class VazhipaduRpt
             lbl_ph.Visible = True
             chk_rpt.Checked = False
             chk_pack.Checked = False
+            chk_retrive.Checked = True
             txt_rpt.Visible = False
             txt_type.Visible = False
             lb_bkd_phone.Visible = False
@@ -135,6 +136,7 @@ Partial Public Class VazhipaduRpt
             chk_future.Checked = False
             chk_retrive.Checked = False
             chk_pack.Checked = False
+            chk_rpt.Checked = True
             txt_rpt.Visible = True
             btn_select.Visible = True
             txt_type.Visible = True

@@ -73,7 +73,7 @@ Partial Public Class VazhipaduRpt
 
             ' out2 must have at least one row. The dates are joined with commas, starting from the
             ' first row.
-            strdt = out2(0).Item("off_date")
+            strdt = Format(out2(0).Item("off_date"), "dd-MM-yy")
 
             If out2.Rows.Count > 1 Then
 
@@ -156,7 +156,7 @@ Partial Public Class VazhipaduRpt
                 J = J + 1
             Next
 
-            strdt = out2(0).Item("off_date")
+            strdt = Format(out2(0).Item("off_date"), "dd-MM-yy")
 
             If out2.Rows.Count > 1 Then
 

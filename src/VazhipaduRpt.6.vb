@@ -63,7 +63,7 @@ Partial Public Class VazhipaduRpt
                 ' following row.
                 pg1 = pg1 + 1
                 ' sts starts at 1 and the break comes when it exceeds 5, giving six rows per page.
-                If sts > 5 Then
+                If sts > 5 AndAlso i < out.Rows.Count - 1 Then
                     sts = 0
                     e.HasMorePages = True
                     Return

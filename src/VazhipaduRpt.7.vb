@@ -82,7 +82,7 @@ Partial Public Class VazhipaduRpt
                 ' p_cnt starts at 1 and is checked before it is incremented, so the page breaks
                 ' after the fifth row. The total and the date footer are printed only on the last
                 ' page.
-                If p_cnt > 4 Then
+                If p_cnt > 4 AndAlso pg1 < out.Rows.Count Then
 
                     p.Drline(g, leftMargin, topMargin, 770, topMargin)
                     p.WriteString(g, leftMargin, topMargin + 20, 200, 25, font, 10, reg, Lto, "അടുത്ത പേജിലേക്ക്‌", "black")
@@ -202,7 +202,7 @@ Partial Public Class VazhipaduRpt
                 End If
 
                 ' cnt is incremented before this check, so a form page holds at most six rows.
-                If cnt > 5 Then
+                If cnt > 5 AndAlso pg1 < out.Rows.Count Then
                     cnt = 0
 
                     e.HasMorePages = True

@@ -80,7 +80,7 @@ Partial Public Class VazhipaduRpt
                 End If
 
                 ' Caps a page at six rows even when the date has not changed.
-                If n > 5 Then
+                If n > 5 AndAlso j < out.Rows.Count - 1 Then
                     n = 0
                     e.HasMorePages = True
                     Exit Sub
@@ -173,7 +173,7 @@ Partial Public Class VazhipaduRpt
                 End If
                 count = count + 1
             Next
-            strdt = out2(0)("off_date")
+            strdt = Format(out2(0)("off_date"), "dd-MM-yy")
             If out2.Rows.Count > 1 Then
                 For i As Integer = 1 To out2.Rows.Count - 1
                     strdt = strdt + "," + Format(out2(i)("off_date"), "dd-MM-yy")

@@ -50,9 +50,9 @@ Partial Public Class VazhipaduRpt
                 devotee = out(i).Item("devotee")
                 pg1 = pg1 + 1
                 ' ct1 starts at 1 and is checked before it is increased, so the fifth row on a
-                ' page triggers the break. The Return skips the dates and total until the final
-                ' page.
-                If ct1 > 4 Then
+                ' page triggers the break when rows remain. The Return skips the dates and total
+                ' until the final page.
+                If ct1 > 4 AndAlso pg1 < out.Rows.Count Then
                     ct1 = 0
                     e.HasMorePages = True
                     Return
@@ -101,8 +101,13 @@ Partial Public Class VazhipaduRpt
 
 
             tc = tc + 30
-            ' strdt here holds whatever was last built into it, because this layout rebuilds it
-            ' only after the rows.
+            ' strdt is built from this receipt's dates before it is drawn above the rows.
+            strdt = out2(0).Item("off_date")
+            If out2.Rows.Count > 1 Then
+                For i As Integer = 1 To out2.Rows.Count - 1
+                    strdt = strdt + "," + out2(i).Item("off_date")
+                Next
+            End If
             pc.WriteString(g, 5 + fc, tc + 20, 400, 80, f, 10, p2, l, strdt, "black")
             'rpt_no
             pc.WriteString(g, 340 + fc, tc + 19, 200, 20, f, 12, p1, l, "A :" & out(0).Item("rpt_no"), "black")
@@ -127,19 +132,13 @@ Partial Public Class VazhipaduRpt
                 tc = tc + 20
                 devotee = out(i).Item("devotee")
                 pg1 = pg1 + 1
-                If ct1 > 4 Then
+                If ct1 > 4 AndAlso pg1 < out.Rows.Count Then
                     ct1 = 0
                     e.HasMorePages = True
                     Return
                 End If
                 ct1 = ct1 + 1
             Next
-            strdt = out2(0).Item("off_date")
-            If out2.Rows.Count > 1 Then
-                For i As Integer = 1 To out2.Rows.Count - 1
-                    strdt = strdt + "," + out2(i).Item("off_date")
-                Next
-            End If
             pc.WriteString(g, 425 + fc, bc + 5, 50, 25, f, 11, p1, r, tot, "black")
             tot = 0 : offid = 0 : offName = "" : devotee = ""
 

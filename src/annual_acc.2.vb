@@ -31,9 +31,9 @@ Partial Public Class annual_acc
             prnt.WriteString(graph, 350, 20, 150, 30, name, 10, "r", "left", pageCount, "black")
             prnt.Heading(graph, 70, 50, 700, 30, 25, "Black", "")
             prnt.WriteString(graph, 50, 90, 700, 30, name, 15, "r", "center", "Receipts and Payments Account ", "black")
-            prnt.WriteString(graph, 50, 120, 700, 30, name, 15, "r", "center", "For the year ending   " & Format(GetAccountingYearEnd(cmb_monthcal.SelectedValue), "dd-MM-yyyy"), "black")
-            ' A non-empty dt3 marks an interim statement. The balances below are then taken up to
-            ' dt3 instead of the year end in dt2.
+            prnt.WriteString(graph, 50, 120, 700, 30, name, 15, "r", "center", "For the year ending   " & Format(dt2, "dd-MM-yyyy"), "black")
+            ' A non-empty dt3 marks an interim statement. The closing balances below are then taken
+            ' up to dt3 instead of the year end in dt2.
             If dt3.ToString <> "" Then
                 prnt.WriteString(graph, 50, 150, 700, 30, name, 12, "r", "center", "(Interim - upto  " & dt3 & " only)", "black")
             End If
@@ -63,11 +63,11 @@ Partial Public Class annual_acc
                     For i = 0 To dt_entities.Rows.Count - 1
                         prnt.WriteString(graph, H_Pos1 + 100, V_Pos1, 450, 30, name, 8, "b", "left", dt_entities(i).Item("ent_name"), "black")
                         If dt3 <> "" Then
-                            nu = objtrans.GetAccBalance("102001", dt_entities(i).Item("ent_id"), dt3, "ob")
+                            nu = objtrans.GetAccBalance("102001", dt_entities(i).Item("ent_id"), Format(dt1, "yyyy-MM-dd"), "ob")
                         Else
 
 
-                            nu = objtrans.GetAccBalance("102001", dt_entities(i).Item("ent_id"), Format(dt2, "yyyy-MM-dd"), "ob")
+                            nu = objtrans.GetAccBalance("102001", dt_entities(i).Item("ent_id"), Format(dt1, "yyyy-MM-dd"), "ob")
                         End If
                         tot = tot + nu
                         prnt.WriteString(graph, H_Pos1 + 550, V_Pos1, 100, 30, name, 8, "b", "right", nu, "black")
@@ -110,6 +110,7 @@ Partial Public Class annual_acc
                 ' Running receipts total. It is printed where payments begin and in the final
                 ' TOTAL line.
                 drtot = drtot + out1(i)("receipt")
+                crtot = crtot + out1(i)("payment")
 
                 prnt.WriteString(graph, H_Pos1, V_Pos1, 100, 30, name, 10, "r", "center", out1(i)("a_code"), "black")
                 prnt.WriteString(graph, H_Pos1 + 100, V_Pos1, 450, 30, name, 10, "r", "left", out1(i)("main_name") + "-" + out1(i)("acc_name"), "black")
@@ -138,6 +139,7 @@ Partial Public Class annual_acc
                 ' Only after the last row. For example, with cashob 500, bankob 1500, drtot 3000
                 ' and crtot 2200, the closing balance is 500 + 1500 + 3000 - 2200 = 2800.
                 If i = out1.Rows.Count - 1 Then
+                    V_Pos1 = V_Pos1 + 20
                     prnt.WriteString(graph, H_Pos1 + 650, V_Pos1, 100, 30, name, 10, "r", "right", crtot, "black")
                     V_Pos1 = V_Pos1 + 10
                     prnt.Drline(graph, 600, V_Pos1, 780, V_Pos1)
@@ -203,6 +205,7 @@ Partial Public Class annual_acc
             ' first row.
             drtot = 0
             crtot = 0
+            debit = 1
             rptrowcount = 0
             bankrowcount = 0
             pageCount = 0
@@ -236,7 +239,7 @@ Partial Public Class annual_acc
                 dt2 = dtto.Value
             End If
 
-            out1 = objaccount.GetReceiptsAndPayments(dtfrom.Value, dtto.Value)
+            out1 = objaccount.GetReceiptsAndPayments(dt1, dt2)
             R_and_P_account(e)
 
         ElseIf rpt = "t_b" Then

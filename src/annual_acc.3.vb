@@ -64,9 +64,9 @@ Partial Public Class annual_acc
                 If out1.AsEnumerable.ElementAtOrDefault(i)("t_type") = 52 Then
                     payee = "Self"
                 Else
-                    payee = out1.AsEnumerable.ElementAtOrDefault(i)("payee_name")
+                    payee = out1.AsEnumerable.ElementAtOrDefault(i)("payee_name").ToString
                 End If
-                prevBank = out1.AsEnumerable.ElementAtOrDefault(i)("bank_name")
+                prevBank = out1.AsEnumerable.ElementAtOrDefault(i)("bank_name").ToString
                 ' Serial, date, cheque number and payee are printed only on the first row of a
                 ' cheque. chq starts empty on each page, so a cheque that continues onto a new
                 ' page shows them again.
@@ -151,7 +151,7 @@ Partial Public Class annual_acc
     Private Sub PrintOtherIncome(e As Object)
 
         Dim FontName As String = "AnjaliOldlipi"
-        tot = 0
+        If rowCount = 0 Then tot = 0
         Using g As Graphics = e.Graphics
             prnt.WriteString(g, 350, 10, 150, 30, FontName, 10, "r", "left", pageCount, "black")
             prnt.Heading(g, 40, 20, 700, 30, 15, "Blue", Address)

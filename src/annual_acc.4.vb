@@ -180,6 +180,7 @@ Partial Public Class annual_acc
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Print", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

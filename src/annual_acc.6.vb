@@ -65,9 +65,9 @@ Partial Public Class annual_acc
             prnt.WriteString(gr, 50, 60, 700, 30, defHead, 15, "r", "center", "Receipts And Payments Account ", "black")
             If cmb_monthcal.Enabled = True Then
                 If dt3.ToString <> "" Then
-                    prnt.WriteString(gr, 50, 140, 700, 30, defHead, 12, "r", "center", "For the year ending   " & Format(GetAccountingYearEnd(cmb_monthcal.SelectedValue), "dd-MM-yyyy") & "  (Interim - upto  " & dt_int1 & " only)", "black")
+                    prnt.WriteString(gr, 50, 100, 700, 30, defHead, 12, "r", "center", "For the year ending   " & Format(GetAccountingYearEnd(cmb_monthcal.SelectedValue), "dd-MM-yyyy") & "  (Interim - upto  " & dt_int1 & " only)", "black")
                 Else
-                    prnt.WriteString(gr, 50, 140, 700, 30, defHead, 15, "r", "center", "For the year ending   " & Format(GetAccountingYearEnd(cmb_monthcal.SelectedValue), "dd-MM-yyyy"), "black")
+                    prnt.WriteString(gr, 50, 100, 700, 30, defHead, 15, "r", "center", "For the year ending   " & Format(GetAccountingYearEnd(cmb_monthcal.SelectedValue), "dd-MM-yyyy"), "black")
                 End If
             Else
                 prnt.WriteString(gr, 50, 100, 700, 30, defHead, 15, "r", "center", "From   " & Format(dtfrom.Value, "dd-MM-yyyy") & "   To   " & Format(dtto.Value, "dd-MM-yyyy"), "black")
@@ -114,7 +114,7 @@ Partial Public Class annual_acc
                     Next
                     prnt.WriteString(gr, lmarg + 200, tmarg, 450, 30, defHead, 8, "r", "left", "Bank", "black")
                     ' A digit count of -1 uses the regional default number of decimal places.
-                    prnt.WriteString(gr, lmarg + 550, tmarg, 100, 30, defHead, 10, "r", "right", FormatNumber(bankob, -1), 2) ' Print Bank op balance Amount
+                    prnt.WriteString(gr, lmarg + 550, tmarg, 100, 30, defHead, 10, "r", "right", FormatNumber(bankob, -1), "black") ' Print Bank op balance Amount
                     cnt = cnt + 1
                 End If
                 Dim total_op As Double = 0
@@ -307,6 +307,7 @@ Partial Public Class annual_acc
             rptrowcount = 0
             bankrowcount = 0
             pageCount = 0
+            mainname = ""
             cnt = 0
 
             e.HasMorePages = False

@@ -100,7 +100,7 @@ Partial Public Class annual_acc
                 ' just printed.
                 rptrowcount = rowIndex + 1 'next row
                 ' z starts at 1 and is tested after the row is drawn, so a page holds 26 rows.
-                If z > 25 Then
+                If z > 25 AndAlso rowIndex < out1.Rows.Count - 1 Then
                     e.HasMorePages = True
                     ' Close the table bottom before breaking to the next page.
                     prnt.Drline(g, x, y + 30, 780, y + 30) 'to draw horizontal line
@@ -238,7 +238,7 @@ Partial Public Class annual_acc
                 rptrowcount = rowIndex + 1 'next row
                 ' z starts at 1, so a page holds 36 rows. No closing rule is drawn before the
                 ' break here.
-                If z > 35 Then
+                If z > 35 AndAlso rowIndex < out1.Rows.Count - 1 Then
                     e.HasMorePages = True
                     Exit Sub
                 End If
@@ -272,10 +272,10 @@ Partial Public Class annual_acc
                 prnt.WriteString(g, x + 550, y, 100, 30, f_Name, 10, "r", "right", FormatNumber(crtot, 2), "black") 'for amount in debit side
                 prnt.WriteString(g, x + 650, y, 100, 30, f_Name, 10, "r", "right", FormatNumber(crtot, 2), "black") 'for amount in credit side
             Else
-                ' The deficit prints as a negative figure in the Expense column. Both columns then
+                ' The deficit prints as a positive figure in the Income column. Both columns then
                 ' show the expense total.
                 prnt.WriteString(g, x + 100, y, 450, 30, f_Name, 12, "b", "left", "DEFICIT " & " ", "black")
-                prnt.WriteString(g, x + 550, y, 100, 30, f_Name, 10, "r", "right", FormatNumber(srp, 2), "black")
+                prnt.WriteString(g, x + 650, y, 100, 30, f_Name, 10, "r", "right", FormatNumber(srp * -1, 2), "black")
                 y = y + 20
                 prnt.Drline(g, x + 550, y, 780, y) 'to draw horizontal line
                 y = y + 20

@@ -187,7 +187,7 @@ Partial Public Class annual_acc
             ' Reached only after every row is drawn, so the total prints once, on the last page.
             If lastRow = out1.Rows.Count - 1 Then
                 prnt.Drline(g, x, y - 10, x, y + 30)
-                prnt.Drline(g, 780, x1 - 10, 780, y + 30)
+                prnt.Drline(g, 780, y - 10, 780, y + 30)
                 prnt.WriteString(g, x + 380, y, 200, 30, fi, 12, "b", "left", "", "black")
                 prnt.WriteString(g, x + 380, y, 200, 30, fi, 12, "b", "left", "ആകെ", "black")
 

@@ -37,6 +37,13 @@ Public Class asset_sales
         ' The stock grid is emptied first, so choosing index 0 or an asset with no stock leaves it
         ' blank.
         grid_asset.Rows.Clear()
+        txt_aquired_id.Text = ""
+        txt_acc_code.Text = ""
+        txt_item.Text = ""
+        txt_qty.Text = ""
+        txt_value.Text = ""
+        t_xt_unit.Text = ""
+        txt_asset_id.Text = ""
         If cmb_asset.SelectedIndex >= 1 Then
             fillasset_grid()
         End If
@@ -46,7 +53,7 @@ Public Class asset_sales
 
         Dim class_trans As New class_trans
         Dim data_assets As DataTable = class_trans.GetAssetItemsForSale(" and asset_code=" & cmb_asset.SelectedValue)
-        ' With no stock rows the grid stays empty and the stock fields keep their previous values.
+        ' With no stock rows the grid stays empty and the stock fields stay blank.
         If data_assets.Rows.Count = 0 Then
             MsgBox("No stock")
             Exit Sub
@@ -145,7 +152,7 @@ Public Class asset_sales
         If txt_acc_code.Text = "" Or txt_aquired_id.Text = "" Then
             msg = "ഐറ്റം തിരഞ്ഞെടുത്തിട്ടില്ല" & vbNewLine
         End If
-        If txt_s_qty.Text = "" Then
+        If txt_s_qty.Text = "" Or Val(txt_s_qty.Text) = 0 Then
             msg = msg & "വില്പനക്കുള്ള അളവ് രേഖപ്പെദുത്തിയില്ല" & vbNewLine
         End If
         If txt_s_value.Text = "" Then
@@ -185,14 +192,14 @@ Public Class asset_sales
     Private Sub Save()
         Dim t_qty As Double = Val(txt_qty.Text)
         Dim s_qty As Double = Val(txt_s_qty.Text)
-        ' Both per-unit rates are rounded to whole numbers with the default banker's rounding, so
-        ' 2.5 becomes 2. Gain or loss is then the quantity sold times the difference of those
-        ' rounded rates, e.g. stock 4 worth 1000 gives 250 a unit, and selling 2 for 600 gives 300
+        ' Both per-unit rates are kept unrounded. Gain or loss is the quantity sold times the
+        ' difference of those rates, rounded to a whole number with the default banker's
+        ' rounding, e.g. stock 4 worth 1000 gives 250 a unit, and selling 2 for 600 gives 300
         ' a unit, so profit is 2 * (300 - 250) = 100.
-        Dim s_rate As Double = Math.Round(Val(txt_s_value.Text) / s_qty, 0)
-        Dim r_rate As Double = Math.Round(Val(txt_value.Text) / t_qty, 0)
+        Dim s_rate As Double = Val(txt_s_value.Text) / s_qty
+        Dim r_rate As Double = Val(txt_value.Text) / t_qty
         Dim profit As Double = 0
-        ' If the rounded rates are equal, profit stays 0 and the plain branch below posts the sale
+        ' If the rates are equal, profit stays 0 and the plain branch below posts the sale
         ' with no gain or loss row.
         If s_rate.ToString <> r_rate.ToString Then  '+profit OTHEWISE -loss
             profit = Math.Round(s_qty * (s_rate - r_rate), 0)

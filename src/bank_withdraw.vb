@@ -1,5 +1,7 @@
 Public Class bank_withdraw
 
+    Private saved As Boolean
+
     Private Sub bank_withdraw_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Runs every time the form regains focus, for example after fd_renew is closed, so the
         ' lists reflect changes made there.
@@ -28,24 +30,26 @@ Public Class bank_withdraw
         End If
 
         ' The cash row and the bank row carry the same amount, so the entry balances.
-        ' gvwithdrw_CellClick later finds the bank from the row whose debit is 0. Val turns
-        ' non-numeric text into 0, and "12abc" into 12.
-        trns.arrayTrans.Rows.Add("101001", "0", Val(tbamount.Text), 1)
+        ' gvwithdrw_CellClick later finds the bank from the row whose debit is 0. btsave_Click
+        ' checks that the amount is numeric before calling Save.
+        trns.arrayTrans.Rows.Add("101001", "0", CDbl(tbamount.Text), 1)
         If rbsavings.Checked = True Then
             ' Each t_type goes with one a_code: 52/102001, 55/102002, 56/102003. fillGrid queries
             ' with the same pairs, so change both together.
             trns.t_type = 52
-            trns.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, Val(tbamount.Text), 0)
+            trns.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, CDbl(tbamount.Text), 0)
         ElseIf rbfixed.Checked = True Then
             trns.t_type = 55
-            trns.arrayTrans.Rows.Add("102002", cbbank.SelectedValue, Val(tbamount.Text), 0)
+            trns.arrayTrans.Rows.Add("102002", cbbank.SelectedValue, CDbl(tbamount.Text), 0)
         ElseIf rbrec.Checked = True Then
             trns.t_type = 56
-            trns.arrayTrans.Rows.Add("102003", cbbank.SelectedValue, Val(tbamount.Text), 0)
+            trns.arrayTrans.Rows.Add("102003", cbbank.SelectedValue, CDbl(tbamount.Text), 0)
         End If
         If trns.SaveBankWithdrawal(txt_chk_no.Text, cbbank.SelectedValue) = True Then
+            saved = True
             MsgBox("Success....")
         Else
+            saved = False
             MsgBox("Error.....")
         End If
         fillGrid()
@@ -110,7 +114,7 @@ Public Class bank_withdraw
             Exit Sub
         End If
 
-        If tbamount.Text = "" Then
+        If Not IsNumeric(tbamount.Text) Then
             msg = "Please Enter Amount"
         End If
 
@@ -127,6 +131,7 @@ Public Class bank_withdraw
         End If
 
         Save()
+        If Not saved Then Exit Sub
         ' Reads the bank's next cheque number before clear resets the bank.
         GetChNo()
         clear()
@@ -173,9 +178,11 @@ Public Class bank_withdraw
 
     Private Sub gvwithdrw_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gvwithdrw.CellClick
         Dim tran As New class_trans
+        If e.RowIndex < 0 OrElse gvwithdrw.CurrentRow Is Nothing Then Exit Sub
         If rbsavings.Checked = True Then
             Dim dtx As New DataTable
             dtx = tran.GetRemitTransaction(gvwithdrw.CurrentRow.Cells("tid").Value, "")
+            If dtx.Rows.Count = 0 Then Exit Sub
             For i = 0 To dtx.Rows.Count - 1
                 If dtx(i)("debit") = 0 Then
                     cbbank.SelectedValue = dtx(i)("sub_code")
@@ -381,9 +388,9 @@ Public Class bank_withdraw
             txt_tot.Text = ""
             Exit Sub
         End If
-        ' Interest is total minus principal, and TDS is not added back. Example: 10675 - 10000
-        ' gives 675.
-        txt_int.Text = Val(txt_tot.Text) - Val(txt_principal.Text)
+        ' Interest is total minus principal, with TDS added back. Example: 10675 - 10000 + 75
+        ' gives 750.
+        txt_int.Text = Val(txt_tot.Text) - Val(txt_principal.Text) + Val(txt_tds.Text)
     End Sub
 
     Private Sub txt_tot_TextChanged(sender As Object, e As EventArgs) Handles txt_tot.TextChanged

@@ -246,7 +246,7 @@ select coa.main_name  +' - '+ coa.acc_name  as offerings,1 as qty, sum(amount) a
         Dim str1 As String
         str1 = "select *,case when a_code=101001 then amount else 0 end as cash,case when a_code=101001 then 0 else amount end as bank from off_booking o inner join t_master t on t.t_id=o.t_id inner join offerings oo on oo.offering_id =o.off_id  
                     inner join devatha d on d.dev_id =o.dev_code inner join t_details td on td.t_id=t.t_id  inner join receipt_no r on 
-                    r.t_id =t.t_id  where t.t_status=11 and debit=1 and cmt_id='C1' and 
+                    r.t_id =t.t_id  where t.t_status=11 and debit=1 and cmt_id='" & cmt_id & "' and 
                     t_date between '" & Format(dt1, "yyyy-MM-dd") & "' and  '" & Format(dt2, "yyyy-MM-dd") & "'
                     order by t_date,rpt_no "
         GetRptwiseOfferings = oDb.selectdata(str1)
@@ -257,7 +257,7 @@ select coa.main_name  +' - '+ coa.acc_name  as offerings,1 as qty, sum(amount) a
         Dim str1 As String
         str1 = "select * from off_booking o inner join t_master t on t.t_id=o.t_id inner join offerings oo on oo.offering_id =o.off_id  
                     inner join devatha d on d.dev_id =o.dev_code inner join t_details td on td.t_id=t.t_id  inner join receipt_no r on 
-                    r.t_id =t.t_id  where t.t_status =91 and debit=1 and cmt_id='C1' and 
+                    r.t_id =t.t_id  where t.t_status =91 and debit=1 and cmt_id='" & cmt_id & "' and 
                     t_date between '" & Format(dt1, "yyyy-MM-dd") & "' and  '" & Format(dt2, "yyyy-MM-dd") & "'
                     order by t_date,rpt_no "
         GetDeletedOfferings = oDb.selectdata(str1)

@@ -556,7 +556,7 @@ LAST_INSERT:
         Dim str As String
 
 
-        str = "select * from subscription_master sm inner join  dm on dm.dm_id=sm.dm_id  inner join coa on coa.acc_code = sm.subscription_code where dm_status=11  and cmt_id='C1' and sm.subscription_code= " & sub_id & "  and start_date =(select max(start_date) from subscription_master inner join dm on dm.dm_id =subscription_master .dm_id  where dm_status=11 and start_date <='" & Format(dt, "yyyy-MM-dd") & "' and subscription_code = " & sub_id & ")"
+        str = "select * from subscription_master sm inner join  dm on dm.dm_id=sm.dm_id  inner join coa on coa.acc_code = sm.subscription_code where dm_status=11  and cmt_id='" & cmt_id & "' and sm.subscription_code= " & sub_id & "  and start_date =(select max(start_date) from subscription_master inner join dm on dm.dm_id =subscription_master .dm_id  where dm_status=11 and cmt_id='" & cmt_id & "' and start_date <='" & Format(dt, "yyyy-MM-dd") & "' and subscription_code = " & sub_id & ")"
         resultTable = oDb.selectdata(str)
         Return resultTable
     End Function
@@ -566,8 +566,9 @@ LAST_INSERT:
         Dim str As String
 
 
-        str = "select amount from subscription_master sm inner join  dm on dm.dm_id=sm.dm_id  inner join coa on coa.acc_code = sm.subscription_code where dm_status=11  and cmt_id='C1' and sm.subscription_code= " & sub_id & "  and start_date =(select max(start_date) from subscription_master s inner join dm on dm.dm_id=s.dm_id  where start_date <='" & Format(dt, "yyyy-MM-dd") & "'and dm_status=11 and subscription_code = " & sub_id & ")"
+        str = "select amount from subscription_master sm inner join  dm on dm.dm_id=sm.dm_id  inner join coa on coa.acc_code = sm.subscription_code where dm_status=11  and cmt_id='" & cmt_id & "' and sm.subscription_code= " & sub_id & "  and start_date =(select max(start_date) from subscription_master s inner join dm on dm.dm_id=s.dm_id  where start_date <='" & Format(dt, "yyyy-MM-dd") & "'and dm_status=11 and cmt_id='" & cmt_id & "' and subscription_code = " & sub_id & ")"
         resultTable = oDb.selectdata(str)
+        If resultTable.Rows.Count = 0 Then Return 0
         Return resultTable(0).Item("amount")
     End Function
 End Class

@@ -48,7 +48,7 @@ Public Class class_offering_reports
     Function GetConsolidatedOfferings(dt1 As Date) As DataTable
         Dim sqlstring As String
 
-        sqlstring = "select dev_code,dev_name,offering_id,offering_name, sum(qty) as qty from off_booking ofb inner join t_master t on t.t_id=ofb.t_id inner  join offerings ofg on ofg.offering_id = ofb.off_id inner join devatha on devatha .dev_id =ofb.dev_code where t_status=11  and off_date = '" + Format(dt1, "yyyy-MM-dd") + "'  group by dev_code ,dev_name , offering_id ,offering_name order by dev_name,offering_name"
+        sqlstring = "select dev_code,dev_name,offering_id,offering_name, sum(qty) as qty from off_booking ofb inner join t_master t on t.t_id=ofb.t_id inner  join offerings ofg on ofg.offering_id = ofb.off_id inner join devatha on devatha .dev_id =ofb.dev_code where t_status=11  and t.cmt_id='" + cmt_id + "' and off_date = '" + Format(dt1, "yyyy-MM-dd") + "'  group by dev_code ,dev_name , offering_id ,offering_name order by dev_name,offering_name"
         Dim dttbl As DataTable = oDb.selectdata(sqlstring)
         Return dttbl
     End Function

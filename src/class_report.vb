@@ -87,7 +87,7 @@ as purpose from vw_receipt_collection " & condition & " order by purpose,book_no
         inner join coa on coa.acc_code =t2.a_code left join vw_entities ve on ve.ent_id =t1.sub_code 
        left join receipt_no  r on r.t_id=t.t_id left join voucher_details v on v.t_id =t1.t_id 
         where t_status =11 and t_type<>1000 and t_date
-        between '" & Format(dt1, "yyyy-MM-dd") & "' and '" & Format(dt2, "yyyy-MM-dd") & "'"
+        between '" & Format(dt1, "yyyy-MM-dd") & "' and '" & Format(dt2, "yyyy-MM-dd") & "' and t.cmt_id='" & cmt_id & "'" & If(sub_code <> "", " and t1.sub_code='" & Replace(sub_code, "'", "''") & "'", "") & " " & condition
         Return oDb.selectdata(st)
     End Function
     Public Function GetTransactionForLedger(dt1 As Date, dt2 As Date, acc_code As Integer, Optional sub_code As String = "", Optional condition As String = "")
@@ -97,7 +97,7 @@ as purpose from vw_receipt_collection " & condition & " order by purpose,book_no
         End If
 
         If sub_code <> "" Then
-            condition = " and sub_code='" & Replace(sub_code, "'", "''") & "'"
+            condition &= " and sub_code='" & Replace(sub_code, "'", "''") & "'"
         End If
 
         Dim st As String = "select * from(select t2.t_id,t2.a_code,t1.sub_code,t1.amount,t1.debit from(select * from t_details where debit=0 and a_code=" & acc_code & ") t1 inner join 
@@ -126,7 +126,7 @@ debit
         inner join coa on coa.acc_code =t2.a_code left join vw_entities ve on ve.ent_id =t1.sub_code 
        left join receipt_no  r on r.t_id=t.t_id left join voucher_details v on v.t_id =t1.t_id 
         where t_status =11 and t_type<>1000 and t.cmt_id='" & cmt_id & "' and t_date
-        between '" & Format(dt1, "yyyy-MM-dd") & "' and '" & Format(dt2, "yyyy-MM-dd") & "')tt1 group by t_date,a_code,acc_name,pay_mode,debit
+        between '" & Format(dt1, "yyyy-MM-dd") & "' and '" & Format(dt2, "yyyy-MM-dd") & "'" & If(sub_code <> "", " and t1.sub_code='" & Replace(sub_code, "'", "''") & "'", "") & ")tt1 group by t_date,a_code,acc_name,pay_mode,debit
         order by t_date,a_code,acc_name,pay_mode"
         Return oDb.selectdata(st)
     End Function

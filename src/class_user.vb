@@ -171,7 +171,7 @@ Public Class class_user
     End Function
     Public Function GetUserCommittee(Optional condition As String = "") As DataTable
 
-        Dim sql = "select * from vw_user vu inner join committee co on co.id=vu.cmt_id"
+        Dim sql = "select * from vw_user vu inner join committee co on co.id=vu.cmt_id " & condition
 
         Return oDb.selectdata(sql)
     End Function

@@ -369,7 +369,7 @@ Public Class class_vazhipadu
 
 
     Public Function GetBookedOfferingsForSingleReceipt(condition As String) As DataTable
-        Dim qry As String = "select t_date,rpt_no,devotee,s_name,dev_code,dev_name,dev_shotname,offering_name,sum(qty) as qty ,rate,pack_name,prasadam_counter from off_booking ob inner join " & " t_master tm on tm.t_id=ob.t_id inner join offerings o on o.offering_id =ob.off_id " & " inner join  devatha dv on dv.dev_id = ob.dev_code inner join receipt_no rt on rt.t_id =ob.t_id left join pack_booking pb on pb.t_id =ob.t_id   " & " left join star_master st on st.id=ob.star_id " & "left join package_master pm on  pm.pack_id=pb.pack_id where tm.t_status=11 " & " " & condition & "  group by t_date,prasadam_counter,rpt_no,devotee,s_name,dev_code,dev_name,offering_name,rate,pack_name " & " order by prasadam_counter,devotee,dev_code"
+        Dim qry As String = "select t_date,rpt_no,devotee,s_name,dev_code,dev_name,dev_shortname,offering_name,sum(qty) as qty ,rate,pack_name,prasadam_counter from off_booking ob inner join " & " t_master tm on tm.t_id=ob.t_id inner join offerings o on o.offering_id =ob.off_id " & " inner join  devatha dv on dv.dev_id = ob.dev_code inner join receipt_no rt on rt.t_id =ob.t_id left join pack_booking pb on pb.t_id =ob.t_id   " & " left join star_master st on st.id=ob.star_id " & "left join package_master pm on  pm.pack_id=pb.pack_id where tm.t_status=11 " & " " & condition & "  group by t_date,prasadam_counter,rpt_no,devotee,s_name,dev_code,dev_name,dev_shortname,offering_name,rate,pack_name " & " order by prasadam_counter,devotee,dev_code"
         Return oDb.selectdata(qry)
 
     End Function

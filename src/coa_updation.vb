@@ -47,6 +47,7 @@ Public Class coa_updation
 
         lblmaname.Text = grid_mainHeads.CurrentRow.Cells("main_name").Value
         lblcode.Text = grid_mainHeads.CurrentRow.Cells("main_code").Value
+        btnAdd.Text = "ADD"
         Call fill_acc_grid()
 
     End Sub
@@ -134,7 +135,7 @@ Public Class coa_updation
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btn_del.Click
         Dim obj1 As New class_general
-        If lblcode.Text = "" Then
+        If lblcode.Text = "" Or btnAdd.Text <> "EDIT" Then
             MsgBox("Select an account code to delete")
             Exit Sub
         End If

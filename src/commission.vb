@@ -165,6 +165,7 @@ Public Class commission
                 PrintDialog1.Document.Print()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
@@ -217,6 +218,7 @@ Public Class commission
                             prnt.Drline(graph, topm, down1, topm, top - 25)
                             topm = topm + 105
                         Next
+                        pageCount = pageCount + 1
                         e.HasMorePages = True
                         Return
                     Else
@@ -233,7 +235,7 @@ Public Class commission
                             left = left + 105
                         Next
                         top = top + 20
-                        prnt.Drline(graph, topm - 10, top, 710, top)
+                        prnt.Drline(graph, topm - 10, top, right1, top)
                         top = top + 20
 
                         lines = lines + 1
@@ -251,6 +253,7 @@ Public Class commission
                 Out.Dispose()
                 ' Reset so the next preview or print starts again from the first row.
                 tt = 0
+                pageCount = 1
                 e.HasMorePages = False
             End If
         End Using

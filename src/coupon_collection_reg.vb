@@ -19,16 +19,19 @@ Public Class coupon_collection_reg
     Private Sub txt_mob_KeyUp(sender As Object, e As KeyEventArgs) Handles txt_mob.KeyUp
         Dim rs As DataTable
         Dim ge As New class_entity
-        ' Cleared on every key so coupons of a previous holder never stay listed.
-        grid_coll.Rows.Clear()
+        ' Cleared unless the box holds a full number, so coupons of a previous holder never stay listed.
+        If Len(txt_mob.Text) <> 10 Then grid_coll.Rows.Clear()
         ' A lookup runs only at exactly 10 characters; shorter input just leaves the grid cleared.
         If Len(txt_mob.Text) = 10 Then
             ' Doubling quotes keeps a quote typed in the box from ending the SQL string literal.
             rs = ge.GetCouponHolders(" and ri.status=1 and mob='" & txt_mob.Text.Replace("'", "''") & "'")
             If rs.Rows.Count = 0 Then
+                grid_coll.Rows.Clear()
                 MsgBox("Not a receipt book holder")
                 Return
             End If
+            If Convert.ToString(cmb_name.SelectedValue) = rs(0).Item("ent_id").ToString Then Return
+            grid_coll.Rows.Clear()
             ' Setting SelectedValue raises SelectedValueChanged, which clears the grid, refills
             ' the phone box and loads this holder's books.
             cmb_name.SelectedValue = rs(0).Item("ent_id").ToString
@@ -113,7 +116,7 @@ Public Class coupon_collection_reg
 
     Private Sub grid_coll_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grid_coll.CellEndEdit
         Dim cnt As Int32 = 0
-        If grid_coll.CurrentCell.Value <> "" Then
+        If e.ColumnIndex = grid_coll.Columns("payee").Index Then
             For i As Int32 = 0 To grid_coll.Rows.Count - 1
                 If grid_coll.Rows.Item(i).Cells("payee").Value <> "" Then cnt = cnt + 1
                 ' Each non-empty payee cell counts once; with 4 names and a coupon value of 25 the

@@ -287,9 +287,11 @@ Public Class coupon_reg
             ' rows are issued.
             If grid_coupon_issue.Rows(i).Cells("issue_select").Value = True Then
                 ' The loop stops at the first failed save. Books saved on earlier rows are not
-                ' undone here, and the grids are not refreshed on that path.
+                ' undone here, but the grids are refreshed on that path.
                 If obj_dm.CouponBookIssueSave(grid_coupon_issue.Rows(i).Cells("book_id").Value, int_ent_id, grid_coupon_issue.Rows(i).Cells("issue_no_start").Value, grid_coupon_issue.Rows(i).Cells("issue_count").Value, grid_coupon_issue.Rows(i).Cells("issue_status").Value) = False Then
                     MsgBox("Error...")
+                    FillGridIssue()
+                    FillGridCouponIssue()
                     Exit Sub
                 End If
             End If

@@ -40,6 +40,7 @@ Public Class dbconnect
             conbak.Open()
         Catch ex As Exception
             Console.WriteLine(ex.ToString)
+            sqlcon.Close()
             Return Nothing
         End Try
 
@@ -110,6 +111,7 @@ Public Class dbconnect
     End Function
 
     Public Function transcommit() As Object
+        If trcount = 0 Then Return True
         trcount = trcount - 1
         ' Only the call that brings the count to zero commits both databases.
         If trcount = 0 Then

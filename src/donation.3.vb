@@ -173,13 +173,11 @@ Partial Public Class donation
 
 
         Dim iRes As Integer = 0
+        ' Both paths open the database transaction here, before the save runs.
+        oDb.transbegin()
         If rbgoods.Checked = True Then
-            ' Only the goods path opens the database transaction here, before SaveMaterialDonation
-            ' runs.
-            oDb.transbegin()
             iRes = don.SaveMaterialDonation(grid_don, rcp_type)
             If iRes = 0 Then
-                oDb.transrollback()
                 msg = "Error...."
 
             End If
@@ -190,6 +188,8 @@ Partial Public Class donation
         If iRes = 0 Then
             oDb.transrollback()
             msg = "Error...."
+            MsgBox(msg)
+            Exit Sub
         Else
 
             ' A nonzero iRes is not enough: the receipt number must also come back nonzero, and
@@ -537,12 +537,16 @@ Partial Public Class donation
         If iRes = 0 Then
             oDb.transrollback()
             msg = "Error...."
+            MsgBox(msg)
+            Exit Sub
         Else
 
             Dim ll As Long = don.oTm.GetReceipt(iRes)
             If ll = 0 Then
                 oDb.transrollback()
                 msg = "Failed"
+                MsgBox(msg)
+                Exit Sub
             Else
                 oDb.transcommit()
                 msg = "Success...."

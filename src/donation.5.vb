@@ -24,13 +24,23 @@ Partial Public Class donation
             prnCls.WriteString(g, PageWidth + 340, PageHeight - 5, 100, 20, MalayalamFont, 10, FontNameBold, AlignRgt, Format(out.AsEnumerable.ElementAtOrDefault(0)("t_date"), "dd/MM/yyyy"), "black")
             PageHeight = PageHeight + 60
             PageHeight = PageHeight + 10
-            ' The figure prints the stored amount, but the words come from CInt, which rounds half
-            ' to even. For example, 1500.50 prints its figure as stored, while its words are those
-            ' for 1500. An amount beyond the Int32 range throws here.
-            prnCls.WriteString(g, 10, PageHeight, 500, 200, MalayalamFont, 10, FontNameNrml, AlignLft, "ശ്രീ/ശ്രീമതി " & out.AsEnumerable.ElementAtOrDefault(0)("ent_name") & " ൽ നിന്നും   രൂപ:" & out.AsEnumerable.ElementAtOrDefault(0)("amount") & " (" & g_class.NumberToText(CInt(out.AsEnumerable.ElementAtOrDefault(0)("amount"))) & " Only )" & out.AsEnumerable.ElementAtOrDefault(0)("description") & "ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
+            ' The figure prints the stored amount, and the words give the whole rupees followed by
+            ' any paise. For example, 1500.50 has words for 1500 and 50 paise. An amount beyond the
+            ' Int32 range throws here.
+            prnCls.WriteString(g, 10, PageHeight, 500, 200, MalayalamFont, 10, FontNameNrml, AlignLft, "ശ്രീ/ശ്രീമതി " & out.AsEnumerable.ElementAtOrDefault(0)("ent_name") & " ൽ നിന്നും   രൂപ:" & out.AsEnumerable.ElementAtOrDefault(0)("amount") & " (" & RupeesAndPaiseInWords(g_class, CDec(out.AsEnumerable.ElementAtOrDefault(0)("amount"))) & " Only )" & out.AsEnumerable.ElementAtOrDefault(0)("description") & "ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
             PageHeight = PageHeight + 15
         End Using
     End Sub
+    ''' <summary>
+    ''' Words for an amount: whole rupees, then paise when there is a fractional part.
+    ''' </summary>
+    Private Function RupeesAndPaiseInWords(g_class As class_general, amount As Decimal) As String
+        Dim rupees As Decimal = Decimal.Truncate(amount)
+        Dim paise As Integer = CInt(Decimal.Round((amount - rupees) * 100))
+        Dim words As String = g_class.NumberToText(CInt(rupees))
+        If paise > 0 Then words = words & " and " & g_class.NumberToText(paise) & " Paise"
+        Return words
+    End Function
     ''' <summary>
     ''' Receipt layout for Telvenex. The receipt number and date share y 70, and the body starts at
     ''' y 150 (40 + 30 + 60 + 20).

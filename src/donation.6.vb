@@ -237,9 +237,8 @@ Partial Public Class donation
             ' numbers the row and fetches the unit.
             If e.ColumnIndex = 1 Then
                 grid_don.CurrentRow.Cells("item_id").Value = grid_don.CurrentRow.Cells("item_name").Value
-                ' Writes the count of filled rows, for example 2 when the grid shows three rows
-                ' including the blank one.
-                grid_don.CurrentRow.Cells("sl_no").Value = grid_don.Rows.Count - 1
+                ' Writes the row's own 1-based position, for example 2 for the second row.
+                grid_don.CurrentRow.Cells("sl_no").Value = grid_don.CurrentRow.Index + 1
                 Dim trans As New class_trans
                 Dim dt = trans.GetMaterialsDetails(" and item_id=" & grid_don.CurrentRow.Cells("item_name").Value)
                 ' Expects the lookup to return at least one row for the chosen id.
@@ -292,6 +291,7 @@ Partial Public Class donation
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 

@@ -132,9 +132,10 @@ Partial Public Class donation
 
             p.WriteString(g, x1 + 230, y, 230, 40, SFont, 12, regular, left, [out](0).Item("description"), "black")
             y += 20
-            ' This is fixed at x - 20 = 280 and does not move with the item rows.
-            p.WriteString(g, x1 + 5, x - 20, 100, 25, SFont, 12, regular, right, "By:", "black")
-            p.WriteString(g, x1 + 105, x - 20, 300, 25, SFont, 12, regular, left, paymode, "black")
+            ' This sits at x - 20 = 280, or lower when the item rows and description reach past it.
+            Dim payY As Integer = Math.Max(x - 20, y)
+            p.WriteString(g, x1 + 5, payY, 100, 25, SFont, 12, regular, right, "By:", "black")
+            p.WriteString(g, x1 + 105, payY, 300, 25, SFont, 12, regular, left, paymode, "black")
             If [out](0).Item("pay_mode") <> 11 Then
                 ' The second amount prints 30 below the payment line, at 310, whereas in
                 ' Dralefen it shares the payment row.

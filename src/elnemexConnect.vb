@@ -30,9 +30,13 @@ Public Class elnemexConnect
         ' The query joins the transaction in dba when one is set.
         cm.Transaction = dba
         Dim da As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(cm)
-        cm.ExecuteNonQuery()
-        da.Fill(dtar)
-        arathicon.Close()
+        If arathicon.State <> ConnectionState.Open Then arathicon.Open()
+        Try
+            cm.ExecuteNonQuery()
+            da.Fill(dtar)
+        Finally
+            If dba Is Nothing Then arathicon.Close()
+        End Try
         Return dtar
     End Function
 

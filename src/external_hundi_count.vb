@@ -130,18 +130,18 @@ Public Class External_hundi_count
     End Sub
 
     ''' <summary>
-    ''' Lists booked collections within the picked dates. An empty result returns before the grid is
-    ''' cleared, so rows from the previous listing stay on screen.
+    ''' Lists booked collections within the picked dates. The grid is cleared first, so an empty
+    ''' result leaves it empty.
     ''' </summary>
     Private Sub fillgridcoldisplay()
         Dim t As New class_trans
         Dim dt As DataTable
         dt = t.GetBookedExternalHundis(" and t_date between '" & Format(dt_col_from.Value, "yyyy-MM-dd") & " ' and '" & Format(dt_col_to.Value, "yyyy-MM-dd") & " '")
 
+        grid_col_display.Rows.Clear()
         If dt.Rows.Count = 0 Then
             Exit Sub
         End If
-        grid_col_display.Rows.Clear()
         For R As Integer = 0 To dt.Rows.Count - 1
             Dim n As Integer = grid_col_display.Rows.Add()
             grid_col_display.Rows(n).Cells("col_sl").Value = R + 1
@@ -364,6 +364,7 @@ Public Class External_hundi_count
                 PrintDialog1.Document.Print()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -793,9 +794,9 @@ Public Class External_hundi_count
     ''' handler raises it again, and the nested pass arrives at the same values.
     ''' </summary>
     Private Sub grid_col_CellValueChanged1(sender As Object, e As DataGridViewCellEventArgs) Handles grid_col.CellValueChanged
-        ' total is Integer, so each addition is rounded to a whole number with banker's rounding.
-        ' For example, count 3 of value 50 gives 1.5, and the total becomes 2.
-        Dim total As Integer = 0
+        ' total is Double, so fractional row amounts are summed without rounding.
+        ' For example, count 3 of value 50 adds 1.5 to the total.
+        Dim total As Double = 0
         For r As Integer = 0 To grid_col.Rows.Count - 1
             If IsNumeric(grid_col.Rows(r).Cells("cnt").Value) = False Then
                 ' An empty or Nothing cell compares equal to "" and is skipped.

@@ -1,4 +1,5 @@
 Public Class fd_renew
+    Private saveOk As Boolean = False
     Private Sub btn_close_Click(sender As Object, e As EventArgs)
         Me.Close()
     End Sub
@@ -67,6 +68,7 @@ Public Class fd_renew
     ''' commit comes only after the last step.
     ''' </summary>
     Private Sub SaveWithdrwals()
+        saveOk = False
         Dim oTran = New class_trans()
         oDb.transbegin()
 
@@ -150,6 +152,7 @@ Public Class fd_renew
             End If
         End If
         oDb.transcommit()
+        saveOk = True
         MsgBox("Success....")
 
     End Sub
@@ -180,8 +183,11 @@ Public Class fd_renew
             MsgBox(msg)
             Exit Sub
         End If
-        ' Afterwards the deposit list on bank_withdraw is cleared and refilled.
+        ' After a successful save the deposit list on bank_withdraw is cleared and refilled.
         SaveWithdrwals()
+        If Not saveOk Then
+            Exit Sub
+        End If
         bank_withdraw.txt_fd_no.Text = ""
         bank_withdraw.txt_int.Text = ""
         bank_withdraw.txt_principal.Text = ""

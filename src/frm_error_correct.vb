@@ -35,7 +35,7 @@ Public Class frm_error_correct
     Private Sub error_grid_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles error_grid.CellContentClick
         ' Only the button column holds "Correct", so clicks on the date or amount cells just
         ' reload the list.
-        If error_grid.CurrentCell.Value = "Correct" Then
+        If Object.Equals(error_grid.CurrentCell.Value, "Correct") Then
             Dim oTrans As New class_trans
             ' The hidden tid column carries t_id for the status update.
             Dim tid = error_grid.CurrentRow.Cells("tid").Value

@@ -196,12 +196,12 @@ Public Class member
     Private Sub FillGridview()
         Dim member As New class_entity
         Dim memberdt As DataTable = member.GetMembersForDisplay("")
-        ' With no rows returned, the grid keeps whatever it showed before.
+        grid_member.Rows.Clear()
+        ' With no rows returned, the grid is left empty.
         If memberdt.Rows.Count = 0 Then
 
             Exit Sub
         End If
-        grid_member.Rows.Clear()
         For i As Integer = 0 To memberdt.Rows.Count - 1
             Dim row As Integer = grid_member.Rows.Add()
             grid_member.Rows(row).Cells("m_id").Value = (memberdt(i).Item("memb_id"))
@@ -288,6 +288,7 @@ Public Class member
         Else
             rad_not_memb.Checked = True
         End If
+        dt.Value = memberdt(0)("dm_date")
     End Sub
 
     Private Sub grid_member_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_member.CellContentClick

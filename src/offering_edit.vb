@@ -33,17 +33,17 @@ Public Class offering_edit
             If (Me.gridoffdetails.CurrentRow.Cells("devotee_name").Value = "") Then
                 MsgBox("Enter devotee name")
                 Return
-            ElseIf (Me.gridoffdetails.CurrentRow.Cells("off_date").Value = "") Then
+            ElseIf (Me.gridoffdetails.CurrentRow.Cells("off_date").Value = "" OrElse Not IsDate(Me.gridoffdetails.CurrentRow.Cells("off_date").Value)) Then
                 MsgBox("Enter valid date")
                 Return
             ElseIf (Me.gridoffdetails.CurrentRow.Cells("devotee_name").Value = Me.gridoffdetails.CurrentRow.Cells("devotee2").Value And Me.gridoffdetails.CurrentRow.Cells("off_date").Value = Me.gridoffdetails.CurrentRow.Cells("off_date2").Value) Then
                 MsgBox("No changes made to Edit")
                 Return
-            ElseIf (Me.gridoffdetails.CurrentRow.Cells("off_date2").Value < Now) Then
+            ElseIf (Me.gridoffdetails.CurrentRow.Cells("off_date2").Value < Today) Then
                 MsgBox("Offernigs already over. Cannot save changes")
                 Me.gridoffdetails.CurrentRow.Cells("off_date").Value = Me.gridoffdetails.CurrentRow.Cells("off_date2").Value
                 Return
-            ElseIf (Me.gridoffdetails.CurrentRow.Cells("off_date").Value < Now) Then
+            ElseIf (Me.gridoffdetails.CurrentRow.Cells("off_date").Value < Today) Then
                 MsgBox("Cannot change to a past date ")
                 Me.gridoffdetails.CurrentRow.Cells("off_date").Value = Me.gridoffdetails.CurrentRow.Cells("off_date2").Value
                 Return
@@ -56,7 +56,7 @@ Public Class offering_edit
                     MsgBox("Error")
                     Return
                 End If
-                Dim str = "update off_booking set devotee=N'" & Replace(CStr(Me.gridoffdetails.CurrentRow.Cells("devotee_name").Value), "'", "''") & "', " & " off_date='" & Format(CDate(Me.gridoffdetails.CurrentRow.Cells("off_date").Value), "yyyy-MM-dd") & "', " & " star_id=" & Me.gridoffdetails.CurrentRow.Cells("star").Value & " " & " where id=" & Me.gridoffdetails.CurrentRow.Cells("off_id").Value
+                Dim str = "update off_booking set devotee=N'" & Replace(CStr(Me.gridoffdetails.CurrentRow.Cells("devotee_name").Value), "'", "''") & "', " & " off_date='" & Format(CDate(Me.gridoffdetails.CurrentRow.Cells("off_date").Value), "yyyy-MM-dd") & "', " & " star_id=" & If(Me.gridoffdetails.CurrentRow.Cells("star").Value Is Nothing OrElse IsDBNull(Me.gridoffdetails.CurrentRow.Cells("star").Value), "NULL", Me.gridoffdetails.CurrentRow.Cells("star").Value) & " " & " where id=" & Me.gridoffdetails.CurrentRow.Cells("off_id").Value
                 If (oDb.execqry(str) < 0) Then
                     oDb.transrollback()
                     MsgBox("Error")

@@ -84,7 +84,9 @@ Public Class package_creation
         End If
     End Sub
     Private Sub clearfrm()
-        grid_offerings.Rows.Clear()
+        For Each row As DataGridViewRow In grid_offerings.Rows
+            If Not row.IsNewRow Then row.Cells("select_box").Value = False
+        Next
         txt_pack.Text = ""
         txt_rate.Text = ""
 

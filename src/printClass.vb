@@ -95,6 +95,8 @@ Public Class printClass
         Else
             oGraphics.DrawString(strtowrite, font, Brushes.Black, oDrawingRectangle, oStringFormat)
         End If
+        font.Dispose()
+        oStringFormat.Dispose()
     End Sub
 
     Public Function PapperSizeSetting(ByVal PrintDocument1 As Object, ByVal ps As String) As System.Drawing.Printing.PaperSize
@@ -104,7 +106,7 @@ Public Class printClass
         ElseIf ps = "legal" Then
             m_Envelopeprevkind = System.Drawing.Printing.PaperKind.Legal
         ElseIf ps = "A5" Then
-            m_Envelopeprevkind = System.Drawing.Printing.PaperKind.A6Rotated
+            m_Envelopeprevkind = System.Drawing.Printing.PaperKind.A5
         ElseIf ps = "A3" Then
             m_Envelopeprevkind = System.Drawing.Printing.PaperKind.A3
         ElseIf ps = "letter" Then
@@ -141,6 +143,7 @@ Public Class printClass
         ElseIf clr = "Blue" Then
             oGraphics.DrawString(TempleNameMalayalam(), font, Brushes.Blue, oDrawingRectangle, oStringFormat)
         End If
+        font.Dispose()
 
         If temple_id = 8 Then
             fs = 12
@@ -156,6 +159,7 @@ Public Class printClass
         ElseIf clr = "Blue" Then
             oGraphics.DrawString(address, font, Brushes.Blue, oDrawingRectangle, oStringFormat)
         End If
+        font.Dispose()
 
         fs = 10
         font = New Font("AnjaliOldLipi", fs, FontStyle.Bold, GraphicsUnit.Point)
@@ -166,6 +170,7 @@ Public Class printClass
         ElseIf clr = "Blue" Then
             oGraphics.DrawString(cmt, font, Brushes.Blue, oDrawingRectangle, oStringFormat)
         End If
+        font.Dispose()
     End Function
 
     Public Function SubHeading(ByVal oGraphics As Drawing.Graphics, x As Integer, y As Integer, w As Integer,
@@ -188,6 +193,7 @@ Public Class printClass
         ElseIf clr = "Red" Then
             oGraphics.DrawString(SubHead, font, Brushes.Red, oDrawingRectangle, oStringFormat)
         End If
+        font.Dispose()
 
         If temple_id = 8 Then
             fs = 12
@@ -203,6 +209,7 @@ Public Class printClass
         ElseIf clr = "Blue" Then
             oGraphics.DrawString(Address(), font, Brushes.Blue, oDrawingRectangle, oStringFormat)
         End If
+        font.Dispose()
         fs = 10
         font = New Font("AnjaliOldLipi", fs, FontStyle.Bold, GraphicsUnit.Point)
         oDrawingRectangle = New Drawing.Rectangle(x, y + 50, w, h)
@@ -212,6 +219,7 @@ Public Class printClass
         ElseIf clr = "Blue" Then
             oGraphics.DrawString(cmt, font, Brushes.Blue, oDrawingRectangle, oStringFormat)
         End If
+        font.Dispose()
     End Function
     Public Function Bill_Heading(oGraphics As Graphics, x As Integer, y As Integer, w As Integer, h As Integer, fs As Integer, Optional clr As String = "Black") As Rectangle
         Dim rect As System.Drawing.Rectangle
@@ -235,6 +243,7 @@ Public Class printClass
         ElseIf clr = "Blue" Then
             oGraphics.DrawString(temp, font, Brushes.Blue, oDrawingRectangle, oStringFormat)
         End If
+        font.Dispose()
 
     End Function
     Public Sub Footer(oGraphics As System.Drawing.Graphics, x As Integer, y As Integer)
@@ -243,6 +252,7 @@ Public Class printClass
         oStringFormat.Alignment = StringAlignment.Near
         Dim font As New Font("AnjaliOldLipi", 8, FontStyle.Italic, GraphicsUnit.Point)
         oGraphics.DrawString("Printed on " + Format(Now, "dd-MM-yyyy H:mm:ss") + "   Powered by Sample Software,Exampletown,Ph:555-0100", font, Brushes.Black, oDrawingRectangle, oStringFormat)
+        font.Dispose()
 
     End Sub
 
@@ -261,6 +271,7 @@ Public Class printClass
 
                 oGraphics.DrawString("Clerk/Executive Officer", font, Brushes.Black, oDrawingRectangle1, oStringFormat)
         End Select
+        font.Dispose()
 
     End Function
 
@@ -273,6 +284,7 @@ Public Class printClass
         oStringFormat.Alignment = StringAlignment.Far
         oGraphics.DrawLine(Pens.Black, 0, y - 20, x + 500, y - 20)
         oGraphics.DrawString("BRIVARIA-" & DateTime.Now.ToString("dd/MM/yyyy-hh:mm tt"), font, Brushes.Black, oDrawingRectangle, oStringFormat)
+        font.Dispose()
     End Function
 
 End Class

@@ -63,7 +63,7 @@ Public Class receipt_collection_reg
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -252,7 +252,7 @@ Public Class receipt_collection_reg
         txt_tot.Text = ""
     End Sub
     Private Sub taketotal()
-        Dim amount = 0
+        Dim amount As Double = 0
         For i = 0 To grid_rpt.Rows.Count - 1
             If (IsNumeric(grid_rpt.Rows(i).Cells("amt").Value)) Then
                 amount += grid_rpt.Rows(i).Cells("amt").Value
@@ -367,7 +367,7 @@ Public Class receipt_collection_reg
         rs = cls.GetReceiptCollectedSummery(" and t_date between '" + Format(dt1.Value, "yyyy-MM-dd") + "' and '" + Format(dt2.Value, "yyyy-MM-dd") + "'")
 
         If (rs.Rows.Count = 0) Then
-
+            grid_rpt_issue.Rows.Clear()
             Exit Sub
         End If
         With grid_rpt_issue

@@ -100,9 +100,9 @@ Public Class receipt_register
 
     Private Sub grid_rpt_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_rpt.CellClick
 
-        ' Deletion runs only when the clicked cell's text is "Delete". FillValues runs after every
-        ' click, which also fetches a fresh batch number and clears the entry fields.
-        If grid_rpt.CurrentCell.Value.ToString = "Delete" Then
+        ' Deletion runs only when the clicked cell's text is "Delete". FillValues runs after a
+        ' delete, which also fetches a fresh batch number and clears the entry fields.
+        If grid_rpt.CurrentCell IsNot Nothing AndAlso grid_rpt.CurrentCell.Value.ToString = "Delete" Then
             If MsgBox("Do you want to delete this batch no." & grid_rpt.CurrentRow.Cells("batch_id").Value.ToString, vbYesNo) = vbNo Then
                 Return
             Else
@@ -113,9 +113,9 @@ Public Class receipt_register
                 Else
                     MsgBox("Error...")
                 End If
+                FillValues()
             End If
         End If
-        FillValues()
 
     End Sub
 
@@ -267,12 +267,14 @@ Public Class receipt_register
         oIssue.dm_date = dt_issue.Value
         oIssue.dm_type = d_type.ReceiptBookIssue
         ' Only ticked rows are issued. A failure stops the loop, but rows saved before it stay
-        ' saved, and the grids are not reloaded.
+        ' saved, and the grids are reloaded.
         For i = 0 To grid_books.Rows.Count - 1
             If CBool(grid_books.Rows(i).Cells("issue").Value) Then
                 If Not oIssue.ReceiptBookIssueSave(CLng(grid_books.Rows(i).Cells("book_id").Value), ent_id, CInt(grid_books.Rows(i).Cells("rptfrom").Value),
                                               CInt(grid_books.Rows(i).Cells("leaf_count").Value), CInt(grid_books.Rows(i).Cells("issue_status").Value)) Then
                     MsgBox("Error...")
+                    FillGridIssue()
+                    FillGridRptIssues()
                     Return
                 End If
             End If
@@ -330,14 +332,15 @@ Public Class receipt_register
                 ' issue and its book together.
                 If oIssue.DeleteIssuedRptBook(CLng(grid_issue.CurrentRow.Cells("issue_dm_id").Value), CLng(grid_issue.CurrentRow.Cells("bookid").Value)) Then
                     MsgBox("Deleted...")
+                    FillGridRptIssues()
                 Else
                     MsgBox("Error")
                 End If
 
             End If
         End If
-        ' Only the available-books grid reloads here. The issue list changes only when SHOW is
-        ' pressed.
+        ' The available-books grid reloads here. The issue list reloads after a successful
+        ' delete or when SHOW is pressed.
         FillGridIssue()
 
     End Sub

@@ -52,7 +52,7 @@ Public Class works_creation
     End Sub
 
     Private Sub cmb_acc_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmb_acc.SelectedValueChanged
-        If cmb_acc.SelectedIndex <> 0 AndAlso cmb_assets.SelectedIndex <> 0 Then
+        If cmb_acc.SelectedIndex > 0 Then
             Dim oAcc As New class_accounts
             Dim oGen As New class_general
             Dim dtAssets As DataTable = oAcc.GetAssets(" where main_code=" & cmb_acc.SelectedValue)
@@ -229,7 +229,7 @@ Public Class works_creation
 
     Private Sub grid_works_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_works.CellClick
         ' Only the del column holds "Delete", so this value marks a delete click.
-        If grid_works.CurrentCell IsNot Nothing AndAlso grid_works.CurrentCell.Value = "Delete" Then
+        If grid_works.CurrentCell IsNot Nothing AndAlso Object.Equals(grid_works.CurrentCell.Value, "Delete") Then
             If MsgBox("താങ്കൾ  ഈ ട്രാൻസാക്ഷൻ റദ്ദാക്കൻ പോവുകയാണ", vbYesNo) = vbNo Then
                 Exit Sub
             End If

@@ -599,6 +599,7 @@ Partial Public Class VazhipaduRpt
             chk_retrive.Checked = False
             chk_rpt.Checked = False
             chk_pack.Checked = False
+            chk_future.Checked = True
             txt_rpt.Visible = False
             txt_type.Visible = False
             lb_bkd_phone.Visible = False

@@ -29,6 +29,7 @@ Public Class offering_edit
     End Sub
 
     Private Sub gridoffdetails_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridoffdetails.CellClick
+        If e.RowIndex < 0 Then Return
         If (Me.gridoffdetails.Rows.Count > 0 AndAlso Me.gridoffdetails.CurrentCell.Value.ToString = "EDIT") Then
             If (Me.gridoffdetails.CurrentRow.Cells("devotee_name").Value = "") Then
                 MsgBox("Enter devotee name")

@@ -30,6 +30,7 @@ Public Class pack_select
     ''' devotee's name and star from that form's boxes.
     ''' </summary>
     Private Sub grid_pack_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_pack.CellClick
+        If e.RowIndex < 0 Then Return
         Dim oClsVazhipadu As New class_vazhipadu()
         Dim dtVazh As DataTable
         dtVazh = oClsVazhipadu.GetPack(grid_pack.CurrentRow.Cells("pack_id").Value)

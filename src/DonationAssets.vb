@@ -403,13 +403,13 @@ Public Class DonationAssets
 
         Dim tb As DataTable
         tb = obj.GetAssetDonations(" and t_date between ' " & Format(dt_from.Value, "yyyy-MM-dd") & "' and ' " & Format(dt_to.Value, "yyyy-MM-dd") & "'")
+        gridassetdon.Rows.Clear()
         If tb.Rows.Count = 0 Then
             MsgBox("No Data")
             Exit Sub
         End If
         ' One grid row per asset line, so sl counts lines, not receipts. The hidden tid column
         ' holds the transaction id used to reopen it.
-        gridassetdon.Rows.Clear()
         For i As Integer = 0 To tb.Rows.Count - 1
             Dim k As Integer = gridassetdon.Rows.Add()
             gridassetdon.Rows(k).Cells("sl").Value = i + 1

@@ -160,7 +160,7 @@ Public Class fund_transfer
             ' Each transfer adds two rows of the same amount, one with flag 0 and one with flag 1,
             ' so the transaction balances. Val gives 0 for non-numeric text and reads only the
             ' leading digits of text such as "12abc".
-            t.arrayTrans.Rows.Add("101001", "0", Val(tb_amt.Text), 0)
+            t.arrayTrans.Rows.Add("101001", "0", CDbl(tb_amt.Text), 0)
             ' pay_mod codes used here: cash 1, bank 2, card 3, cheque 4, online 5, UPI 6.
             t.pay_mod = 1
             t.pay_ref = "NA"
@@ -168,33 +168,33 @@ Public Class fund_transfer
         ElseIf rbcheque.Checked = True Then
             ' A cheque row carries "0" in place of a bank, because no bank is chosen in cheque
             ' mode.
-            t.arrayTrans.Rows.Add("102001", "0", Val(tb_amt.Text), 0)
+            t.arrayTrans.Rows.Add("102001", "0", CDbl(tb_amt.Text), 0)
             t.pay_mod = 4
             t.pay_ref = txt_ref.Text
 
         ElseIf rbbank.Checked = True Then
-            t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tb_amt.Text), 0)
+            t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, CDbl(tb_amt.Text), 0)
             t.pay_mod = 2
             t.pay_ref = txt_ref.Text
 
         ElseIf rbcard.Checked = True Then
-            t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tb_amt.Text), 0)
+            t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, CDbl(tb_amt.Text), 0)
             t.pay_mod = 3
             t.pay_ref = txt_ref.Text
 
         ElseIf rbonline.Checked = True Then
-            t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tb_amt.Text), 0)
+            t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, CDbl(tb_amt.Text), 0)
             t.pay_mod = 5
             t.pay_ref = txt_ref.Text
 
         ElseIf rbupi.Checked = True Then
-            t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tb_amt.Text), 0)
+            t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, CDbl(tb_amt.Text), 0)
             t.pay_mod = 6
             t.pay_ref = txt_ref.Text
         End If
 
 
-        t.arrayTrans.Rows.Add("701001", cmb_committee.SelectedValue, Val(tb_amt.Text), 1)
+        t.arrayTrans.Rows.Add("701001", cmb_committee.SelectedValue, CDbl(tb_amt.Text), 1)
         t.t_type = 29
         t.t_date = dt.Value
         t.created_at = Now
@@ -226,7 +226,7 @@ Public Class fund_transfer
             End If
         End If
 
-        If tb_amt.Text = "" Then
+        If Not IsNumeric(tb_amt.Text) Then
             msg &= "Enter Amount" & vbNewLine
         End If
 

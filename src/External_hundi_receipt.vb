@@ -197,7 +197,7 @@ Public Class External_hundi_receipt
         Dim trans As New class_trans
         ' The action is chosen by the cell's text, so these strings must match the captions
         ' written in FillgridRpt.
-        If grid_rpt_hundi.CurrentCell.Value = "Delete" Then
+        If Object.Equals(grid_rpt_hundi.CurrentCell.Value, "Delete") Then
             If MsgBox("Do you want to delete " + grid_rpt_hundi.CurrentRow.Cells("hundirptname").Value + "," + grid_rpt_hundi.CurrentRow.Cells("hundinum").Value, MsgBoxStyle.YesNo) <> MsgBoxResult.No Then
                 ' Val turns a missing or non-numeric id into 0.
                 Dim tid As Long = Val(grid_rpt_hundi.CurrentRow.Cells("t_id").Value)
@@ -210,7 +210,7 @@ Public Class External_hundi_receipt
                 End If
 
             End If
-        ElseIf grid_rpt_hundi.CurrentCell.Value = "Print" Then
+        ElseIf Object.Equals(grid_rpt_hundi.CurrentCell.Value, "Print") Then
             Dim tid As Long = grid_rpt_hundi.CurrentRow.Cells("t_id").Value
             PrintReceipt(tid)
         End If

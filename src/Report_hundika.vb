@@ -258,7 +258,7 @@ Public Class Report_hundika
     ''' other click clears rpttype.
     ''' </summary>
     Private Sub grid_hundi_count_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_hundi_count.CellClick
-        If grid_hundi_count.CurrentCell.Value = "Receipt" Then
+        If Object.Equals(grid_hundi_count.CurrentCell.Value, "Receipt") Then
             rpttype = "count"
             ShowHundiReport()
         Else

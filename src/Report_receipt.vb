@@ -733,7 +733,7 @@ Public Class Report_receipt
         If grid_entitywise.Rows.Count <> 0 Then
             ' Only the detail column holds "Print", so a click there prints the report for that
             ' row, chosen by rpt.
-            If grid_entitywise.CurrentCell.Value = "Print" Then
+            If Object.Equals(grid_entitywise.CurrentCell.Value, "Print") Then
                 If rpt = "datewise_collection" Then
                     pageCount = 1
                     tot = 0
@@ -831,7 +831,7 @@ Public Class Report_receipt
             ' FillGridPurp summed the screen total into the form field tot, so it is cleared here
             ' before the printed total is built.
             tot = 0
-            If grid_purp.CurrentCell.Value = "Print" Then
+            If Object.Equals(grid_purp.CurrentCell.Value, "Print") Then
                 PrintReport(rpt)
             End If
         End If

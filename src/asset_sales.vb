@@ -307,7 +307,7 @@ Public Class asset_sales
     Private Sub grid_show_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_show.CellClick
         If grid_show.Rows.Count <> 0 Then
             ' Only the cell showing "X" starts a removal. Any answer other than No goes ahead.
-            If grid_show.CurrentCell.Value = "X" Then
+            If Object.Equals(grid_show.CurrentCell.Value, "X") Then
                 If MsgBox("Do yoy want to remove this?", MsgBoxStyle.YesNo) <> vbNo Then
                     Dim t_id = grid_show.CurrentRow.Cells("t_id").Value
                     Dim cls_trans As New class_trans

@@ -77,7 +77,7 @@ Public Class subscription_master
     End Sub
     Private Sub grid_sub_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_sub.CellClick
         ' Any cell whose value is the text "Delete" triggers this, regardless of its column.
-        If grid_sub.CurrentCell IsNot Nothing AndAlso grid_sub.CurrentCell.Value = "Delete" Then
+        If grid_sub.CurrentCell IsNot Nothing AndAlso Object.Equals(grid_sub.CurrentCell.Value, "Delete") Then
             Dim cls_dm As class_dm = New class_dm
             If (cls_dm.UpdateDmStatus(CLng(grid_sub.CurrentRow.Cells("dm_id").Value), 91)) = False Then
                 MsgBox("Error......")

@@ -61,7 +61,7 @@ Partial Public Class donation
             prnCls.WriteString(g, PageWidth + 550, PageHeight, 100, 20, MalayalamFont, 10, FontNameBold, AlignRgt, Format(out.AsEnumerable.ElementAtOrDefault(0)("t_date"), "dd/MM/yyyy"), "black")
             PageHeight = PageHeight + 60
             PageHeight = PageHeight + 20
-            prnCls.WriteString(g, 10, PageHeight, 500, 200, MalayalamFont, 10, FontNameNrml, AlignLft, "ശ്രീ/ശ്രീമതി " & out.AsEnumerable.ElementAtOrDefault(0)("ent_name") & " ൽ നിന്നും   രൂപ:" & out.AsEnumerable.ElementAtOrDefault(0)("amount") & " (" & g_class.NumberToText(CInt(out.AsEnumerable.ElementAtOrDefault(0)("amount"))) & " Only )" & out.AsEnumerable.ElementAtOrDefault(0)("description") & "ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
+            prnCls.WriteString(g, 10, PageHeight, 500, 200, MalayalamFont, 10, FontNameNrml, AlignLft, "ശ്രീ/ശ്രീമതി " & out.AsEnumerable.ElementAtOrDefault(0)("ent_name") & " ൽ നിന്നും   രൂപ:" & out.AsEnumerable.ElementAtOrDefault(0)("amount") & " (" & RupeesAndPaiseInWords(g_class, CDec(out.AsEnumerable.ElementAtOrDefault(0)("amount"))) & " Only )" & out.AsEnumerable.ElementAtOrDefault(0)("description") & "ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
             PageHeight = PageHeight + 15
         End Using
     End Sub
@@ -131,7 +131,7 @@ Partial Public Class donation
                 PageHeight = PageHeight + 40
                 prnCls.WriteString(g, 10, PageHeight, 500, 60, MalayalamFont, 10, FontNameNrml, AlignLft, out.AsEnumerable.ElementAtOrDefault(0)("description") & "  ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
             Else
-                prnCls.WriteString(g, 10, PageHeight, 500, 200, MalayalamFont, 10, FontNameNrml, AlignLft, "ശ്രീ/ശ്രീമതി " & out.AsEnumerable.ElementAtOrDefault(0)("ent_name") & " ൽ നിന്നും   രൂപ:" & out.AsEnumerable.ElementAtOrDefault(0)("amount") & " (" & g_class.NumberToText(CInt(out.AsEnumerable.ElementAtOrDefault(0)("amount"))) & " Only )" & out.AsEnumerable.ElementAtOrDefault(0)("description") & "ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
+                prnCls.WriteString(g, 10, PageHeight, 500, 200, MalayalamFont, 10, FontNameNrml, AlignLft, "ശ്രീ/ശ്രീമതി " & out.AsEnumerable.ElementAtOrDefault(0)("ent_name") & " ൽ നിന്നും   രൂപ:" & out.AsEnumerable.ElementAtOrDefault(0)("amount") & " (" & RupeesAndPaiseInWords(g_class, CDec(out.AsEnumerable.ElementAtOrDefault(0)("amount"))) & " Only )" & out.AsEnumerable.ElementAtOrDefault(0)("description") & "ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
             End If
             PageHeight = PageHeight + 15
 
@@ -169,7 +169,7 @@ Partial Public Class donation
                 PageHeight = PageHeight + 40
                 prnCls.WriteString(g, 10, PageHeight, 500, 60, MalayalamFont, 10, FontNameNrml, AlignLft, out.AsEnumerable.ElementAtOrDefault(0)("description") & "  ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
             Else
-                prnCls.WriteString(g, 10, PageHeight, 500, 200, MalayalamFont, 10, FontNameNrml, AlignLft, "ശ്രീ/ശ്രീമതി " & out.AsEnumerable.ElementAtOrDefault(0)("ent_name") & " ൽ നിന്നും   രൂപ:" & out.AsEnumerable.ElementAtOrDefault(0)("amount") & " (" & g_class.NumberToText(CInt(out.AsEnumerable.ElementAtOrDefault(0)("amount"))) & " Only )" & out.AsEnumerable.ElementAtOrDefault(0)("description") & "ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
+                prnCls.WriteString(g, 10, PageHeight, 500, 200, MalayalamFont, 10, FontNameNrml, AlignLft, "ശ്രീ/ശ്രീമതി " & out.AsEnumerable.ElementAtOrDefault(0)("ent_name") & " ൽ നിന്നും   രൂപ:" & out.AsEnumerable.ElementAtOrDefault(0)("amount") & " (" & RupeesAndPaiseInWords(g_class, CDec(out.AsEnumerable.ElementAtOrDefault(0)("amount"))) & " Only )" & out.AsEnumerable.ElementAtOrDefault(0)("description") & "ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
             End If
             PageHeight = PageHeight + 15
 

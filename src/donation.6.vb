@@ -39,7 +39,7 @@ Partial Public Class donation
                 pc.WriteString(g, 10, x, 500, 60, font, 10, reg, left, out(0).Item("description") & "  ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
             Else
 
-                pc.WriteString(g, 10, x, 500, 200, font, 10, reg, left, "ശ്രീ/ശ്രീമതി " & out(0).Item("ent_name") & " ൽ നിന്നും   രൂപ:" & out(0).Item("amount") & " (" & cg.NumberToText(out(0).Item("amount")) & " Only )" & out(0).Item("description") & "ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
+                pc.WriteString(g, 10, x, 500, 200, font, 10, reg, left, "ശ്രീ/ശ്രീമതി " & out(0).Item("ent_name") & " ൽ നിന്നും   രൂപ:" & out(0).Item("amount") & " (" & RupeesAndPaiseInWords(cg, CDec(out(0).Item("amount"))) & " Only )" & out(0).Item("description") & "ലേക്ക് സംഭാവനയായി കിട്ടി ബോധിച്ചു", "black")
             End If
 
             x = x + 15

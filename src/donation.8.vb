@@ -78,10 +78,11 @@ Partial Public Class donation
             P.WriteString(grfx, x + 230, y, 230, 40, anjali, 12, regular, left, out(0)("description"), "black")
 
             y = y + 20
-            ' The payment line uses the fixed yrec (300), not y, so it stays in place whatever the
-            ' item count.
-            P.WriteString(grfx, x + 5, yrec - 20, 100, 25, anjali, 12, regular, right, "By:", "black")
-            P.WriteString(grfx, x + 105, yrec - 20, 300, 25, anjali, 12, regular, left, pmode, "black")
+            ' The payment line sits at yrec - 20 (280), or lower when the item rows and description
+            ' reach past it.
+            Dim payY As Integer = Math.Max(yrec - 20, y)
+            P.WriteString(grfx, x + 5, payY, 100, 25, anjali, 12, regular, right, "By:", "black")
+            P.WriteString(grfx, x + 105, payY, 300, 25, anjali, 12, regular, left, pmode, "black")
 
             If (out(0)("pay_mode") <> 11) Then
                 ' The amount prints a second time, at a fixed position below the payment line.
@@ -161,8 +162,9 @@ Partial Public Class donation
             P.WriteString(grfx, x + 230, y, 230, 40, anjali, 12, regular, left, out(0)("description"), "black")
 
             y = y + 20
-            P.WriteString(grfx, x + 5, yrec - 20, 100, 25, anjali, 12, regular, right, "By:", "black")
-            P.WriteString(grfx, x + 105, yrec - 20, 300, 25, anjali, 12, regular, left, pmode, "black")
+            Dim payY As Integer = Math.Max(yrec - 20, y)
+            P.WriteString(grfx, x + 5, payY, 100, 25, anjali, 12, regular, right, "By:", "black")
+            P.WriteString(grfx, x + 105, payY, 300, 25, anjali, 12, regular, left, pmode, "black")
 
             If (out(0)("pay_mode") <> 11) Then
                 P.WriteString(grfx, x + 545, yrec + 40, 100, 25, anjali, 12, regular, right, out(0)("amount"), "black")

@@ -984,8 +984,6 @@ Public Class Other_income
 
     End Sub
     Private Sub PrintPreview_PrintClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' Any exception from the print dialog or printing is caught and ignored, so a failed print
-        ' shows no message.
         Try
             PrintDialog1.Document = PrintDocument1
             PrintDialog1.AllowSomePages = True
@@ -994,7 +992,7 @@ Public Class Other_income
                 PrintDialog1.Document.Print()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

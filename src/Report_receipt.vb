@@ -53,8 +53,7 @@ Public Class Report_receipt
                 PrintDialog1.Document.Print()
             End If
         Catch ex As Exception
-
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -87,16 +87,20 @@ Public Class receipt_collection_reg
     Private Sub txt_phone_KeyUp(sender As Object, e As KeyEventArgs) Handles txt_phone.KeyUp
         Dim cls As New class_entity
         Dim rs As DataTable
-        grid_rpt.Rows.Clear()
+        ' Cleared unless the box holds a full number, so receipts of a previous holder never stay listed.
+        If Len(txt_phone.Text) <> 10 Then grid_rpt.Rows.Clear()
         ' The lookup runs only at exactly 10 characters. Shorter input does nothing, and every key
         ' press past 10 shows the message again.
         If Len(txt_phone.Text) = 10 Then
             ' Apostrophes are doubled because the number is placed inside a quoted SQL literal.
             rs = cls.GetReceiptHolders(" and ri.status=1 and mob='" & txt_phone.Text.Replace("'", "''") & "'")
             If rs.Rows.Count = 0 Then
+                grid_rpt.Rows.Clear()
                 MsgBox("Not a receipt book holder")
                 Exit Sub
             Else
+                If Convert.ToString(cmb_name.SelectedValue) = rs(0).Item("ent_id").ToString Then Exit Sub
+                grid_rpt.Rows.Clear()
                 ' Setting the value fires cmb_name_SelectedValueChanged, which fills the phone and
                 ' the book list for this holder.
                 cmb_name.SelectedValue = rs(0).Item("ent_id").ToString

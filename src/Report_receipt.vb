@@ -705,7 +705,7 @@ Public Class Report_receipt
         ' This local out hides the form field, so filling the grid leaves the table the print
         ' routines read untouched. fillGridBookwise and FillGridPurp do the same.
         Dim out As DataTable = rptc.GetEntityWiseReceiptCollection(" and t_date between '" & Format(dt_from.Value, "yyyy-MM-dd") & "' and '" & Format(dt_to.Value, "yyyy-MM-dd") & "'")
-        Dim tot As Integer = 0
+        Dim tot As Double = 0
         If out.Rows.Count <> 0 Then
             grid_entitywise.Columns("t_date").Visible = True
             For i = 0 To out.Rows.Count - 1
@@ -720,8 +720,6 @@ Public Class Report_receipt
                 grid_entitywise.Rows(rowindex).Cells("amt").Value = out(i)("amount")
                 grid_entitywise.Rows(rowindex).Cells("t_id").Value = out(i)("t_id")
                 grid_entitywise.Rows(rowindex).Cells("detail").Value = "Print"
-                ' tot is an Integer here, so the running sum is rounded to a whole number after
-                ' each addition.
                 tot = tot + out(i)("amount")
             Next
             lbl_tot.Text = "TOTAL : " & tot.ToString
@@ -762,7 +760,7 @@ Public Class Report_receipt
         Dim rptc As New class_report
         grid_entitywise.Rows.Clear()
         Dim out As DataTable = rptc.GetBookWiseReceiptCollection(" and t_date between '" & Format(dt_from.Value, "yyyy-MM-dd") & "' and '" & Format(dt_to.Value, "yyyy-MM-dd") & "'")
-        Dim tot As Integer = 0
+        Dim tot As Double = 0
         If out.Rows.Count <> 0 Then
             ' Book-wise rows are not tied to one date, so the date column is hidden. t_id is left
             ' empty below, and printing uses only book_id.

@@ -377,7 +377,7 @@ Public Class External_hundi_count
         Dim v_font As String = "AnjaliOldlipi"
         Dim new_line As Integer
         Dim start_pos As Integer
-        Dim total As Int32 = 0
+        Dim total As Double = 0
         Using g As Graphics = e.Graphics
 
 
@@ -446,7 +446,6 @@ Public Class External_hundi_count
                     If out(R)("deno_id") > 0 Then
                         prnt.WriteString(g, start_pos + 150, new_line, 50, 30, v_font, 8, "r", "center", FormatNumber(out(R)("cnt"), 0), "black")
                         prnt.WriteString(g, start_pos + 200, new_line, 75, 30, v_font, 8, "r", "right", out(R)("cnt") * out(R)("value") / 100, "black")
-                        ' total is Int32, so each fractional row amount is rounded as it is added.
                         total += out(R)("cnt") * out(R)("value") / 100
                     Else
                         prnt.WriteString(g, start_pos + 275, new_line, 150, 30, v_font, 8, "r", "center", out(R)("cnt") & " Grams", "black")

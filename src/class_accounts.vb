@@ -289,16 +289,16 @@ Public Class class_accounts
         Dim enddate As Date = DateAdd(DateInterval.Day, -1, dt1)
         qry = "select a_code,main_name,acc_name, sum(balance) as balance  from(select a_code, main_name,acc_name ,sum(case when debit=1 then amount else 0 end) - sum(case when debit=0 then amount else 0 end)  as balance
 from t_master t inner join t_details d on t.t_id=d.t_id inner join  coa on coa.acc_code =a_code  where t_status=11  and 
-t_date between '" & Format(st_date, "yyyy-MM-dd") & "' and '" & Format(dt2, "yyyy-MM-dd") & "' and parent_code<51 and cmt_id='C1' group by  a_code,main_name,acc_name  
+t_date between '" & Format(st_date, "yyyy-MM-dd") & "' and '" & Format(dt2, "yyyy-MM-dd") & "' and parent_code<51 and cmt_id='" & cmt_id & "' group by  a_code,main_name,acc_name  
 union  all
 select 499001 as a_code,'Reserve' as main_name,'Surplus/Defecitt' as acc_name ,sum(case when debit=1 then amount else 0 end) - sum(case when debit=0 then amount else 0 end) as balance 
 from t_master t inner join t_details d on t.t_id=d.t_id inner join  coa on coa.acc_code =a_code  where t_status=11  and t_date 
-between '" & Format(st_date, "yyyy-MM-dd") & "' and '" & Format(enddate, "yyyy-MM-dd") & "' and parent_code>=50 and cmt_id='C1'
+between '" & Format(st_date, "yyyy-MM-dd") & "' and '" & Format(enddate, "yyyy-MM-dd") & "' and parent_code>=50 and cmt_id='" & cmt_id & "'
 
 union all
 select a_code, main_name,acc_name ,sum(case when debit=1 then amount else 0 end) - sum(case when debit=0 then amount else 0 end) as balance 
 from t_master t inner join t_details d on t.t_id=d.t_id inner join  coa on coa.acc_code =a_code  where t_status=11  and t_date 
-between '" & Format(dt1, "yyyy-MM-dd") & "' and '" & Format(dt2, "yyyy-MM-dd") & "' and parent_code>=50 and cmt_id='C1'
+between '" & Format(dt1, "yyyy-MM-dd") & "' and '" & Format(dt2, "yyyy-MM-dd") & "' and parent_code>=50 and cmt_id='" & cmt_id & "'
 group by  a_code,main_name,acc_name ) t1  group by a_code,main_name,acc_name  order by a_code, main_name,acc_name"
         Return oDb.selectdata(qry)
     End Function
@@ -353,7 +353,7 @@ group by  a_code,main_name,acc_name ) t1  group by a_code,main_name,acc_name  or
 
     End Function
     Public Function GetCurrentSurplus(dt1 As Date, dt2 As Date) As Double
-        Dim qry As String = "select sum(case when debit=0 then amount else 0 end)-sum(case when debit=1 then amount else 0 end) as balance  from t_master t inner join t_details d on t.t_id=d.t_id inner join  coa on coa.acc_code =a_code  where t_status=11  and t_date between '" & Format(dt1, "yyyy-MM-dd") & "' and ' " & Format(dt2, "yyyy-MM-dd") & " ' and parent_code>50  and cmt_id ='C1'"
+        Dim qry As String = "select sum(case when debit=0 then amount else 0 end)-sum(case when debit=1 then amount else 0 end) as balance  from t_master t inner join t_details d on t.t_id=d.t_id inner join  coa on coa.acc_code =a_code  where t_status=11  and t_date between '" & Format(dt1, "yyyy-MM-dd") & "' and ' " & Format(dt2, "yyyy-MM-dd") & " ' and parent_code>50  and cmt_id ='" & cmt_id & "'"
         Dim dt As DataTable = oDb.selectdata(qry)
         If IsDBNull(dt(0)("balance")) Then
             Return 0

@@ -83,7 +83,9 @@ Partial Public Class Report_collection
             PrintDialog1.AllowSomePages = True
             If PrintDialog1.ShowDialog = DialogResult.OK Then
                 out1 = Orpt1.CollRptArr
+                lastRow = out.Rows.Count - 1
                 For i = 0 To out1.Rows.Count - 1
+                    If PrintDialog1.PrinterSettings.PrintRange <> PrintRange.SomePages Then Exit For
                     If out1(i).Item("pgno") = (PrintDialog1.PrinterSettings.FromPage - 1) Then
                         rowCount = out1(i).Item("rno")
                         cashtot = out1(i).Item("cashtot")
@@ -113,7 +115,9 @@ Partial Public Class Report_collection
             PrintDialog1.AllowSomePages = True
             If PrintDialog1.ShowDialog = DialogResult.OK Then
                 out1 = Orpt1.CollRptArr
+                lastRow = out.Rows.Count - 1
                 For i = 0 To out1.Rows.Count - 1
+                    If PrintDialog1.PrinterSettings.PrintRange <> PrintRange.SomePages Then Exit For
                     If out1(i).Item("pgno") = (PrintDialog1.PrinterSettings.FromPage - 1) Then
                         rowCount = out1(i).Item("rno")
                         vtot = out1(i).Item("cashtot")
@@ -143,7 +147,9 @@ Partial Public Class Report_collection
             PrintDialog1.AllowSomePages = True
             If PrintDialog1.ShowDialog = DialogResult.OK Then
                 out1 = Orpt1.CollRptArr
+                lastRow = out.Rows.Count - 1
                 For i = 0 To out1.Rows.Count - 1
+                    If PrintDialog1.PrinterSettings.PrintRange <> PrintRange.SomePages Then Exit For
                     If out1(i).Item("pgno") = (PrintDialog1.PrinterSettings.FromPage - 1) Then
                         rowCount = out1(i).Item("rno")
                         vtot = out1(i).Item("cashtot")

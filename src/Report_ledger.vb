@@ -195,6 +195,7 @@ Public Class Report_ledger
                 lastRow = out.Rows.Count - 1
                 out1 = Orpt1.CollLdgrArr()
                 For i = 0 To out1.Rows.Count - 1
+                    If PrintDialog1.PrinterSettings.PrintRange <> PrintRange.SomePages Then Exit For
                     ' The checkpoint of the page before FromPage restores the start row and
                     ' carried totals. With FromPage = 1 there is no page 0, so printing starts at
                     ' row 0 with zero totals, left by the last reset.

@@ -223,7 +223,9 @@ Public Class Report_offerings
             Dim i As Integer
             If PrintDialog1.ShowDialog = DialogResult.OK Then ' show print dialog box, when OK set print select by printDialog1.PrinterSettings
                 out1 = Orpt1.CollRptArr
+                lastRow = out.Rows.Count - 1
                 For i = 0 To out1.Rows.Count - 1
+                    If PrintDialog1.PrinterSettings.PrintRange <> Drawing.Printing.PrintRange.SomePages Then Exit For
                     If out1(i)("pgno") = PrintDialog1.PrinterSettings.FromPage - 1 Then
                         rowCount = out1(i)("rno")
                         pageCount = PrintDialog1.PrinterSettings.FromPage

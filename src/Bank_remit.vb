@@ -1,4 +1,5 @@
 Public Class Bank_remit
+    Private saved As Boolean
 
 
     Private Sub Bank_remit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -84,6 +85,7 @@ Public Class Bank_remit
             Exit Sub
         Else
             Save()
+            If Not saved Then Exit Sub
             clear()
             fillGrid()
             Refresh()
@@ -137,8 +139,10 @@ Public Class Bank_remit
 
         ' The maturity date is sent for every account type. Cash entries pass cheque_id 0.
         If trans.SaveBankRemittance(cbbank.SelectedValue, ac_no, Format(dt_maturity.Value, "yyyy-MM-dd"), ac_type, cheque_id, 0) = True Then
+            saved = True
             MsgBox("Success....")
         Else
+            saved = False
             MsgBox("Error.....")
         End If
 

@@ -1,6 +1,7 @@
 Imports System.Math
 
 Public Class Purchase
+    Private saved As Boolean
     Private Sub itemCombofill()
 
         Dim trns As New class_trans
@@ -139,6 +140,7 @@ Public Class Purchase
         End If
 
         Save()
+        If Not saved Then Exit Sub
         Deepclear()
         FillGrillMatTrans()
 
@@ -234,8 +236,10 @@ Public Class Purchase
 
         If trns.StockPurcahseSave(credit_acc, supplier_name, txtInvoice.Text) > 0 Then
 
+            saved = True
             MsgBox("Success")
         Else
+            saved = False
             MsgBox("Error")
         End If
     End Sub
@@ -532,6 +536,7 @@ Public Class Purchase
         End If
 
         Save()
+        If Not saved Then Exit Sub
         Deepclear()
         FillGrillMatTrans()
 

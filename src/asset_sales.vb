@@ -1,4 +1,5 @@
 Public Class asset_sales
+    Private saved As Boolean
     Private Sub asset_sales_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim cls_account As New class_accounts
         ' Only account groups with main_code from 111 to 119 inclusive are offered.
@@ -182,8 +183,9 @@ Public Class asset_sales
         If msg <> "" Then
             MsgBox(msg)
         Else
-            ' The form is cleared and the list reloaded whether or not Save reported success.
+            ' The form is cleared and the list reloaded only when Save reported success.
             Save()
+            If Not saved Then Exit Sub
             clear()
             FillGridShow()
         End If
@@ -259,8 +261,10 @@ Public Class asset_sales
         cls_trans.arrayGoods.Rows.Add()
         ' SaveAssetSale returning 0 is the only failure signal checked here.
         If cls_trans.SaveAssetSale(cmb_buyer.Text, dt1.Value, cmb_buyer.SelectedValue, txt_acc_code.Text, txt_item.Text, t_xt_unit.Text, txt_s_qty.Text, asset_value, txt_aquired_id.Text) = 0 Then
+            saved = False
             MsgBox("Error")
         Else
+            saved = True
             MsgBox("success")
         End If
     End Sub

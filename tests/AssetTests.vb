@@ -86,6 +86,34 @@ Public Class AssetTests
         f.Dispose()
     End Sub
 
+    ''' <summary>An online purchase pays from the chosen bank, is kept as online (5) and loads back so.</summary>
+    <Fact>
+    Public Sub OnlinePurchasePaysFromTheChosenBankAndLoadsBackAsOnline()
+        Dim tk = Now.Ticks, supplier = "Supplier" & tk
+        Dim sup_id = NewSupplier(supplier)
+        Dim bank = New class_entity With {.ent_name = "Bank" & tk, .mob = "9400000001", .address = "Main road", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = 2, .dm_date = Now, .dm_type = 10001, .dm_status = 11}.SaveEntities()
+        Assert.True(New class_accounts().SaveAssetCodes(111001, "Desk" & tk, "Nos"))
+        Dim f = Brivaria.My.MyProject.Forms.Asset_purchase
+        f.Show()
+        AddLine(f, "111", 111001, "Desk" & tk, "Teak desk", "1", "4000")
+        f.rd_online.Checked = True
+        f.cmb_bank.SelectedValue = CStr(bank)
+        f.txt_cheque.Text = "UTR" & tk
+        f.cmb_supplier.SelectedValue = sup_id
+        f.txt_invoice.Text = "B" & tk
+        f.btn_save.PerformClick()
+        Assert.Equal("Saved", TestSession.Shown.Last)
+        Dim p = oDb.selectdata("select t_id, pay_mode from purchase_master where invoice_no='B" & tk & "'")(0)
+        Assert.Equal(5, CInt(p("pay_mode")))
+        Assert.Equal(CStr(bank), oDb.selectdata("select sub_code from t_details where a_code='102001' and t_id=" & p("t_id"))(0)(0))
+        f.TabPurchase.SelectedTab = f.tab_view
+        f.Button1.PerformClick()
+        Click(f, "grid_diaplay_CellClick", f.grid_diaplay, RowOf(f.grid_diaplay, "t_id", p("t_id")), "invoice_no")
+        Assert.True(f.rd_online.Checked)
+        Assert.Equal(supplier, f.cmb_supplier.Text)
+        f.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Four chairs bought for 1000 (250 each): two sold for 600 book a gain of 100, one sold for
     ''' 200 a loss of 50; the sale list removes a sale.

@@ -88,6 +88,10 @@ Public Class BankTests
         f.btdelete.PerformClick()
         Assert.Equal(91, CInt(Rows("select t_status from t_master where t_id=" & tid)(0)(0)))
         f.Close()
+        ' An amount typed with a thousands separator is saved whole
+        Dim tid2 = Deposit(bank, "1,500", "FDC" & tag)
+        Assert.Equal(1500D, CDec(Rows("select amt from bank_fd where t_id=" & tid2)(0)(0)))
+        Brivaria.My.MyProject.Forms.Bank_remit.Close()
     End Sub
 
     <Fact>
@@ -163,6 +167,9 @@ Public Class BankTests
         w.txt_int.Text = "800"
         w.txt_tds.Text = "80"
         w.txt_tot.Text = "10720"
+        ' Typing the total works the interest out again, with the tax added back
+        w.GetType.GetMethod("txt_tot_KeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w, {w.txt_tot, New KeyEventArgs(Keys.D0)})
+        Assert.Equal("800", w.txt_int.Text)
         CType(w.Controls.Find(button, True)(0), Button).PerformClick()
         Return Brivaria.My.MyProject.Forms.fd_renew
     End Function

@@ -337,6 +337,10 @@ Public Class CounterTests
         TestSession.Shown.Clear()
         Run(oe, "gridoffdetails_CellClick", eg, New DataGridViewCellEventArgs(eg.CurrentCell.ColumnIndex, 0))
         Assert.Contains("Cannot change to a past date ", TestSession.Shown)
+        ' Today is not past: the booking moves to today
+        eg.Rows(0).Cells("off_date").Value = Format(Today, "dd-MM-yyyy")
+        Run(oe, "gridoffdetails_CellClick", eg, New DataGridViewCellEventArgs(eg.CurrentCell.ColumnIndex, 0))
+        Assert.Equal(Today, oDb.selectdata("select off_date from off_booking where id=" & eg.Rows(0).Cells("off_id").Value)(0)(0))
         oe.Close()
         r.Close()
     End Sub

@@ -47,6 +47,8 @@ Public Class ReceiptBookTests
         f.grid_rpt.Rows(0).Cells("payee").Value = "Ravi"
         f.grid_rpt.Rows(0).Cells("amt").Value = "250"
         f.grid_rpt.Rows(1).Cells("payee").Value = "Sita"
+        f.grid_rpt.Rows(1).Cells("amt").Value = "100.50"
+        Assert.Equal("350.5", f.txt_tot.Text)
         f.grid_rpt.Rows(1).Cells("amt").Value = "100"
         Assert.Equal("350", f.txt_tot.Text)
         f.Button1.PerformClick()

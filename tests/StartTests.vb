@@ -101,4 +101,21 @@ Public Class StartTests
         Assert.False(New Login().LogIn(name, "pw"))
         Assert.True(New Login().LogIn(name, "new pw"))
     End Sub
+
+    ''' <summary>
+    ''' A statement that fails inside a transaction rolls it back; the caller's commit after that
+    ''' must leave the next transaction whole, so its rollback undoes its insert.
+    ''' </summary>
+    <Fact>
+    Public Sub AFailedStatementLeavesTheNextTransactionWhole()
+        Assert.True(New Login().LogIn("admin", "admin"))
+        Dim id As Long = Now.Ticks
+        oDb.transbegin()
+        Assert.Equal(-1, oDb.execqry("insert into no_such_table values(1)"))
+        oDb.transcommit()
+        oDb.transbegin()
+        oDb.execqry("insert into trans_edit_ref (old_tid, new_tid) values (" & id & ", 0)")
+        oDb.transrollback()
+        Assert.Equal(0, oDb.selectdata("select * from trans_edit_ref where old_tid=" & id).Rows.Count)
+    End Sub
 End Class

@@ -125,7 +125,7 @@ Public Class Hundika
         objtrans.t_date = dthundi.Text
         objtrans.created_at = Now
         objtrans.description = "Hundika collection"
-        objtrans.pay_mod = 1 'cash
+        objtrans.pay_mod = payment_mode.cash
         ' When editing, the loaded transaction id is passed on as old_tid.
         If tbtid.Text <> "" Then objtrans.old_tid = Val(tbtid.Text)
         ' Both account lines carry the same total and differ only in the last flag.

@@ -169,37 +169,37 @@ Public Class Other_income
             atrans.arrayTrans.Rows.Add("101001", "0",
                               Val(tbamt.Text), 1)
 
-            atrans.pay_mod = 1
+            atrans.pay_mod = payment_mode.cash
             atrans.pay_ref = "NA"
         ElseIf rbcheque.Checked Then
             atrans.arrayTrans.Rows.Add("101001", "0",
                               Val(tbamt.Text), 1)
-            atrans.pay_mod = 4
+            atrans.pay_mod = payment_mode.cheque
             atrans.pay_ref = tbtype.Text
 
         ElseIf rbbank.Checked Then
             atrans.arrayTrans.Rows.Add("102001", cbbank.SelectedValue,
                               Val(tbamt.Text), 1)
-            atrans.pay_mod = 2
+            atrans.pay_mod = payment_mode.bank
             atrans.pay_ref = tbtype.Text
 
         ElseIf rbcard.Checked Then
             atrans.arrayTrans.Rows.Add("102001", cbbank.SelectedValue,
                               Val(tbamt.Text), 1)
-            atrans.pay_mod = 3
+            atrans.pay_mod = payment_mode.card
             atrans.pay_ref = tbtype.Text
 
         ElseIf rbonline.Checked Then
             atrans.arrayTrans.Rows.Add("102001", cbbank.SelectedValue,
                               Val(tbamt.Text), 1)
-            atrans.pay_mod = 5
+            atrans.pay_mod = payment_mode.online
             atrans.pay_ref = tbtype.Text
 
         ElseIf rbupi.Checked Then
             atrans.arrayTrans.Rows.Add("102001", cbbank.SelectedValue,
                               Val(tbamt.Text), 1)
 
-            atrans.pay_mod = 6
+            atrans.pay_mod = payment_mode.upi
             atrans.pay_ref = tbtype.Text
 
         End If

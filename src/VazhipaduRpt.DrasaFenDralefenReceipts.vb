@@ -154,35 +154,35 @@ Partial Public Class VazhipaduRpt
             If rbbank.Checked = True Then
                 '''<transaction bank debit payment
                 ob.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, Val(txt_pack_rate.Text), 1)
-                ob.oTm.pay_mod = 2
+                ob.oTm.pay_mod = payment_mode.bank
                 ob.oTm.pay_ref = tbcard.Text
             ElseIf rbcash.Checked = True Then
                 '''<transaction cash debit payment
                 ob.oTm.arrayTrans.Rows.Add("101001", "0", Val(txt_pack_rate.Text), 1)
-                ob.oTm.pay_mod = 1
+                ob.oTm.pay_mod = payment_mode.cash
                 ob.oTm.pay_ref = "NA"
 
             ElseIf rbcard.Checked = True Then
                 '''<transaction bank debit payment
                 ob.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, Val(txt_pack_rate.Text), 1)
-                ob.oTm.pay_mod = 3
+                ob.oTm.pay_mod = payment_mode.card
                 ob.oTm.pay_ref = tbcard.Text
 
             ElseIf rbcheque.Checked = True Then
                 '''<transaction cash debit payment
                 ob.oTm.arrayTrans.Rows.Add("101001", "0", Val(txt_pack_rate.Text), 1)
-                ob.oTm.pay_mod = 4
+                ob.oTm.pay_mod = payment_mode.cheque
                 ob.oTm.pay_ref = tbcard.Text
 
             ElseIf rbonline.Checked = True Then
                 '''<transaction bank debit payment
                 ob.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, Val(txt_pack_rate.Text), 1)
-                ob.oTm.pay_mod = 5
+                ob.oTm.pay_mod = payment_mode.online
                 ob.oTm.pay_ref = tbcard.Text
             ElseIf rbupi.Checked = True Then
                 '''<transaction bank debit payment
                 ob.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, Val(txt_pack_rate.Text), 1)
-                ob.oTm.pay_mod = 6
+                ob.oTm.pay_mod = payment_mode.upi
                 ob.oTm.pay_ref = tbcard.Text
             End If
 
@@ -193,34 +193,34 @@ Partial Public Class VazhipaduRpt
             If rbcash.Checked = True Then
                 '''<transaction cash debit payment
                 ob.oTm.arrayTrans.Rows.Add("101001", "0", tot_amount, 1)
-                ob.oTm.pay_mod = 1
+                ob.oTm.pay_mod = payment_mode.cash
                 ob.oTm.pay_ref = "NA"
 
             ElseIf rbcheque.Checked = True Then
                 '''<transaction cash debit payment
                 ob.oTm.arrayTrans.Rows.Add("101001", "0", tot_amount, 1)
-                ob.oTm.pay_mod = 4
+                ob.oTm.pay_mod = payment_mode.cheque
                 ob.oTm.pay_ref = tbcard.Text
 
             ElseIf rbbank.Checked = True Then
                 '''<transaction bank debit payment
                 ob.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, tot_amount, 1)
-                ob.oTm.pay_mod = 2
+                ob.oTm.pay_mod = payment_mode.bank
                 ob.oTm.pay_ref = tbcard.Text
             ElseIf rbcard.Checked = True Then
                 '''<transaction bank debit payment
                 ob.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, tot_amount, 1)
-                ob.oTm.pay_mod = 3
+                ob.oTm.pay_mod = payment_mode.card
                 ob.oTm.pay_ref = tbcard.Text
             ElseIf rbonline.Checked = True Then
                 '''<transaction bank debit payment
                 ob.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, tot_amount, 1)
-                ob.oTm.pay_mod = 5
+                ob.oTm.pay_mod = payment_mode.online
                 ob.oTm.pay_ref = tbcard.Text
             ElseIf rbupi.Checked = True Then
                 '''<transaction bank debit payment
                 ob.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, tot_amount, 1)
-                ob.oTm.pay_mod = 6
+                ob.oTm.pay_mod = payment_mode.upi
                 ob.oTm.pay_ref = tbcard.Text
             End If
         End If

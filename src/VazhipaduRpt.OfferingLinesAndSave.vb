@@ -492,27 +492,27 @@ Partial Public Class VazhipaduRpt
                 ' Cash and cheque post to 101001 with bank "0", and the others post to 102001 with
                 ' the selected bank.
                 oClass1.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, Val(txt_pack_rate.Text), 1)
-                oClass1.oTm.pay_mod = 2
+                oClass1.oTm.pay_mod = payment_mode.bank
                 oClass1.oTm.pay_ref = tbcard.Text
             ElseIf rbcash.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("101001", "0", Val(txt_pack_rate.Text), 1)
-                oClass1.oTm.pay_mod = 1
+                oClass1.oTm.pay_mod = payment_mode.cash
                 oClass1.oTm.pay_ref = "NA"
             ElseIf rbcard.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, Val(txt_pack_rate.Text), 1)
-                oClass1.oTm.pay_mod = 3
+                oClass1.oTm.pay_mod = payment_mode.card
                 oClass1.oTm.pay_ref = tbcard.Text
             ElseIf rbcheque.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("101001", "0", Val(txt_pack_rate.Text), 1)
-                oClass1.oTm.pay_mod = 4
+                oClass1.oTm.pay_mod = payment_mode.cheque
                 oClass1.oTm.pay_ref = tbcard.Text
             ElseIf rbonline.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, Val(txt_pack_rate.Text), 1)
-                oClass1.oTm.pay_mod = 5
+                oClass1.oTm.pay_mod = payment_mode.online
                 oClass1.oTm.pay_ref = tbcard.Text
             ElseIf rbupi.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, Val(txt_pack_rate.Text), 1)
-                oClass1.oTm.pay_mod = 6
+                oClass1.oTm.pay_mod = payment_mode.upi
                 oClass1.oTm.pay_ref = tbcard.Text
             End If
             ' A package booking records the pack rate as the payment and the shortfall under
@@ -523,27 +523,27 @@ Partial Public Class VazhipaduRpt
         Else
             If rbcash.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("101001", "0", total, 1)
-                oClass1.oTm.pay_mod = 1
+                oClass1.oTm.pay_mod = payment_mode.cash
                 oClass1.oTm.pay_ref = "NA"
             ElseIf rbcheque.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("101001", "0", total, 1)
-                oClass1.oTm.pay_mod = 4
+                oClass1.oTm.pay_mod = payment_mode.cheque
                 oClass1.oTm.pay_ref = tbcard.Text
             ElseIf rbbank.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, total, 1)
-                oClass1.oTm.pay_mod = 2
+                oClass1.oTm.pay_mod = payment_mode.bank
                 oClass1.oTm.pay_ref = tbcard.Text
             ElseIf rbcard.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, total, 1)
-                oClass1.oTm.pay_mod = 3
+                oClass1.oTm.pay_mod = payment_mode.card
                 oClass1.oTm.pay_ref = tbcard.Text
             ElseIf rbonline.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, total, 1)
-                oClass1.oTm.pay_mod = 5
+                oClass1.oTm.pay_mod = payment_mode.online
                 oClass1.oTm.pay_ref = tbcard.Text
             ElseIf rbupi.Checked = True Then
                 oClass1.oTm.arrayTrans.Rows.Add("102001", cbbank.SelectedValue, total, 1)
-                oClass1.oTm.pay_mod = 6
+                oClass1.oTm.pay_mod = payment_mode.upi
                 oClass1.oTm.pay_ref = tbcard.Text
 
             End If

@@ -224,12 +224,12 @@ Public Class asset_sales
         Dim bank As String = ""
         If rad_cash.Checked Then
             cash = "101001"
-            cls_trans.pay_mod = 1
+            cls_trans.pay_mod = payment_mode.cash
             cls_trans.pay_ref = ""
         ElseIf rad_bank.Checked Then
             cash = "102001"
             bank = cmb_bank.SelectedValue
-            cls_trans.pay_mod = 2
+            cls_trans.pay_mod = payment_mode.bank
             cls_trans.pay_ref = txt_ref.Text
             cls_trans.cheque_no = txt_ref.Text
             cls_trans.bank_id = cmb_bank.SelectedValue

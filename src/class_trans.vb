@@ -308,7 +308,7 @@ Public Class class_trans
             Return 0
         End If
 
-        If pay_mod = 2 Then
+        If pay_mod = payment_mode.bank Then
             If SaveChequeIssue(Me.t_id, cheque_no, bank_id) Then
             Else
                 oDb.transrollback()
@@ -334,7 +334,7 @@ Public Class class_trans
             Return 0
         End If
 
-        If pay_mod = 2 Then
+        If pay_mod = payment_mode.bank Then
             If SaveChequeIssue(Me.t_id, cheque_no, bank_id) Then
             Else
                 oDb.transrollback()
@@ -1167,7 +1167,7 @@ Public Class class_trans
             Return 0
         End If
 
-        If pay_mod = 2 Then
+        If pay_mod = payment_mode.bank Then
             If SaveChequeIssue(k, cheque_no, bank_id) = False Then
                 oDb.transrollback()
                 Return 0

@@ -121,33 +121,33 @@ Partial Public Class donation
             don.oTm.arrayTrans.Rows.Add("101001", "0", Val(tbamt.Text), 1)
             ' pay_mod codes used here: 1 cash, 2 bank, 3 card, 4 cheque, 5 online, 6 UPI, and 11
             ' for goods.
-            don.oTm.pay_mod = 1
+            don.oTm.pay_mod = payment_mode.cash
             don.oTm.pay_ref = "NA"
         ElseIf rbcheque.Checked = True Then
             rcp_type = "C"
             don.oTm.arrayTrans.Rows.Add("101001", "0", Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 4
+            don.oTm.pay_mod = payment_mode.cheque
             don.oTm.pay_ref = tbcard.Text
         ElseIf rbbank.Checked = True Then
             rcp_type = "C"
 
             don.oTm.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 2
+            don.oTm.pay_mod = payment_mode.bank
             don.oTm.pay_ref = "NA"
         ElseIf rbcard.Checked = True Then
             rcp_type = "C"
             don.oTm.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 3
+            don.oTm.pay_mod = payment_mode.card
             don.oTm.pay_ref = tbcard.Text
         ElseIf rbonline.Checked = True Then
             rcp_type = "C"
             don.oTm.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 5
+            don.oTm.pay_mod = payment_mode.online
             don.oTm.pay_ref = tbcard.Text
         ElseIf rbupi.Checked = True Then
             rcp_type = "C"
             don.oTm.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 6
+            don.oTm.pay_mod = payment_mode.upi
             don.oTm.pay_ref = tbcard.Text
         End If
 
@@ -163,7 +163,7 @@ Partial Public Class donation
 
             Next
             rcp_type = "G"
-            don.oTm.pay_mod = 11
+            don.oTm.pay_mod = payment_mode.goods
         Else
             ' The donation-head row carries the same amount with 0 in the last column, pairing it
             ' with the payment row. Goods gifts get no money rows at all; their items go to
@@ -500,32 +500,32 @@ Partial Public Class donation
         If rbcash.Checked = True Then
             rcp_type = "C"
             don.oTm.arrayTrans.Rows.Add("101001", "0", Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 1
+            don.oTm.pay_mod = payment_mode.cash
             don.oTm.pay_ref = "NA"
         ElseIf rbcheque.Checked = True Then
             rcp_type = "C"
             don.oTm.arrayTrans.Rows.Add("101001", "0", Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 4
+            don.oTm.pay_mod = payment_mode.cheque
             don.oTm.pay_ref = tbcard.Text
         ElseIf rbbank.Checked = True Then
             rcp_type = "C"
             don.oTm.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 2
+            don.oTm.pay_mod = payment_mode.bank
             don.oTm.pay_ref = "NA"
         ElseIf rbcard.Checked = True Then
             rcp_type = "C"
             don.oTm.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 3
+            don.oTm.pay_mod = payment_mode.card
             don.oTm.pay_ref = tbcard.Text
         ElseIf rbonline.Checked = True Then
             rcp_type = "C"
             don.oTm.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 5
+            don.oTm.pay_mod = payment_mode.online
             don.oTm.pay_ref = tbcard.Text
         ElseIf rbupi.Checked = True Then
             rcp_type = "C"
             don.oTm.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, Val(tbamt.Text), 1)
-            don.oTm.pay_mod = 6
+            don.oTm.pay_mod = payment_mode.upi
             don.oTm.pay_ref = tbcard.Text
         End If
         don.oTm.arrayTrans.Rows.Add(cbdonation.SelectedValue, "0", Val(tbamt.Text), 0)

@@ -74,7 +74,7 @@ Public Class External_hundi_count
         t.t_type = 5
         t.t_date = Now
         t.created_at = Now()
-        t.pay_mod = 1
+        t.pay_mod = payment_mode.cash
         t.pay_ref = 0
         t.description = "Exeternal hundika box collection"
         If txtcoltid.Text <> "" Then t.old_tid = Val(txtcoltid.Text)

@@ -162,34 +162,34 @@ Public Class fund_transfer
             ' leading digits of text such as "12abc".
             t.arrayTrans.Rows.Add("101001", "0", CDbl(tb_amt.Text), 0)
             ' pay_mod codes used here: cash 1, bank 2, card 3, cheque 4, online 5, UPI 6.
-            t.pay_mod = 1
+            t.pay_mod = payment_mode.cash
             t.pay_ref = "NA"
 
         ElseIf rbcheque.Checked = True Then
             ' A cheque row carries "0" in place of a bank, because no bank is chosen in cheque
             ' mode.
             t.arrayTrans.Rows.Add("102001", "0", CDbl(tb_amt.Text), 0)
-            t.pay_mod = 4
+            t.pay_mod = payment_mode.cheque
             t.pay_ref = txt_ref.Text
 
         ElseIf rbbank.Checked = True Then
             t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, CDbl(tb_amt.Text), 0)
-            t.pay_mod = 2
+            t.pay_mod = payment_mode.bank
             t.pay_ref = txt_ref.Text
 
         ElseIf rbcard.Checked = True Then
             t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, CDbl(tb_amt.Text), 0)
-            t.pay_mod = 3
+            t.pay_mod = payment_mode.card
             t.pay_ref = txt_ref.Text
 
         ElseIf rbonline.Checked = True Then
             t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, CDbl(tb_amt.Text), 0)
-            t.pay_mod = 5
+            t.pay_mod = payment_mode.online
             t.pay_ref = txt_ref.Text
 
         ElseIf rbupi.Checked = True Then
             t.arrayTrans.Rows.Add("102001", cmb_bank.SelectedValue, CDbl(tb_amt.Text), 0)
-            t.pay_mod = 6
+            t.pay_mod = payment_mode.upi
             t.pay_ref = txt_ref.Text
         End If
 

@@ -25,19 +25,19 @@ Partial Public Class donation
 
             ' Only codes 1 to 6 and 11 are mapped. Any other pay_mode leaves paymode empty,
             ' and the "By:" line then prints with no method. Codes 2 to 6 append pay_ref.
-            If [out](0).Item("pay_mode") = 1 Then
+            If [out](0).Item("pay_mode") = payment_mode.cash Then
                 paymode = "Cash"
-            ElseIf [out](0).Item("pay_mode") = 2 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.bank Then
                 paymode = "Bank -Ref. No:" & [out](0).Item("pay_ref")
-            ElseIf [out](0).Item("pay_mode") = 3 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.card Then
                 paymode = "Card - Ref.No:" & [out](0).Item("pay_ref")
-            ElseIf [out](0).Item("pay_mode") = 4 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.cheque Then
                 paymode = "Cheque -  Cheque No:" & [out](0).Item("pay_ref")
-            ElseIf [out](0).Item("pay_mode") = 5 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.online Then
                 paymode = "Online - Ref.No:" & [out](0).Item("pay_ref")
-            ElseIf [out](0).Item("pay_mode") = 6 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.upi Then
                 paymode = "UPI - Ref.No:" & [out](0).Item("pay_ref")
-            ElseIf [out](0).Item("pay_mode") = 11 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.goods Then
                 paymode = "Goods"
             End If
 
@@ -51,7 +51,7 @@ Partial Public Class donation
             p.WriteString(g, 20, y, 250, 25, SFont, 12, regular, left, [out](0).Item("ent_name"), "black")
             ' Goods receipts (code 11) show the quantity of row 0 instead of the amount, so
             ' only one item appears in this layout.
-            If [out](0).Item("pay_mode") <> 11 Then
+            If [out](0).Item("pay_mode") <> payment_mode.goods Then
                 p.WriteString(g, x1 + 545, y, 100, 40, SFont, 12, regular, right, [out](0).Item("amount"), "black")
             Else
                 p.WriteString(g, x1 + 400, y, 100, 40, SFont, 10, regular, left, [out](0).Item("qty"), "black")
@@ -64,7 +64,7 @@ Partial Public Class donation
             p.WriteString(g, x1 + 105, x - 6, 300, 25, SFont, 12, regular, left, paymode, "black")
             ' A non-goods amount prints twice: once beside the donor and again on the payment
             ' line.
-            If [out](0).Item("pay_mode") <> 11 Then
+            If [out](0).Item("pay_mode") <> payment_mode.goods Then
                 p.WriteString(g, x1 + 545, x - 6, 100, 25, SFont, 12, regular, right, [out](0).Item("amount"), "black")
             End If
 
@@ -93,19 +93,19 @@ Partial Public Class donation
             If IsDBNull([out](0).Item("pay_ref")) Then
             End If
 
-            If [out](0).Item("pay_mode") = 1 Then
+            If [out](0).Item("pay_mode") = payment_mode.cash Then
                 paymode = "Cash"
-            ElseIf [out](0).Item("pay_mode") = 2 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.bank Then
                 paymode = "Bank -Ref. No:" & [out](0).Item("pay_ref")
-            ElseIf [out](0).Item("pay_mode") = 3 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.card Then
                 paymode = "Card - Ref.No:" & [out](0).Item("pay_ref")
-            ElseIf [out](0).Item("pay_mode") = 4 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.cheque Then
                 paymode = "Cheque -  Cheque No:" & [out](0).Item("pay_ref")
-            ElseIf [out](0).Item("pay_mode") = 5 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.online Then
                 paymode = "Online - Ref.No:" & [out](0).Item("pay_ref")
-            ElseIf [out](0).Item("pay_mode") = 6 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.upi Then
                 paymode = "UPI - Ref.No:" & [out](0).Item("pay_ref")
-            ElseIf [out](0).Item("pay_mode") = 11 Then
+            ElseIf [out](0).Item("pay_mode") = payment_mode.goods Then
                 paymode = "Goods"
             End If
 
@@ -117,7 +117,7 @@ Partial Public Class donation
             p.Drline(g, x1 + 230, y + 20, x1 + 325, y + 20)
             y = y + 40
             p.WriteString(g, 20, y, 250, 25, SFont, 12, regular, left, [out](0).Item("ent_name"), "black")
-            If [out](0).Item("pay_mode") = 11 Then
+            If [out](0).Item("pay_mode") = payment_mode.goods Then
                 ' Each item row advances y by 20, so the description printed after the loop
                 ' moves down 20 per item. Three items put it at 157 + 60 = 217.
                 For i = 0 To [out].Rows.Count - 1
@@ -136,7 +136,7 @@ Partial Public Class donation
             Dim payY As Integer = Math.Max(x - 20, y)
             p.WriteString(g, x1 + 5, payY, 100, 25, SFont, 12, regular, right, "By:", "black")
             p.WriteString(g, x1 + 105, payY, 300, 25, SFont, 12, regular, left, paymode, "black")
-            If [out](0).Item("pay_mode") <> 11 Then
+            If [out](0).Item("pay_mode") <> payment_mode.goods Then
                 ' The second amount prints 30 below the payment line, at 310, whereas in
                 ' Dralefen it shares the payment row.
                 p.WriteString(g, x1 + 545, x + 10, 100, 25, SFont, 12, regular, right, [out](0).Item("amount"), "black")

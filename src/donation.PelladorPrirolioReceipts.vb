@@ -33,19 +33,19 @@ Partial Public Class donation
             IsDBNull(out(0)("pay_ref"))
             ' Modes 2 to 6 append pay_ref to the label. A code not listed here leaves pmode empty,
             ' so "By:" prints with nothing after it.
-            If (out(0)("pay_mode") = 1) Then
+            If (out(0)("pay_mode") = payment_mode.cash) Then
                 pmode = "Cash"
-            ElseIf (out(0)("pay_mode") = 2) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.bank) Then
                 pmode = "Bank -Ref. No:" & out(0)("pay_ref")
-            ElseIf (out(0)("pay_mode") = 3) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.card) Then
                 pmode = "Card - Ref.No:" & out(0)("pay_ref")
-            ElseIf (out(0)("pay_mode") = 4) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.cheque) Then
                 pmode = "Cheque -  Cheque No:" & out(0)("pay_ref")
-            ElseIf (out(0)("pay_mode") = 5) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.online) Then
                 pmode = "Online - Ref.No:" & out(0)("pay_ref")
-            ElseIf (out(0)("pay_mode") = 6) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.upi) Then
                 pmode = "UPI - Ref.No:" & out(0)("pay_ref")
-            ElseIf (out(0)("pay_mode") = 11) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.goods) Then
                 pmode = "Goods"
             End If
 
@@ -61,7 +61,7 @@ Partial Public Class donation
             ' In goods mode every row prints on its own line, 20 apart. y starts at 157 here, so
             ' with three items the description below lands at 217. Otherwise it shares the donor's
             ' line at 157.
-            If out(0)("pay_mode") = 11 Then
+            If out(0)("pay_mode") = payment_mode.goods Then
                 For i = 0 To out.Rows.Count - 1
                     P.WriteString(grfx, x + 345, y, 100, 40, anjali, 12, regular, right, out(i)("item_name"), "black")
                     P.WriteString(grfx, x + 450, y, 100, 40, anjali, 12, regular, right, out(i)("unit"), "black")
@@ -84,7 +84,7 @@ Partial Public Class donation
             P.WriteString(grfx, x + 5, payY, 100, 25, anjali, 12, regular, right, "By:", "black")
             P.WriteString(grfx, x + 105, payY, 300, 25, anjali, 12, regular, left, pmode, "black")
 
-            If (out(0)("pay_mode") <> 11) Then
+            If (out(0)("pay_mode") <> payment_mode.goods) Then
                 ' The amount prints a second time, at a fixed position below the payment line.
                 P.WriteString(grfx, x + 560, yrec + 10, 100, 25, anjali, 12, regular, right, out(0)("amount"), "black")
 
@@ -123,19 +123,19 @@ Partial Public Class donation
             Dim pmode As String
             pmode = ""
             IsDBNull(out(0)("pay_ref"))
-            If (out(0)("pay_mode") = 1) Then
+            If (out(0)("pay_mode") = payment_mode.cash) Then
                 pmode = "Cash"
-            ElseIf (out(0)("pay_mode") = 2) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.bank) Then
                 pmode = "Bank -Ref. No:" & out(0)("pay_ref")
-            ElseIf (out(0)("pay_mode") = 3) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.card) Then
                 pmode = "Card - Ref.No:" & out(0)("pay_ref")
-            ElseIf (out(0)("pay_mode") = 4) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.cheque) Then
                 pmode = "Cheque -  Cheque No:" & out(0)("pay_ref")
-            ElseIf (out(0)("pay_mode") = 5) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.online) Then
                 pmode = "Online - Ref.No:" & out(0)("pay_ref")
-            ElseIf (out(0)("pay_mode") = 6) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.upi) Then
                 pmode = "UPI - Ref.No:" & out(0)("pay_ref")
-            ElseIf (out(0)("pay_mode") = 11) Then
+            ElseIf (out(0)("pay_mode") = payment_mode.goods) Then
                 pmode = "Goods"
             End If
 
@@ -147,7 +147,7 @@ Partial Public Class donation
             P.Drline(grfx, x + 230, y + 20, x + 325, y + 20)
             y = y + 40
             P.WriteString(grfx, 20, y, 250, 25, anjali, 12, regular, left, out(0)("ent_name"), "black")
-            If out(0)("pay_mode") = 11 Then
+            If out(0)("pay_mode") = payment_mode.goods Then
                 For i = 0 To out.Rows.Count - 1
                     P.WriteString(grfx, x + 345, y, 100, 40, anjali, 12, regular, right, out(i)("item_name"), "black")
                     P.WriteString(grfx, x + 450, y, 100, 40, anjali, 12, regular, right, out(i)("unit"), "black")
@@ -166,7 +166,7 @@ Partial Public Class donation
             P.WriteString(grfx, x + 5, payY, 100, 25, anjali, 12, regular, right, "By:", "black")
             P.WriteString(grfx, x + 105, payY, 300, 25, anjali, 12, regular, left, pmode, "black")
 
-            If (out(0)("pay_mode") <> 11) Then
+            If (out(0)("pay_mode") <> payment_mode.goods) Then
                 P.WriteString(grfx, x + 545, yrec + 40, 100, 25, anjali, 12, regular, right, out(0)("amount"), "black")
 
             End If

@@ -109,7 +109,6 @@ Partial Public Class annual_acc
             prnt.Heading(g, 40, 20, 700, 30, 15, "Blue", Address())
 
             y = 30
-            Dim x1 As Integer = 180
             Dim x As Integer = 20
             Dim datecolCount As Integer = 1
 

@@ -547,7 +547,7 @@ Public Class class_trans
         " inner join t_master t on t.t_id=d.t_id where t_type=1000 and t_date ='" & opendate & "' and cmt_id='" & cmt_id & "' " & acq_cond
 
         Dim res As DataTable = oDb.selectdata(qry)
-        Dim ob As Integer = 0
+        Dim ob As Double = 0
         If res.Rows.Count > 0 Then
             ob = res(0)("amount")
         Else
@@ -559,7 +559,7 @@ Public Class class_trans
            " where t_status=11 and cmt_id='" & cmt_id & "'and a_code='" & SqlText(acc_code) & "' and sub_code='" & SqlText(sub_acc) & "' and t_type<>1000 and t_date   between '" & opendate & "' and '" & SqlText(dt) & "'"
 
         Dim res2 As DataTable = oDb.selectdata(qry2)
-        Dim bal As Integer = 0
+        Dim bal As Double = 0
 
         If res2.Rows.Count > 0 Then
             bal = res2(0)("balance")
@@ -1514,9 +1514,9 @@ Public Class class_trans
             Dim qru As Object = "insert into asset_register(t_id,asset_id,acc_code,asset_code,aquired_mod,item,unit,qty," & vbCrLf & _
             "        value,capitalised_id,aquired_id) values(" & t_id & "," & ast_code & "," & acc_code & "," & acc_code & "," & vbCrLf & _
             "        'Opening Balance','" & SqlText(item) & "','" & SqlText(unit) & "'," & vbCrLf & _
-            "        " & qty & "," & amt & "," & ac & "," & t_id & ")"
+            "        @p0," & amt & "," & ac & "," & t_id & ")"
 
-            If oDb.execqry(qru) < 0 Then
+            If oDb.execqry(qru, qty) < 0 Then
                 oDb.transrollback()
                 Return False
             End If

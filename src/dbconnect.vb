@@ -10,12 +10,13 @@ Public Class dbconnect
 
     Public Sub New()
         sqlcon = get_dbconnect()
+        If sqlcon Is Nothing Then End
     End Sub
 
     ''' <summary>
     ''' The whole file text becomes the server name, so the file should hold only the name. If
-    ''' either database fails to open this returns Nothing, and the constructor stores that in
-    ''' sqlcon.
+    ''' either database fails to open this shows the error and returns Nothing, and the program
+    ''' ends, as no screen can work without them.
     ''' </summary>
     Public Function get_dbconnect() As SqlConnection
         Dim ServerName As String = ""
@@ -32,14 +33,14 @@ Public Class dbconnect
         Try
             sqlcon.Open()
         Catch ex As Exception
-            Console.WriteLine(ex.ToString)
+            MessageBox.Show(ex.Message)
             Return Nothing
         End Try
 
         Try
             conbak.Open()
         Catch ex As Exception
-            Console.WriteLine(ex.ToString)
+            MessageBox.Show(ex.Message)
             sqlcon.Close()
             Return Nothing
         End Try
@@ -50,12 +51,17 @@ Public Class dbconnect
     ''' <summary>
     ''' Runs against main, then backup. Either failure rolls back the shared transaction on both
     ''' and returns -1; success returns main's row count. Outside transbegin, dbt and dbb are
-    ''' Nothing, so each statement commits alone and the rollback does nothing.
+    ''' Nothing, so each statement commits alone and the rollback does nothing. The values, if
+    ''' any, go to both as the parameters @p0, @p1 and so on.
     ''' </summary>
-    Public Function execqry(ByVal qry) As Integer
+    Public Function execqry(ByVal qry As Object, ByVal ParamArray values() As Object) As Integer
         Dim sqlco As SqlCommand = New SqlCommand(qry, sqlcon)
         Dim sqlcob As SqlCommand = New SqlCommand(qry, conbak)
         Dim n As Integer
+        For i As Integer = 0 To values.Length - 1
+            sqlco.Parameters.AddWithValue("@p" & i, values(i))
+            sqlcob.Parameters.AddWithValue("@p" & i, values(i))
+        Next
 
         Try
             sqlco.Transaction = dbt

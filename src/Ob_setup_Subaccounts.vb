@@ -183,10 +183,10 @@ Public Class Ob_setup_Subaccounts
             End If
         Next
         ' When the transaction id is negative, a balancing line against "499001" carries the
-        ' total. The flag is 1 when the total is negative and 0 otherwise.
+        ' total, as a positive amount. The flag is 1 when the total is negative and 0 otherwise.
         If Val(lbl_tid.Text) < 0 Then
             If total < 0 Then
-                obj_trans.arrayTrans.Rows.Add("499001", 0, total, 1)
+                obj_trans.arrayTrans.Rows.Add("499001", 0, total * -1, 1)
             Else
                 obj_trans.arrayTrans.Rows.Add("499001", 0, total, 0)
             End If

@@ -313,22 +313,7 @@ Public Class Report_cashbook
                 ' d holds the date of the last printed row, so a date is printed only on the first
                 ' row of each day.
                 d = out(i1)("t_date")
-                ' A break is taken only while rows remain, so the last row, its c/d and the bank
-                ' balances stay on the final page. pgRowNo counts b/f, c/d and total lines as well
-                ' as entries, so a page holds about 19 of them.
-                If i1 < lastRow And pgRowNo > 18 Then
-                    ' rowCount becomes the first row of the next page, which starts the loop there
-                    ' on the next PrintPage call.
-                    rowCount = i1 + 1
-                    If noprint = False Then
-                        Orpt1.pgn_arr.Rows.Add(pageCount, rowCount, d, ct1, ct2, bt1, bt2)
-                    End If
-                    pageCount = pageCount + 1
-                    e.HasMorePages = True
-                    prnt.Drline(oGraphics, X, Y + 10, 1130, Y + 10)
-                    prnt.Footer(oGraphics, 20, 800)
-                    Return
-                ElseIf i1 < out.Rows.Count - 1 Then
+                If i1 < out.Rows.Count - 1 Then
                     ' The c/d and the totals block are drawn only when the next row starts a new
                     ' day.
                     If d <> out(i1 + 1)("t_date") Then
@@ -385,6 +370,25 @@ Public Class Report_cashbook
                     prnt.Drline(oGraphics, X + 600, Y, 1130, Y)
                     cashob = ct1 - ct2
                     bankob = bt1 - bt2
+                End If
+                ' A break is taken only while rows remain, so the last row, its c/d and the bank
+                ' balances stay on the final page. It follows a day's c/d, so a day that ends the
+                ' page is closed on it. pgRowNo counts b/f, c/d and total lines as well as entries,
+                ' so a page holds about 19 of them.
+                If i1 < lastRow And pgRowNo > 18 Then
+                    ' rowCount becomes the first row of the next page, which starts the loop there
+                    ' on the next PrintPage call.
+                    rowCount = i1 + 1
+                    ' A new day there prints no b/f, so its totals carry the c/d.
+                    If d <> out(rowCount)("t_date") Then ct1 = cashob : bt1 = bankob
+                    If noprint = False Then
+                        Orpt1.pgn_arr.Rows.Add(pageCount, rowCount, d, ct1, ct2, bt1, bt2)
+                    End If
+                    pageCount = pageCount + 1
+                    e.HasMorePages = True
+                    prnt.Drline(oGraphics, X, Y + 10, 1130, Y + 10)
+                    prnt.Footer(oGraphics, 20, 800)
+                    Return
                 End If
             Next i1
             Y = Y + 10

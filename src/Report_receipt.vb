@@ -66,10 +66,14 @@ Public Class Report_receipt
             ' PrintReceiptHolders merges consecutive rows with the same ent_id into one printed
             ' line. The order by ri.ent_id must stay, or one holder is split across several lines.
             out = rptclss.GetReceiptBookHoders(" and dm.dm_date between '" & Format(dt_from.Value, "yyyy-MM-dd") & "' and '" & Format(dt_to.Value, "yyyy-MM-dd") & "' order by ri.ent_id,batch_id,book_no")
+            If out.Rows.Count = 0 Then
+                MsgBox("No data")
+                Exit Sub
+            End If
             sl = 0
             ' Seeding e_id with the first row's ent_id makes row 0 count as a continuation, so the
             ' loop never reads out(i - 1) at i = 0; PrintReceiptHolders seeds it again for the next
-            ' pass. An empty result makes out(0) raise an exception here.
+            ' pass.
             e_id = out(0)("ent_id")
             PrintDocument1.DefaultPageSettings.PaperSize = prnt.PapperSizeSetting(PrintDocument1, "A4")
             PrintDocument1.DefaultPageSettings.Landscape = True
@@ -555,6 +559,8 @@ Public Class Report_receipt
     Dim e_id As Object = 0
     Dim sl As Object = 0
     Dim ln As Object = 0
+    ' The book numbers of the holder not yet drawn, kept across a page break.
+    Dim ent As String = ""
     ''' <summary>
     ''' Prints one row per holder, with all of that holder's book numbers in one comma-separated
     ''' list. A holder's row is drawn when the next row's ent_id differs, using the previous row (i
@@ -585,7 +591,6 @@ Public Class Report_receipt
                 prnt.WriteString(g, x + 550, y, 500, 30, f1, 10, "r", "center", "Book Numbers", "black")
                 y = y + 20
                 Dim s As Integer = 0
-                Dim ent As String = ""
                 y = y + 10
                 For i = rowCount To out.Rows.Count - 1
 

@@ -135,7 +135,7 @@ Public Class class_accounts
     Public Function GetOpeningBalances(dt As Date, Optional condition As String = "", Optional condition2 As String = "") As DataTable
         Dim acc_st_date As Date = GetAccountingYearOpening(dt)
         Dim obdate As Date, tid As Integer, enddate As Date
-        Dim qry As String = "select max(t_date) as obdate,t_id from t_master where t_type=1000 and t_status=11 and cmt_id='" & cmt_id & "' and t_date<='" & Format(dt, "yyyy-MM-dd") & "' group by t_id"
+        Dim qry As String = "select max(t_date) as obdate,t_id from t_master where t_type=1000 and t_status=11 and cmt_id='" & cmt_id & "' and t_date<='" & Format(dt, "yyyy-MM-dd") & "' group by t_id order by obdate desc"
         Dim dt1 As DataTable = oDb.selectdata(qry)
         If dt1.Rows.Count > 0 Then
             If Not IsDBNull(dt1(0)("obdate")) Then

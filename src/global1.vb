@@ -645,8 +645,10 @@ Module global1
         Dim curryear As Integer = Format(currdate, "yyyy")
         Dim sqlacs = "select acc_start_month from system_dat"
         Dim ds0 = oDb.selectdata(sqlacs)
-        ' Returns acc_start_month from the first row of system_dat, converted to Date.
-        Return ds0(0)("acc_start_month")
+        ' The year opens on the first of system_dat's start month, in currdate's year from that
+        ' month on and in the year before it until then.
+        Dim startmonth As Integer = Format(ds0(0)("acc_start_month"), "MM")
+        Return DateSerial(If(currmonth >= startmonth, curryear, curryear - 1), startmonth, 1)
 
     End Function
     Public Function GetAccountStartDate() As Date

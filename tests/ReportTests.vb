@@ -412,6 +412,25 @@ Public Class ReportTests
         Assert.Equal(2130.0 - 120, ie.AsEnumerable.Sum(Function(r) CDbl(r("Income")) - CDbl(r("expense"))))
         Dim hundi = New class_collection_reports().HundiConsolidate(Day, Day)
         Assert.Equal(700.0, hundi.AsEnumerable.Where(Function(r) Not IsDBNull(r("amt"))).Sum(Function(r) CDbl(r("amt"))))
+        ' The year of a date opens in April (system_dat) of that year or, before April, the year before.
+        Assert.Equal({#4/1/2027#, #4/1/2026#}, {GetAccountingYearOpening(#5/10/2027#), GetAccountingYearOpening(#2/10/2027#)})
+        Assert.Equal(#3/31/2028#, GetAccountingYearEnd(#5/10/2027#))
+    End Sub
+
+    <Fact>
+    Public Sub OpeningBalancesAreTheLatestOpeningUpToTheDate()
+        ' A bank's openings of two past years in committee C2, the earlier year's saved first.
+        Dim start As Date = DateAdd(DateInterval.Year, -2, oDb.selectdata("select acc_start_month from system_dat")(0)(0))
+        Dim acct = New class_entity With {.ent_name = "Bank" & Now.Ticks, .mob = "9400000001", .address = "Main road", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Bank, .dm_date = Now, .dm_type = 10001, .dm_status = 11}.SaveEntities()
+        cmt_id = "C2"
+        Try
+            Assert.True(New class_trans With {.t_type = 1000, .t_date = start.AddYears(-1)}.SaveOB(-1, 102001, acct, 25, 1))
+            Assert.True(New class_trans With {.t_type = 1000, .t_date = start}.SaveOB(-1, 102001, acct, 45, 1))
+            Dim ob = New class_accounts().GetOpeningBalances(start.AddMonths(7), " and a_code='102001'", " and acc_code='102001'")
+            Assert.Equal(45.0, ob.AsEnumerable.Where(Function(r) CStr(r("sub_code")) = CStr(acct)).Sum(Function(r) CDbl(r("balance"))))
+        Finally
+            cmt_id = "C1"
+        End Try
     End Sub
 
     <Fact>
@@ -578,6 +597,12 @@ Public Class ReportTests
             f.dt_from.Value = issued : f.dt_to.Value = issued
             f.btn_rpt_holders.PerformClick()
             f.Dispose()
+            f = New Report_receipt
+            f.Show()
+            f.dt_from.Value = #1/1/2001# : f.dt_to.Value = #1/2/2001#
+            f.btn_rpt_holders.PerformClick()
+            f.Dispose()
+            Assert.Equal("No data", TestSession.Shown.Last)
         Finally
             cmt_id = "C1"
         End Try

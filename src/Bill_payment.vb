@@ -58,8 +58,8 @@ Public Class Bill_payment
             Dim oTrans As New class_trans
             Dim otable As DataTable
             otable = oTrans.GetCreditersBillDue(cmb_payee.SelectedValue)
+            grid_billpay.Rows.Clear()
             If Not otable.Rows.Count = 0 Then
-                grid_billpay.Rows.Clear()
                 Dim total As Integer = 0.0
                 For i = 0 To otable.Rows.Count - 1
                     Dim k = grid_billpay.Rows.Add

@@ -218,12 +218,13 @@ Public Class fund_transfer
 
     Private Function validateEntries() As String
         Dim msg As String = ""
-        ' A committee is required only for transfers out, the only case where the committee combo
-        ' is filled.
+        ' Every save is a transfer out, and it needs a committee, which only Transfer Out lists.
         If rad_transfer_out.Checked = True Then
             If cmb_committee.SelectedValue = "0" Then
                 msg &= "Select Committee" & vbNewLine
             End If
+        Else
+            msg &= "Select Transfer Out" & vbNewLine
         End If
 
         If Not IsNumeric(tb_amt.Text) Then

@@ -231,12 +231,12 @@ Public Class BankTests
     End Sub
 
     ''' <summary>A credit purchase of 1000 from a new supplier, as Purchase saves it; returns the supplier.</summary>
-    Private Function CreditBill(ByRef bill As Long) As Integer
-        Dim sup = NewEntity("Supplier ", 7)
+    Private Function CreditBill(ByRef bill As Long, Optional ByVal name As String = "Supplier ") As Integer
+        Dim sup = NewEntity(name, 7)
         Dim p As New class_trans With {.t_type = 20, .t_date = Today, .description = "bill " & tag, .pay_mod = 7, .pay_ref = "NA"}
         p.arrayTrans.Rows.Add("620001", "0", 1000, 1)
         p.arrayTrans.Rows.Add("201001", CStr(sup), 1000, 0)
-        bill = p.StockPurcahseSave(sup, "Supplier " & tag, "INV" & tag)
+        bill = p.StockPurcahseSave(sup, name & tag, "INV" & tag)
         Assert.True(bill > 0)
         Return sup
     End Function
@@ -295,11 +295,15 @@ Public Class BankTests
 
     <Fact>
     Public Sub LoadsAPaidUpSuppliersPaymentWithItsPayeeAndOffersTheBillAgainOnceThePaymentIsDeleted()
-        Dim bill As Long
-        Dim sup = CreditBill(bill)
+        Dim bill, other As Long
+        Dim sup = CreditBill(bill), sup2 = CreditBill(other, "Supplier two ")
         Dim payees = Function(form As Bill_payment) form.cmb_payee.Items.Cast(Of KeyValuePair(Of String, String)).Any(Function(x) x.Key = CStr(sup))
         Dim f = BillPayment()
         PayCash(f, sup, 1000)
+        ' Still listed, the paid-up supplier chosen after another shows none of the other's bills.
+        f.cmb_payee.SelectedValue = CStr(sup2)
+        f.cmb_payee.SelectedValue = CStr(sup)
+        Assert.Equal(0, f.grid_billpay.Rows.Count)
         f.Close()
         f = BillPayment()
         LoadPayment(f, CLng(Rows("select t_id from repayment_trans where bill_id=" & bill)(0)(0)))
@@ -335,12 +339,15 @@ Public Class BankTests
     Public Sub TransfersCashToAnotherCommitteeAndPrintsTheVoucher()
         Dim f = Fresh(Function() Brivaria.My.MyProject.Forms.fund_transfer, Sub() Brivaria.My.MyProject.Forms.fund_transfer = Nothing)
         f.Show()
-        f.rad_transfer_out.Checked = True
-        f.cmb_committee.SelectedValue = "C2"
         f.rbcash.Checked = True
         f.tb_amt.Text = "3000"
         f.tb_payee.Text = "Festival treasurer " & tag
         f.tb_descri.Text = "festival share"
+        ' Transfer In, as the screen opens, saves nothing.
+        f.Button1.PerformClick()
+        Assert.Contains("Select Transfer Out", TestSession.Shown.Last)
+        f.rad_transfer_out.Checked = True
+        f.cmb_committee.SelectedValue = "C2"
         f.Button1.PerformClick()
         Dim v = Rows("select v.t_id, voucher_no, to_cmt from voucher_details v inner join fund_transfer ft on ft.t_id=v.t_id where payee_name='Festival treasurer " & tag & "'")(0)
         Assert.Equal("C2", v("to_cmt"))

@@ -220,10 +220,10 @@ Public Class Stock_items
         Dim oOff As New class_vazhipadu
         ' With the placeholder selected, SelectedValue is 0.
         Dim dt As DataTable = oOff.GetLiveOfferings(" and dev_id=" & cmb_devatha.SelectedValue)
+        ' Rows are written by index a, so the list is emptied first.
+        grid_off.Rows.Clear()
         If dt.Rows.Count > 0 Then
             For a As Integer = 0 To dt.Rows.Count - 1
-                ' Rows are written by index a, which assumes grid_off was empty beforehand. The
-                ' deity combo handlers and nothing else clear it.
                 grid_off.Rows.Add()
                 grid_off.Rows(a).Cells("code").Value = dt(a).Item("offering_code")
                 grid_off.Rows(a).Cells("id").Value = dt(a).Item("offering_id")
@@ -279,8 +279,7 @@ Public Class Stock_items
     End Sub
 
     Private Sub cmb_devatha_Click(sender As Object, e As EventArgs) Handles cmb_devatha.Click
-        ' fillGridOff appends without clearing, so offerings from the previously chosen deity are
-        ' removed here.
+        ' Offerings of the previously chosen deity are removed as soon as the list is opened.
         grid_off.Rows.Clear()
         lbl_off_id.Text = ""
         lbl_off_name.Text = ""

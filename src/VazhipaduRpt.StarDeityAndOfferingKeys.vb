@@ -6,8 +6,9 @@ Partial Public Class VazhipaduRpt
     End Sub
 
     Private Sub txtstar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtstar.KeyPress
-        ' Digit keys go into the box unchanged. Every other key, Enter included, ends at the two
-        ' lines after the inner branch, which clear the box and open the star list.
+        ' Digit keys go into the box unchanged. An Enter that finds the star keeps its name and
+        ' moves on; every other key ends at the two lines after the inner branch, which clear the
+        ' box and open the star list.
         If Not (Char.IsDigit(e.KeyChar)) Then
             If e.KeyChar = vbCr Then
                 If txtstar.Text <> "" Then
@@ -22,6 +23,7 @@ Partial Public Class VazhipaduRpt
                         Else
                             txt_devatha.Focus()
                         End If
+                        Return
                     Else
                         txtstar.Text = ""
                         stars.Show()
@@ -126,12 +128,12 @@ Partial Public Class VazhipaduRpt
     Private Sub txt_devatha_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_devatha.KeyPress
 
         ' KeyDown fires before KeyPress, so Enter has already run fillDevatha by the time this
-        ' handler sees it. Digits fall through untouched.
+        ' handler sees it: a number still in the box found no deity. Digits fall through untouched.
         If Not (Char.IsDigit(e.KeyChar)) Then
             If e.KeyChar = vbCr Then
                 If txt_devatha.Text <> "" Then
 
-                    If (Char.IsDigit(e.KeyChar)) Then
+                    If (IsNumeric(txt_devatha.Text)) Then
                         Dim obj As New class_vazhipadu
                         Dim strWhere As String = " where dev_id=" & Val((txt_devatha.Text))
                         Dim dt As DataTable = obj.GetDevathas(strWhere)
@@ -145,7 +147,7 @@ Partial Public Class VazhipaduRpt
                         End If
 
                     End If
-
+                    Return
                 Else
                     Devatha.Show()
                 End If

@@ -414,6 +414,21 @@ Public Class CounterTests
         Run(v, "Clear")
     End Sub
 
+    <Fact> Public Sub StarAndDeityNumbersAreLookedUpOnEnter()
+        Dim pickers = Function() Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is stars OrElse TypeOf x Is Devatha).ToList
+        pickers().ForEach(Sub(x) x.Close())
+        ' A counter not shown, so that the focus stays where the other tests put it.
+        Dim v As New VazhipaduRpt
+        v.txtstar.Text = "4"
+        Run(v, "txtstar_KeyPress", v.txtstar, New KeyPressEventArgs(ChrW(13)))
+        v.txt_devatha.Text = "2"
+        Run(v, "txt_devatha_KeyDown", v.txt_devatha, New KeyEventArgs(Keys.Enter))
+        Run(v, "txt_devatha_KeyPress", v.txt_devatha, New KeyPressEventArgs(ChrW(13)))
+        Assert.Equal({"Rohini", "4", "Ganapathi", "2"}, {v.txtstar.Text, v.txt_star_id.Text, v.txt_devatha.Text, v.txt_dev_code.Text})
+        Assert.Empty(pickers())
+        v.Dispose()
+    End Sub
+
     <Fact> Public Sub TakesPaymentThroughABank()
         Dim bank = "Bank" & Now.Ticks
         Dim ent_id As Integer = New class_entity With {.ent_name = bank, .mob = "9400000001", .address = "Main road", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = 2, .dm_date = Now, .dm_type = 10001, .dm_status = 11}.SaveEntities()

@@ -289,6 +289,7 @@ Public Class MasterTests
         Assert.Contains("Select Offeings..", TestSession.Shown)
         Assert.Equal(0, oDb.selectdata("select * from off_mat where off_id=0 and mat_id=" & item_id).Rows.Count)
         f.Button2.PerformClick()
+        Assert.DoesNotContain(f.grid_off.Rows.Cast(Of DataGridViewRow), Function(r) Not r.IsNewRow AndAlso r.Cells("id").Value Is Nothing)
         Dim off_id = Scalar("select offering_id from offerings where devatha_id=2 and is_live=1 and offering_code=" & code)
         Pick(f.grid_off, "id", off_id)
         Raise(f, "grid_off_CellClick")

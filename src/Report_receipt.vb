@@ -172,7 +172,7 @@ Public Class Report_receipt
             y = y + 10
             For i = rowCount To out.Rows.Count - 1
 
-                If ln = 42 Then
+                If ln >= 42 AndAlso x = 20 Then
                     x = 400
                     ' 80 is where the left column's first data line starts (50 + 20 + 10), so both
                     ' columns line up.
@@ -798,7 +798,7 @@ Public Class Report_receipt
     End Sub
     Private Sub FillGridPurp()
         lbl_tot.Text = ""
-        tot = 0
+        Dim tot As Double = 0
         grid_purp.Rows.Clear()
         Dim rptc As New class_report
         Dim out As DataTable = rptc.GetPurposeWiseTotal(" and t_date between '" & Format(dt_from.Value, "yyyy-MM-dd") & "' and '" & Format(dt_to.Value, "yyyy-MM-dd") & "'")
@@ -830,8 +830,7 @@ Public Class Report_receipt
 
     Private Sub grid_purp_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_purp.CellClick
         If grid_purp.Rows.Count <> 0 Then
-            ' FillGridPurp summed the screen total into the form field tot, so it is cleared here
-            ' before the printed total is built.
+            ' The printed total is built from zero.
             tot = 0
             If Object.Equals(grid_purp.CurrentCell.Value, "Print") Then
                 PrintReport(rpt)

@@ -7,7 +7,7 @@ Public Class class_accounts
         Dim endate As String = Format(ct.getfinyearend(stdate), "yyyy-MM-dd")
 
         Dim qry As String = "select parent_code,main_code,acc_code,sub_code,main_name+'-'+ acc_name + coalesce(+'-'+ ent_name,'') as ac_name,coalesce(debit,0) as debit ,coalesce(credit,0) as credit from coa left join " & _
-            " ( select acc_code as a_code,sub_code,(case when amount>0 then amount else 0 end) as debit,(case when amount<0 then amount else 0 end) as credit from  closing_balances  cb inner join t_master tm on tm.t_id=cb.t_id where t_status=11 and cmt_id='" & cmt_id & "' and closing_date='" & Format(dt, "yyyy-MM-dd") & " '  Union all " & _
+            " ( select acc_code as a_code,sub_code,(case when amount>0 then amount else 0 end) as debit,(case when amount<0 then amount*-1 else 0 end) as credit from  closing_balances  cb inner join t_master tm on tm.t_id=cb.t_id where t_status=11 and cmt_id='" & cmt_id & "' and closing_date='" & Format(dt, "yyyy-MM-dd") & " '  Union all " & _
          "  select a_code,sub_code,  sum(case when debit=1 then amount else 0 end ) as debit,sum(case when debit=0 then amount else 0 end) as credit from t_details td  inner join t_master tm on tm.t_id=td.t_id where t_status=11 and cmt_id='" & cmt_id & "' and tm.t_date between'" & stdate & "' and '" & endate & "'  group by a_code,sub_code) t1" & _
          " on t1.a_code=coa.acc_code left join entities et on et.ent_id=t1.sub_code where(parent_code < 51)"
 
@@ -264,8 +264,8 @@ Public Class class_accounts
 
     Public Function GetPaymentsWithoutSubCode(dt1 As Date, dt2 As Date) As DataTable
 
-        Dim qry As String = "select * from(select  sum(case when debit=1 then amount else 0 end ) as payment, d.a_code  from t_master m inner join t_details d on m.t_id=d.t_id " & _
-                "where m.t_status=11 and cmt_id='" & cmt_id & "'  AND d.t_id in(select t_id from t_details where a_code in(101001,102001) and t_date  between '" & Format(dt1, "yyyy-MM-dd") & "' and '" & Format(dt2, "yyyy-MM-dd") & "') " &
+        Dim qry As String = "select * from(select  sum(case when debit=1 then amount else 0 end ) - sum(case when debit=0 then amount else 0 end ) as payment, d.a_code  from t_master m inner join t_details d on m.t_id=d.t_id " & _
+                "where m.t_status=11 and cmt_id='" & cmt_id & "'  AND d.t_id in(select t_id from t_details where a_code in(101001,102001) and debit=0 and t_date  between '" & Format(dt1, "yyyy-MM-dd") & "' and '" & Format(dt2, "yyyy-MM-dd") & "') " &
                 "and t_type not in(1000) and a_code not in(101001,102001)  group by d.a_code )t1  " &
              "inner join  coa  on coa.acc_code=t1.a_code  where payment>0 order by main_code"
         Return oDb.selectdata(qry)

@@ -491,7 +491,7 @@ Public Class class_trans
             ordt = Format(GetAccountingYearOpening(dt), "yyyy-MM-dd")
         End If
 
-        Dim qry1 As String = "select sum(amount) as amount from t_details t inner join t_master m on m.t_id=t.t_id "
+        Dim qry1 As String = "select sum(case when debit=1 then amount else -amount end) as amount from t_details t inner join t_master m on m.t_id=t.t_id "
         qry1 = qry1 & " where t_date='" & ordt & "' and t_type=1000 and m.t_status=11 and cmt_id='" & cmt_id & "'" & acq_cond & " group by a_code"
 
         Dim res1 As DataTable = oDb.selectdata(qry1)
@@ -556,7 +556,7 @@ Public Class class_trans
 
 
         Dim qry2 As String = "select coalesce(sum(case when debit=1 then amount else 0 end ) - sum(case when debit=0 then amount else 0 end),0) as balance  from t_details t inner join t_master on t_master.t_id=t.t_id" & _
-           " where t_status=11 and cmt_id='" & cmt_id & "'and a_code='" & SqlText(acc_code) & "' and sub_code='" & SqlText(sub_acc) & "' and t_type<>1000 and t_date   between '" & opendate & "' and '" & SqlText(dt) & "'"
+           " where t_status=11 and cmt_id='" & cmt_id & "'" & acq_cond & " and t_type<>1000 and t_date   between '" & opendate & "' and '" & SqlText(dt) & "'"
 
         Dim res2 As DataTable = oDb.selectdata(qry2)
         Dim bal As Double = 0

@@ -661,9 +661,8 @@ Module global1
 
         Dim aystrtdate As Date = GetAccountingYearOpening(currdate)
 
-        ' One year on, less a day: a start on 1 April ends on 31 March of the next year. The Date
-        ' is rebuilt from dd/MM/yyyy text, so the current culture must read that order.
-        Dim yrend As Date = Format(DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Year, 1, aystrtdate)), "dd/MM/yyyy")
+        ' One year on, less a day: a start on 1 April ends on 31 March of the next year.
+        Dim yrend As Date = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Year, 1, aystrtdate))
         Return yrend
     End Function
     Public Sub FinYearCombo(cmb As ComboBox)
@@ -831,9 +830,8 @@ Module global1
         For i = 1 To l
             s = Mid(txt, i, 1)
 
-            ' Any run of non-letters, not just spaces, is cut to its first character: "ab  12c"
-            ' becomes "ab c".
-            If Not Char.IsLetter(s.ToString) Then
+            ' A run of spaces is cut to its first space: "ab  12c" becomes "ab 12c".
+            If s = " " Then
                 c += 1
             Else
                 If s = " " Then

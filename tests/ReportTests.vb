@@ -415,6 +415,13 @@ Public Class ReportTests
         ' The year of a date opens in April (system_dat) of that year or, before April, the year before.
         Assert.Equal({#4/1/2027#, #4/1/2026#}, {GetAccountingYearOpening(#5/10/2027#), GetAccountingYearOpening(#2/10/2027#)})
         Assert.Equal(#3/31/2028#, GetAccountingYearEnd(#5/10/2027#))
+        ' The same year end under a month-first culture.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Assert.Equal(#3/31/2028#, GetAccountingYearEnd(#5/10/2027#))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-IN")
+        End Try
     End Sub
 
     <Fact>
@@ -428,6 +435,10 @@ Public Class ReportTests
             Assert.True(New class_trans With {.t_type = 1000, .t_date = start}.SaveOB(-1, 102001, acct, 45, 1))
             Dim ob = New class_accounts().GetOpeningBalances(start.AddMonths(7), " and a_code='102001'", " and acc_code='102001'")
             Assert.Equal(45.0, ob.AsEnumerable.Where(Function(r) CStr(r("sub_code")) = CStr(acct)).Sum(Function(r) CDbl(r("balance"))))
+            ' An opening on the credit side, as of an overdrawn bank, is a negative balance, as the sub ledger prints it.
+            Dim overdrawn = New class_entity With {.ent_name = "Bank" & Now.Ticks, .mob = "9400000001", .address = "Main road", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Bank, .dm_date = Now, .dm_type = 10001, .dm_status = 11}.SaveEntities()
+            Assert.True(New class_trans With {.t_type = 1000, .t_date = start}.SaveOB(-1, 102001, overdrawn, 70, 0))
+            Assert.Equal(-70.0, New class_trans().GetAccBalance("102001", overdrawn, Format(start.AddMonths(7), "yyyy-MM-dd"), "ob"))
         Finally
             cmt_id = "C1"
         End Try
@@ -534,19 +545,20 @@ Public Class ReportTests
         Try
             Dim holder = New class_entity With {.ent_name = "Collector" & Now.Ticks, .mob = "9400000003", .address = "West street", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Receipt_book_holders, .dm_date = Day, .dm_type = 10001, .dm_status = 11}.SaveEntities()
             Dim batch = CInt(Now.Ticks Mod 1000000)
-            Assert.True(New class_dm With {.dm_date = Day, .dm_type = d_type.ReceiptBookRegister_setup}.SaveReceiptBookReg(batch, 1, 1, 1, 10))
+            Assert.True(New class_dm With {.dm_date = Day, .dm_type = d_type.ReceiptBookRegister_setup}.SaveReceiptBookReg(batch, 1, 1, 1, 50))
             Dim book = oDb.selectdata("select dm_id from receipt_book_reg where batch_id=" & batch)(0)(0)
             Dim issue As New class_dm With {.dm_date = Day, .dm_type = d_type.ReceiptBookIssue}
-            Assert.True(issue.ReceiptBookIssueSave(book, holder, 1, 10, 1))
+            Assert.True(issue.ReceiptBookIssueSave(book, holder, 1, 50, 1))
             Dim g = Brivaria.My.MyProject.Forms.receipt_collection_reg.grid_rpt
             g.Rows.Clear()
-            For Each r In {New Object() {1, "Kumar", "Festival", "100"}, New Object() {2, "Latha", "", "50"}}
+            ' 39 receipts for Annadanam fill the receipt-wise report's first column with its heading.
+            For Each r In {New Object() {1, "Kumar", "Festival", "100"}, New Object() {2, "Latha", "", "50"}}.Concat(Enumerable.Range(3, 39).Select(Function(n) New Object() {n, "Devotee", "Annadanam", "10"}))
                 Dim row = g.Rows(g.Rows.Add())
                 row.Cells("dm_id").Value = issue.dm_id : row.Cells("book_id").Value = book
                 row.Cells("rpt_no").Value = r(0) : row.Cells("payee").Value = r(1) : row.Cells("purp").Value = r(2) : row.Cells("amt").Value = r(3)
             Next
             Dim t As New class_trans With {.t_type = 8, .t_date = Day, .created_at = Now, .pay_mod = 1, .pay_ref = "NA", .description = "Receipt book collection"}
-            t.arrayTrans.Rows.Add("101001", "0", 150, 1) : t.arrayTrans.Rows.Add("514001", "0", 150, 0)
+            t.arrayTrans.Rows.Add("101001", "0", 540, 1) : t.arrayTrans.Rows.Add("514001", "0", 540, 0)
             Assert.True(t.ReceeiptCollectionSave(holder) > 0)
             g.Rows.Clear()
 
@@ -562,7 +574,7 @@ Public Class ReportTests
             For Each b In {f.btn_coll, f.btn_bookwise}
                 b.PerformClick()
                 Dim row = f.grid_entitywise.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("ent_id").Value = holder)
-                Assert.Equal(150.0, CDbl(row.Cells("amt").Value))
+                Assert.Equal(540.0, CDbl(row.Cells("amt").Value))
                 click(f.grid_entitywise, row.Index, "detail")
             Next
             f.btn_purpose.PerformClick()
@@ -571,6 +583,18 @@ Public Class ReportTests
             click(f.grid_purp, general.Index, "det")
             f.Button1.PerformClick()
             f.Dispose()
+            ' Printed after the purpose list, the receipt-wise report goes on in the second column
+            ' after the Festival heading and row, and totals as it does when printed again.
+            f = New Report_receipt
+            Dim passes = PrintTwice(f.PrintPreviewDialog1, f.PrintDocument1, Function(p) New Rectangle(p.Width \ 2, p.Height \ 15, p.Width \ 2 - 10, p.Height \ 5))
+            f.Show()
+            f.dt_from.Value = Day : f.dt_to.Value = Day
+            f.btn_purpose.PerformClick()
+            f.Button1.PerformClick()
+            f.Dispose()
+            AssertSamePasses(passes)
+            Dim column As New Bitmap(New IO.MemoryStream(Convert.FromBase64String(passes(0))))
+            Assert.True(Enumerable.Range(0, column.Width).Any(Function(x) Enumerable.Range(0, column.Height).Any(Function(y) column.GetPixel(x, y).GetBrightness < 0.5)))
         Finally
             cmt_id = "C1"
         End Try

@@ -834,12 +834,7 @@ Module global1
             If s = " " Then
                 c += 1
             Else
-                If s = " " Then
-                    c += 1
-                Else
-                    c = 0
-                End If
-
+                c = 0
             End If
             If c < 2 Then
                 ns = ns & s

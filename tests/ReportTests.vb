@@ -428,7 +428,8 @@ Public Class ReportTests
     Public Sub OpeningBalancesAreTheLatestOpeningUpToTheDate()
         ' A bank's openings of two past years in committee C2, the earlier year's saved first.
         Dim start As Date = DateAdd(DateInterval.Year, -2, oDb.selectdata("select acc_start_month from system_dat")(0)(0))
-        Dim acct = New class_entity With {.ent_name = "Bank" & Now.Ticks, .mob = "9400000001", .address = "Main road", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Bank, .dm_date = Now, .dm_type = 10001, .dm_status = 11}.SaveEntities()
+        Dim newBank = Function() New class_entity With {.ent_name = "Bank" & Now.Ticks, .mob = "9400000001", .address = "Main road", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Bank, .dm_date = Now, .dm_type = 10001, .dm_status = 11}.SaveEntities()
+        Dim acct = newBank()
         cmt_id = "C2"
         Try
             Assert.True(New class_trans With {.t_type = 1000, .t_date = start.AddYears(-1)}.SaveOB(-1, 102001, acct, 25, 1))
@@ -436,7 +437,7 @@ Public Class ReportTests
             Dim ob = New class_accounts().GetOpeningBalances(start.AddMonths(7), " and a_code='102001'", " and acc_code='102001'")
             Assert.Equal(45.0, ob.AsEnumerable.Where(Function(r) CStr(r("sub_code")) = CStr(acct)).Sum(Function(r) CDbl(r("balance"))))
             ' An opening on the credit side, as of an overdrawn bank, is a negative balance, as the sub ledger prints it.
-            Dim overdrawn = New class_entity With {.ent_name = "Bank" & Now.Ticks, .mob = "9400000001", .address = "Main road", .district_id = 308, .post = "", .pin = "", .email = "", .entity_type_id = Ent_type.Bank, .dm_date = Now, .dm_type = 10001, .dm_status = 11}.SaveEntities()
+            Dim overdrawn = newBank()
             Assert.True(New class_trans With {.t_type = 1000, .t_date = start}.SaveOB(-1, 102001, overdrawn, 70, 0))
             Assert.Equal(-70.0, New class_trans().GetAccBalance("102001", overdrawn, Format(start.AddMonths(7), "yyyy-MM-dd"), "ob"))
         Finally
